@@ -255,7 +255,7 @@ Public Class FavoritPresenter
     Private Sub OnYsSearched()
         ' The call is late-bound. ysCode is passed as a variable so the call can write the chosen
         ' code back.
-        Dim o As Object = DllRef("pelnodexSeek.dll", "clsSeek")
+        Dim o As Object = DllRef("cspSeek.dll", "clsSeek")
         Dim ysCode As String = Nothing
         o.YsSearch(WSREC, myCon, "", "", ysCode, If(_view.Hanbang, "H", "Y"))
         InputResult(ysCode)

@@ -8,7 +8,6 @@ Namespace lanraLio
 Partial Public Class frmTongCSA
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Private tcTable As String
 
     ''' <summary>
     ''' 탐색 차수 리스트 : 청구서 차수정보 (f0102, n0102)

@@ -56,7 +56,7 @@ Public Class frmTongCSK
         Dim GilStr As String = ""
 
         GilStr = Format(Public_Main.dt_pYmd.value, "yyyyMMdd")
-        usekeyp = DllReflection("pelnodexSeek.dll", "clsSeek")
+        usekeyp = DllReflection("cspSeek.dll", "clsSeek")
         With usekeyp
             If WKSREC(Public_Main.com_saup.SelectedValue).kSetup11 <> "Y" Then
                 .SkSearch(WSREC, myCon, "Y", Snum, Sname, MultiSelect:=True)

@@ -351,13 +351,5 @@ Partial Public Class frmTongJN
 
     End Sub
 
-    ''' <summary>
-    ''' Escapes a value for use inside a single-quoted MySQL literal. Nothing becomes an empty
-    ''' literal, so a missing key field does not break the string concatenation.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
 End Class
 End Namespace

@@ -2,7 +2,7 @@ Namespace lanraLio
 Partial Class frmTongJN
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Friend WithEvents sprJinryo_수납 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprJinryo_수납 As FarPoint.Win.Spread.SheetView
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponentPart12()

@@ -203,7 +203,7 @@ nextLoop:
         End If
 
         ' xx is an Object, so the calls on it below are late-bound.
-        Dim xx As Object = DllReflection("pelnodexCalculate.dll", "clsCalculate")
+        Dim xx As Object = DllReflection("cspCalculate.dll", "clsCalculate")
         cnt = dTable.Rows.Count
         For Each ntRow As DataRow In dTable.Rows
             ' Lets the form repaint the progress bar during the long loop.

@@ -312,7 +312,7 @@ Partial Public Class frmTongSA
         Dim fTitle As String
         fTitle = If(WKSREC(Saup).kSetup11 = "Y", "한방", "") & "약수가통계"
 
-        SaveExcel(fTitle, sprList, True, True, True)
+        SaveExcel(sprList, fTitle)
     End Sub
 
     Private Sub sprList_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprList.CellClick

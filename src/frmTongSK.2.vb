@@ -51,7 +51,7 @@ Partial Public Class frmTongSK
 
 
         ''검색창 출력
-        xME = DllReflection("pelnodexSeek.dll", "clsSeek")
+        xME = DllReflection("cspSeek.dll", "clsSeek")
         ' The mode letter passed to the search dialog depends on the current business's kSetup11
         ' setting: "Y" unless kSetup11 is "Y", then "H".
         If WKSREC(mSaup).kSetup11 <> "Y" Then

@@ -8,10 +8,10 @@ Partial Public Class frmTongWeJin
 
     '진료과 설정
     Private Sub frmTongWeJin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strDate As String = Format(dt_pYmd.Value, "yyyyMMdd")
+        Dim strDate As String = Format(Public_Main.dt_pYmd.Value, "yyyyMMdd")
         ' Hyphens in COMNAME become underscores so the name works as an unquoted MySQL table name.
         ' It is computed once at load, from the site selected at that moment.
-        WTABLE = "wejinlist" & Replace(COMNAME, "-", "_") & com_saup.SelectedValue
+        WTABLE = "wejinlist" & Replace(COMNAME, "-", "_") & Public_Main.com_saup.SelectedValue
         SpreadSetCursor(Me)
 
         MCombox_Doctor(com_Jinchal, strDate, True, True, True, "")
@@ -74,12 +74,12 @@ Partial Public Class frmTongWeJin
     End Sub
 
     Private Sub com_Jinchal_DropDown(sender As Object, e As EventArgs) Handles com_Jinchal.DropDown
-        Dim sdate As String = Format(dt_sYmd.Value, "yyyyMMdd")
-        Dim edate As String = Format(dt_eYmd.Value, "yyyyMMdd")
-        Dim sHan = opt_Hanbang.Checked
+        Dim sdate As String = Format(Public_Main.dt_sYmd.Value, "yyyyMMdd")
+        Dim edate As String = Format(Public_Main.dt_eYmd.Value, "yyyyMMdd")
+        Dim sHan = Public_Main.opt_Hanbang.Checked
         ' The first site entry means all sites, and 1 converts to True. The doctor list is
         ' reloaded for the current date range each time the combo opens.
-        Dim sAll As Boolean = If(com_saup.SelectedIndex = 0, 1, 0)
+        Dim sAll As Boolean = If(Public_Main.com_saup.SelectedIndex = 0, 1, 0)
         MCombox_Doctor(com_Jinchal, sdate, False, sHan, sAll, edate)
     End Sub
 
@@ -135,7 +135,7 @@ Partial Public Class frmTongWeJin
         pnlBar.Visible = True
         lblInfo.Text = "외래 진료 현황 통계 준비중..."
 
-        Saup = com_saup.SelectedValue
+        Saup = Public_Main.com_saup.SelectedValue
 
         If ptAllChk = False Then
             ' CChar(Space(2)) is a single space, so the text is split on NUL or space. It must
@@ -151,16 +151,16 @@ Partial Public Class frmTongWeJin
             ptAllChk = False
         End If
 
-        If opt_Ib.CheckState = CheckState.Checked Then
+        If Public_Main.opt_Ib.CheckState = CheckState.Checked Then
             Jindan = "1"
-        ElseIf opt_We.CheckState = CheckState.Checked Then
+        ElseIf Public_Main.opt_We.CheckState = CheckState.Checked Then
             Jindan = "2"
         Else
             Jindan = "9"
         End If
 
-        sYmd = Format(dt_sYmd.Value, "yyyyMMdd")
-        eYmd = Format(dt_eYmd.Value, "yyyyMMdd")
+        sYmd = Format(Public_Main.dt_sYmd.Value, "yyyyMMdd")
+        eYmd = Format(Public_Main.dt_eYmd.Value, "yyyyMMdd")
 
         ' No selection, or the blank entry, falls into Case Else and becomes "0".
         sGongsang = com_GongSang.SelectedValue
@@ -207,8 +207,8 @@ Partial Public Class frmTongWeJin
                     countDisplay(Saup, Jinchal, Dr, sGongsang, sChojae)
                 Else
                     '사업장 전체
-                    For i = 1 To com_saup.Items.Count - 1
-                        Dim sTmp As String() = com_saup.Items(i).ToString.Split(New Char() {Nothing, ","c})
+                    For i = 1 To Public_Main.com_saup.Items.Count - 1
+                        Dim sTmp As String() = Public_Main.com_saup.Items(i).ToString.Split(New Char() {Nothing, ","c})
                         Dim Saup_tmp = Mid(sTmp(0).ToString, 2, 2)
                         countDisplay(Saup_tmp, Jinchal, Dr, sGongsang, sChojae) '월별
                     Next
@@ -219,8 +219,8 @@ Partial Public Class frmTongWeJin
                     ListDisplay(tmpDb, Saup, Jinchal, Dr, sGongsang, sChojae, homeTherapy, sBohun) '집계
                 Else
                     '사업장 전체
-                    For i = 1 To com_saup.Items.Count - 1
-                        Dim sTmp As String() = com_saup.Items(i).ToString.Split(New Char() {Nothing, ","c})
+                    For i = 1 To Public_Main.com_saup.Items.Count - 1
+                        Dim sTmp As String() = Public_Main.com_saup.Items(i).ToString.Split(New Char() {Nothing, ","c})
                         Dim Saup_tmp = Mid(sTmp(0).ToString, 2, 2)
                         ListDisplay(tmpDb, Saup_tmp, Jinchal, Dr, sGongsang, sChojae, homeTherapy, sBohun)
                     Next
@@ -243,8 +243,8 @@ Partial Public Class frmTongWeJin
             result.Add(saup)
         Else
             '사업장 전체
-            For i = 1 To com_saup.Items.Count - 1
-                Dim sTmp As String() = com_saup.Items(i).ToString.Split(New Char() {Nothing, ","c})
+            For i = 1 To Public_Main.com_saup.Items.Count - 1
+                Dim sTmp As String() = Public_Main.com_saup.Items(i).ToString.Split(New Char() {Nothing, ","c})
                 Dim sAup_Tmp = Mid(sTmp(0).ToString, 2, 2)
                 result.Add(sAup_Tmp)
             Next
@@ -274,7 +274,7 @@ Partial Public Class frmTongWeJin
         Dim tblJr As String = ""
         Dim sYuhyung As List(Of String)
 
-        sYuhyung = GetYuhyung()
+        sYuhyung = Public_Main.GetYuhyung()
         ' These two loads run once for the whole range, before the monthly loop.
         tmpJdAdd(sSaup, Symd, Eymd, sJinchal, sYuhyung)
         tmpSdAdd(sSaup, Symd, Eymd, sJinchal, sYuhyung)

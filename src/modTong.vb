@@ -2556,7 +2556,7 @@ L_js_Err:
     Private Sub InjukSearchShow(sender As Object,
                                Optional Value As String = "")
 
-        With DllReflection("pelnodexSeek.dll", "clsSeek")
+        With DllReflection("cspSeek.dll", "clsSeek")
             .InjukSearch(WSREC, myCon, "통합", Value)
         End With
         ' The search result is read as an 8-character chart number, two separator characters, and

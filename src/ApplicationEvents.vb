@@ -1,0 +1,37 @@
+Imports MySql.Data.MySqlClient
+Imports pelnodexModCommon
+
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Tests")>
+
+Namespace My
+    ' The start: what the rest of the records system did before this window opened.
+    Partial Friend Class MyApplication
+
+        Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
+            Connect()
+        End Sub
+
+        ''' <summary>
+        ''' Opens myCon from the settings and fills the site and unit setup, the workstation name and
+        ''' the current user.
+        ''' </summary>
+        Friend Shared Sub Connect()
+            Dim s As MySettings = MySettings.Default
+            Dim csb As New MySqlConnectionStringBuilder With {
+                .Server = s.Server, .Port = CUInt(s.Port), .UserID = s.DbUser, .Password = s.DbPassword,
+                .Database = s.Database, .CharacterSet = "utf8mb4", .SslMode = MySqlSslMode.None}
+            myCon = New MySqlConnection(csb.ConnectionString)
+            myCon.Open()
+            EncKey = s.EncKey
+            COMNAME = Environment.MachineName.Replace("-", "_")
+            SetupRead(myCon, s.Database)
+            With Global.lanraLio.modTong.CurrentUserRecord
+                .ID = s.UserID
+                .Name = s.UserName
+                .aSelect = s.UserSelect
+                .aInsert = s.UserInsert
+                .aDelete = s.UserDelete
+            End With
+        End Sub
+    End Class
+End Namespace
