@@ -1,0 +1,52 @@
+Namespace pelnodexCalculateStructure
+
+    ''' <summary>Insurance groups, used as array indexes; 합계 is the total slot.</summary>
+    Public Module modStructure
+        Public Enum BOHUMYU
+            건강보험
+            의료급여
+            자동차보험
+            산재보험
+            일반
+            기타
+            합계
+        End Enum
+    End Module
+
+    ''' <summary>Count slots of the daily report, used as array indexes.</summary>
+    Public Module CalculateStructure
+        ''' <summary>Inpatient count slots; 계 is the total.</summary>
+        Public Enum inCountPart
+            계
+            의료보호
+            저소득층
+            무지구
+            감면
+            개보험
+            건강보험
+        End Enum
+
+        ''' <summary>Outpatient summary slots: up to the previous day, and today's visits.</summary>
+        Public Enum eOutCountPart
+            회계전날까지
+            금일진료
+        End Enum
+    End Module
+
+    ' Imported by the program, nothing in them used.
+    Public NotInheritable Class suRef
+    End Class
+
+    Public NotInheritable Class clsCalculate
+    End Class
+
+    Public NotInheritable Class clsQaCalculate
+    End Class
+
+    Public NotInheritable Class clsCalStruc
+    End Class
+
+    Public NotInheritable Class clsCSA_CSA
+    End Class
+
+End Namespace
