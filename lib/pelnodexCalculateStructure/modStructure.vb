@@ -17,19 +17,19 @@ Namespace pelnodexCalculateStructure
     Public Module CalculateStructure
         ''' <summary>Inpatient count slots; 계 is the total.</summary>
         Public Enum inCountPart
-            계
-            의료보호
-            저소득층
-            무지구
-            감면
-            개보험
-            건강보험
+            건강보험 = 1
+            의료보호 = 2
+            저소득층 = 3
+            무지구 = 4
+            감면 = 5
+            개보험 = 6
+            계 = 7
         End Enum
 
-        ''' <summary>Outpatient summary slots: up to the previous day, and today's visits.</summary>
+        ''' <summary>Outpatient summary slots (index 0 unused): today's visits, and the month up to today.</summary>
         Public Enum eOutCountPart
-            회계전날까지
-            금일진료
+            금일진료 = 1
+            회계전날까지 = 2
         End Enum
     End Module
 
