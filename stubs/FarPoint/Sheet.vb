@@ -1098,17 +1098,6 @@ Namespace FarPoint.Win.Spread
             Changed()
         End Sub
 
-        ''' <summary>Moves the active cell to the next visible row.</summary>
-        Public Sub MoveNextRow()
-            For r = ActiveRowIndex + 1 To RowCount - 1
-                If RowList.Item(r).Visible Then
-                    ActiveRowIndex = r
-                    Exit For
-                End If
-            Next
-            Changed()
-        End Sub
-
         ''' <summary>Rows and columns taken from a DataTable: one column per table column (header
         ''' label = column name), one row per table row, values copied in.</summary>
         Public Property DataSource As Object
