@@ -553,8 +553,104 @@ Partial Public Class frmTongJN
         oacR.clR = oclR
     End Sub
 
-    Private Sub statTypeJoin(stjR() As accountCalculateRecord, adR As calculateDateRecord)
+    ''' <summary>
+    ''' Adds the order lines of one day record, from index 1, into the account: each line into the
+    ''' fee category of its hcode (meals are hcode "02" with an mcode of 9x; a code without a column
+    ''' of its own goes to Kita) and into the totals. By jy_gu: 5, 6 (deleted) and 9 (free) are not
+    ''' charged; 2 and 8 (Self) are non-covered; 3 and 7 are paid in full by the patient (100/100);
+    ''' A, B, D and E are covered with the patient paying 50, 80, 30 and 90 per cent, which also
+    ''' makes the "under 100" totals; every other line is covered and claimed in full.
+    ''' </summary>
+    Private Sub statTypeJoin(ByRef acR As accountCalculateRecord, adR As calculateDateRecord)
+        Dim lnR As snTotalSubRecord
+        Dim bonRate As Double
+        Dim bonKumak As Double
+        Dim hanbang As Boolean = SelectedRecord.Hanbang
 
+        For jx As Integer = 1 To UBound(adR.jyR)
+            With adR.jyR(jx)
+                lnR = New snTotalSubRecord
+                Select Case UCase(Trim(.Gu))
+                    Case "5", "6", "9"
+                        Continue For
+                    Case "2", "8"
+                        lnR.bigupKumak = .Kumak
+                        acR.totR.bigupKumak += .Kumak
+                    Case "3", "7"
+                        lnR.allKumak = .Kumak
+                        acR.totR.Kumak3 += .Kumak
+                    Case Else
+                        Select Case UCase(Trim(.Gu))
+                            Case "A" : bonRate = 50
+                            Case "B" : bonRate = 80
+                            Case "D" : bonRate = 30
+                            Case "E" : bonRate = 90
+                            Case Else : bonRate = 0
+                        End Select
+                        bonKumak = .Kumak * bonRate / 100
+                        lnR.Kumak1 = .Kumak
+                        acR.totR.chongKumak += .Kumak
+                        acR.totR.bonKumak += bonKumak
+                        acR.totR.chungKumak += .Kumak - bonKumak
+                        If bonRate > 0 Then
+                            acR.totR.pChongKumak += .Kumak
+                            acR.totR.pBonKumak += bonKumak
+                            acR.totR.pChungKumak += .Kumak - bonKumak
+                        End If
+                End Select
+                acR.totR.allChongKumak += .Kumak
+
+                ' The Western sheet has a column for each hcode 01 to 10, the 한방 sheet for some.
+                Select Case Trim(.hCode)
+                    Case "01"
+                        acR.sntR.Jin = snTotalSubRecordJoin(acR.sntR.Jin, lnR)
+                    Case "02"
+                        If Microsoft.VisualBasic.Left(Trim(.mCode), 1) = "9" Then
+                            acR.sntR.Diet = snTotalSubRecordJoin(acR.sntR.Diet, lnR)
+                        Else
+                            acR.sntR.Ib = snTotalSubRecordJoin(acR.sntR.Ib, lnR)
+                        End If
+                    Case "03"
+                        acR.sntR.Toyak1 = snTotalSubRecordJoin(acR.sntR.Toyak1, lnR)
+                    Case "04"
+                        If hanbang Then
+                            acR.sntR.Kita = snTotalSubRecordJoin(acR.sntR.Kita, lnR)
+                        Else
+                            acR.sntR.Jusa1 = snTotalSubRecordJoin(acR.sntR.Jusa1, lnR)
+                        End If
+                    Case "05"
+                        If hanbang Then
+                            acR.sntR.Kita = snTotalSubRecordJoin(acR.sntR.Kita, lnR)
+                        Else
+                            acR.sntR.Machi = snTotalSubRecordJoin(acR.sntR.Machi, lnR)
+                        End If
+                    Case "06"
+                        If hanbang Then
+                            acR.sntR.hMulri = snTotalSubRecordJoin(acR.sntR.hMulri, lnR)
+                        Else
+                            acR.sntR.Ihak = snTotalSubRecordJoin(acR.sntR.Ihak, lnR)
+                        End If
+                    Case "07"
+                        acR.sntR.Jong = snTotalSubRecordJoin(acR.sntR.Jong, lnR)
+                    Case "08"
+                        If hanbang Then
+                            acR.sntR.hSisul = snTotalSubRecordJoin(acR.sntR.hSisul, lnR)
+                        Else
+                            acR.sntR.Susul = snTotalSubRecordJoin(acR.sntR.Susul, lnR)
+                        End If
+                    Case "09"
+                        acR.sntR.Lab = snTotalSubRecordJoin(acR.sntR.Lab, lnR)
+                    Case "10"
+                        If hanbang Then
+                            acR.sntR.Kita = snTotalSubRecordJoin(acR.sntR.Kita, lnR)
+                        Else
+                            acR.sntR.Xray = snTotalSubRecordJoin(acR.sntR.Xray, lnR)
+                        End If
+                    Case Else
+                        acR.sntR.Kita = snTotalSubRecordJoin(acR.sntR.Kita, lnR)
+                End Select
+            End With
+        Next
     End Sub
 
     ''' <summary>

@@ -235,6 +235,113 @@ nextRow:
         Return True
     End Function
     ''' <summary>
+    ''' One patient's account for Symd to Eymd: Weibgu "2" is an outpatient, "1" one inpatient stay
+    ''' named by itR. The visits come from the unit's monthly jr (cjr) tables in date order, each
+    ''' visit's order lines from the jy (cjy, ji) table of its month. An outpatient visit's lines go
+    ''' to the doctor who ordered each; an inpatient day stays whole with the doctor of that day.
+    ''' When a day ends, each of its records is added into the entry of its doctor and department,
+    ''' and at the end every entry is written to the temporary statistics table.
+    ''' </summary>
+    Private Sub statStart(ByVal Saup As String, ByVal Weibgu As String, ByVal Chart As String, ByVal Yuhyung As String, ByVal Symd As String, ByVal Eymd As String, ByVal wjR As wjtRecord, ByVal itR As ittRecord)
+        Dim clR As New calculateListRecord
+        Dim acR As New accountCalculateRecord
+        Dim adR As New calculateDateRecord
+        Dim adRs() As calculateDateRecord
+        Dim stjR() As statJinryoRecord
+        Dim dT As DataTable
+        Dim tempQry As String = ""
+        Dim jrTbl, jyTbl, ym As String
+        Dim sx As Integer
+
+        clR.Saup = Saup
+        clR.Weibgu = Weibgu
+        clR.Chart = Chart
+        clR.Yuhyung = Yuhyung
+        clR.Jinchal = itR.Jinchal
+        clR.Symd = Symd
+        clR.Eymd = Eymd
+
+        ' One SELECT per monthly table that exists, joined by UNION ALL. The parameters repeat in
+        ' every part. Cancelled visits (jr_dc "1") are left out.
+        ym = Strings.Left(Symd, 6)
+        Do While ym <= Strings.Left(Eymd, 6)
+            jrTbl = If(Trim(SelectedRecord.dataGubun) = "1", "cjr", "jr") & ym
+            If TableExist(myCon, SelectedRecord.jinryoDir, SelectedRecord.dbName, jrTbl, False) Then
+                If tempQry <> "" Then tempQry &= " UNION ALL "
+                tempQry &= " ( SELECT *, " & Decryptsql("jr_jumin", "jrjumin") & " FROM `" & SelectedRecord.dbName & "`." & jrTbl & " "
+                tempQry &= " WHERE jr_saup = @saup AND jr_weibgu = @weibgu AND jr_chart = @chart AND jr_yuhyung = @yuhyung "
+                tempQry &= " AND jr_ymd >= @symd AND jr_ymd <= @eymd AND jr_dc <> '1' "
+                If Trim(SelectedRecord.Jinchal) <> "00" Then tempQry &= " AND jr_jinchal = @jinchal "
+                tempQry &= " ) "
+            End If
+            ym = Format(DateAdd(DateInterval.Month, 1, DateSerial(CInt(Strings.Left(ym, 4)), CInt(Mid(ym, 5, 2)), 1)), "yyyyMM")
+        Loop
+        If tempQry = "" Then Exit Sub
+        ' changeDayCheck compares each row with the next, so the rows must come grouped by date.
+        tempQry &= " ORDER BY jr_ymd ASC, jr_auto ASC "
+        dT = paramSelect(tempQry, "@saup", Saup, "@weibgu", Weibgu, "@chart", Chart, "@yuhyung", Yuhyung, "@symd", Symd, "@eymd", Eymd, "@jinchal", SelectedRecord.Jinchal)
+
+        ReDim stjR(0)
+        ReDim adRs(0)
+
+        ' The account header is the same for every day of this patient and period.
+        baseAdRecordSetting(acR, clR)
+        acR.wjR = wjR
+        acR.itR = itR
+        apiRecordSetting(acR.apiR, wjR, clR, itR.Bscode)
+
+        For ix As Integer = 0 To dT.Rows.Count - 1
+            adR.Initialize()
+            adR.jrR = jrReadFromRs(dT.Rows(ix))
+            adR.Kwamok = adR.jrR.Kwamok
+
+            ' Claim data has its own lines; Western inpatient lines are in ji when Setup204 is "Y".
+            If Trim(SelectedRecord.dataGubun) = "1" Then
+                jyTbl = "cjy"
+            ElseIf Trim(Weibgu) = "1" And Trim(WSREC.Setup204) = "Y" And SelectedRecord.Hanbang = False Then
+                jyTbl = "ji"
+            Else
+                jyTbl = "jy"
+            End If
+            jyTbl = jyTbl & Strings.Left(adR.jrR.Ymd, 6)
+
+            ' With 가정간호 checked, only the visits that carry the home-nursing visit fee count.
+            If Trim(SelectedRecord.gajungCheck) <> "1" OrElse gajungCodeSeek(SelectedRecord.dbName, jyTbl, adR.jrR) Then
+                Using cmd As New MySqlCommand(" SELECT * FROM `" & SelectedRecord.dbName & "`." & jyTbl & " WHERE jy_jrauto = @auto AND jy_chart = @chart AND jy_dc <> '1' ORDER BY jy_auto ASC ", myCon)
+                    cmd.Parameters.AddWithValue("@auto", adR.jrR.Auto)
+                    cmd.Parameters.AddWithValue("@chart", adR.jrR.Chart)
+                    Using dR As MySqlDataReader = cmd.ExecuteReader()
+                        Do While dR.Read()
+                            ReDim Preserve adR.jyR(UBound(adR.jyR) + 1)
+                            adR.jyR(UBound(adR.jyR)) = jyReadFromRs(dR)
+                        Loop
+                    End Using
+                End Using
+
+                If Trim(Weibgu) = "1" Then
+                    adArrayInsert(adRs, adR)
+                Else
+                    adArraySeparate(adRs, adR)
+                End If
+            End If
+
+            If changeDayCheck(dT, ix, Saup, Weibgu, Yuhyung, adR.jrR.Ymd, adR.Kwamok) Then
+                For kx As Integer = 1 To UBound(adRs)
+                    sx = stjRecordSetting(stjR, acR, adRs(kx))
+                    stjR(sx).Count += 1
+                    statTypeJoin(stjR(sx).AccountRecord, adRs(kx))
+                Next
+                ReDim adRs(0)
+            End If
+        Next
+
+        ' An inpatient stay counts once in the all-department total, on its first entry. An
+        ' outpatient entry carries its number of days in Count instead.
+        For sx = 1 To UBound(stjR)
+            statRecordSetting(stjR(sx), SelectedRecord.Hanbang, sx = 1)
+        Next
+    End Sub
+    ''' <summary>
     ''' Inpatient pass. It runs jinryoIbwonStart once per stay row selected by statType.
     ''' </summary>
     Private Function jinryoIbwonSummary() As Boolean
@@ -333,6 +440,61 @@ nextRow:
         dTable = Nothing
 
         Return True
+    End Function
+    ''' <summary>
+    ''' One stay segment of the inpatient pass. 퇴원기준 (statType "2") takes the whole segment, from
+    ''' Symd (its start) to its end. 진료기준 and 재원기준 take only its part inside the search range;
+    ''' 재원기준 passes the admission date and takes every segment of the stay with this type. The
+    ''' patient, the stay's doctor and bed on the first day, then the account as for an outpatient.
+    ''' Jabo, Etc3 and Jabo2 enter no figure of this report.
+    ''' </summary>
+    Private Sub jinryoIbwonStart(ByVal Chart As String, ByVal Ibymd As String, ByVal Yuhyung As String, ByVal Symd As String, ByVal Jabo As String, ByVal Etc3 As String, ByVal Jabo2 As String)
+        Dim wjR As New wjtRecord
+        Dim itR As New ittRecord
+        Dim dT As DataTable
+        Dim fromYmd, toYmd As String
+
+        ' The end is "" while a matching segment is still open.
+        dT = paramSelect(" SELECT IF(SUM(ch_endymd = '') > 0, '', MAX(ch_endymd)) AS endymd FROM `" & WSREC.DBDir & "`.ich " _
+                         & " WHERE ch_saup = @saup AND ch_chart = @chart AND ch_ibymd = @ibymd AND ch_yuhyung = @yuhyung " _
+                         & " AND ( @type = '4' OR ch_startymd = @symd ) ",
+                         "@saup", SelectedRecord.Saup, "@chart", Chart, "@ibymd", Ibymd, "@yuhyung", Yuhyung, "@type", Trim(SelectedRecord.statType), "@symd", Symd)
+        fromYmd = Symd
+        toYmd = ""
+        If dT.Rows.Count > 0 Then toYmd = Trim(dT.Rows(0).Item("endymd") & "")
+
+        If Trim(SelectedRecord.statType) <> "2" Then
+            If fromYmd < SelectedRecord.Symd Then fromYmd = SelectedRecord.Symd
+            If toYmd = "" Or toYmd > SelectedRecord.Eymd Then toYmd = SelectedRecord.Eymd
+        ElseIf toYmd = "" Then
+            toYmd = SelectedRecord.Eymd
+        End If
+
+        Dim xx As Object = DllReflection("cspCalculate.dll", "clsCalculate")
+        If xx.injukReadFromChart(wjR, Chart, Yuhyung, fromYmd) = False Then Exit Sub
+        xx = Nothing
+
+        itR.Initialize()
+        itR.Ibymd = Ibymd
+        itR.Jinchal = bshJinchalSeek(myCon, Chart, Ibymd, fromYmd, itR.Bscode)
+
+        statStart(SelectedRecord.Saup, "1", Chart, Yuhyung, fromYmd, toYmd, wjR, itR)
+    End Sub
+    ''' <summary>
+    ''' Runs a SELECT on myCon with @name/value pairs as its parameters. The tables in sql name
+    ''' their database.
+    ''' </summary>
+    Private Function paramSelect(ByVal sql As String, ByVal ParamArray nameValues() As Object) As DataTable
+        Dim dT As New DataTable
+        Using cmd As New MySqlCommand(sql, myCon)
+            For ix As Integer = 0 To UBound(nameValues) - 1 Step 2
+                cmd.Parameters.AddWithValue(CStr(nameValues(ix)), nameValues(ix + 1))
+            Next
+            Using dA As New MySqlDataAdapter(cmd)
+                dA.Fill(dT)
+            End Using
+        End Using
+        Return dT
     End Function
     ''' <summary>
     ''' Nothing becomes an empty string, so a missing value is written as '' in the query.
