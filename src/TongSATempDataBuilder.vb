@@ -538,6 +538,163 @@ Namespace lanraLio
             barVisibleCallback?.Invoke(False, Nothing)
         End Sub
 
+        Private Sub tmpDataAddPerMonth(bsCode As String, ym As String, sDay As String, eDay As String)
+            Dim jyList As DataTable
+            Dim sql, sqlWhere, ktTable, jinDir, saupDir As String
+            Dim jyR As New jyStructure
+            Dim slR As New slRecord
+            Dim saR As saRecord
+            Dim tslValues As New List(Of String)
+            Dim tskValues As New List(Of String)
+            Dim tsaDic As New Dictionary(Of String, saRecord)
+            Dim dicWjt As New Dictionary(Of String, clsCalculateStructure.wjtRecord)
+            Dim dicSk As New Dictionary(Of String, String())
+            Dim tslKeys As New HashSet(Of String)
+            Dim skCode, skMyung, skKey, tsaKey, saInOut As String
+            Dim skValue As String() = Nothing
+            Dim jsReady As Boolean
+            Dim Record As Integer, rCount As Integer
+
+            '약수가명칭을 번호로 정리 (getName 으로 다시 읽는다)
+            setTmpNameTable()
+
+            sqlWhere = ""
+            sqlWhere &= vbLf & "WHERE jy_ymd >= '" & SqlStr(sDay) & "' "
+            sqlWhere &= vbLf & "  AND jy_ymd <= '" & SqlStr(eDay) & "' "
+
+            '병동 (00 전병동)
+            If Trim(bsCode) <> "" And Trim(bsCode) <> "00" Then
+                sqlWhere &= vbLf & "  AND LEFT(jr_bscode, 3) = '" & SqlStr(Trim(bsCode)) & "' "
+            End If
+
+            '식이/자동산정코드도 같은 조건으로 거른다
+            Select Case Trim(inOut)
+                Case "1"
+                    sqlWhere &= vbLf & "  AND NOT (( jy_hcode = '03' OR jy_hcode = '04' ) AND jy_yakgu > '2' AND jy_wecode = '' ) "
+                Case "2"
+                    sqlWhere &= vbLf & "  AND (( jy_hcode = '03' OR jy_hcode = '04' ) AND jy_yakgu > '2' AND jy_wecode = '' ) "
+            End Select
+
+            If Trim(seekStr) <> "" Then
+                sqlWhere &= vbLf & seekStr
+            End If
+
+            Select Case bigup
+                Case TongSABigup.비급여
+                    sqlWhere &= vbLf & "  AND jy_gu IN ( '1', '2' ) "
+                Case TongSABigup.Self_위탁진료제외
+                    sqlWhere &= vbLf & "  AND jy_gu <> '8' "
+                    sqlWhere &= vbLf & "  AND NOT(jy_dpgubun IN ( '04', '05', '06' )) "
+            End Select
+
+            rCount = getTmpCount("SELECT COUNT(*) FROM " & TjyTable & " LEFT JOIN " & TjrTable & " ON jr_auto = jy_jrauto AND jr_ymd = jy_ymd " & sqlWhere)
+
+            If rCount < 1 Then Exit Sub
+
+            ktTable = WSREC.DBDir & If(IsHanbang, ".hkt", ".kt")
+
+            sql = ""
+            sql &= vbLf & "SELECT " & TjyTable & ".*, jr_bscode, jr_ldrg, h.kt_myung AS jy_hcodename, m.kt_myung AS jy_mcodename "
+            sql &= vbLf & "FROM " & TjyTable & " "
+            sql &= vbLf & "     LEFT JOIN " & TjrTable & " ON jr_auto = jy_jrauto AND jr_ymd = jy_ymd "
+            sql &= vbLf & "     LEFT JOIN " & ktTable & " h ON h.kt_code = CONCAT(jy_hcode, '00') "
+            sql &= vbLf & "     LEFT JOIN " & ktTable & " m ON m.kt_code = CONCAT(jy_hcode, jy_mcode) "
+            sql &= sqlWhere
+
+            jyList = My_SELECT(myCon, sql, "test")
+
+            If WKSREC(saup).kSetup11 <> "Y" Then
+                saupDir = "jinryo"
+                jinDir = WSREC.JinryoDir & saup
+            Else
+                saupDir = "hjinryo"
+                jinDir = WSREC.MisDir & saup
+            End If
+
+            jsReady = TableExist(myCon, saupDir, jinDir, "js" & ym)
+
+            Me.barVisibleCallback?.Invoke(True, Nothing)
+
+            Record = 0
+
+            For Each Rs As DataRow In jyList.Rows
+                If Record Mod 50 = 0 Then Application.DoEvents()
+                Record = Record + 1
+
+                jyR.dataRead(Rs)
+
+                '진료일별 환자 (tsl), 상병 (tsk)
+                If tslKeys.Add(Join({jyR.Saup, jyR.OutpatientDivision, jyR.Chart, jyR.Category, jyR.Jinchal, jyR.[Date]}, "|")) Then
+                    skKey = Join({jyR.Saup, jyR.OutpatientDivision, jyR.Chart, jyR.Category}, "|")
+
+                    If Not dicSk.TryGetValue(skKey, skValue) Then
+                        skCode = ""
+                        skMyung = ""
+                        If jsReady Then skToTmp(jyR, skCode, tskValues, skMyung)
+                        skValue = {skCode, skMyung}
+                        dicSk.Add(skKey, skValue)
+                    End If
+
+                    injukRead(jyR.Chart, slR, dicWjt)
+
+                    slR.Saup = jyR.Saup
+                    slR.Weibgu = jyR.OutpatientDivision
+                    slR.Chart = jyR.Chart
+                    slR.Yuhyung = jyR.Category
+                    slR.Jinchal = jyR.Jinchal
+                    slR.Ymd = jyR.[Date]
+                    slR.skCode = skValue(0)
+                    slR.skMyung = skValue(1)
+                    slR.jinchalName = jinchalMyungSeek(jyR.Jinchal, jyR.[Date], "")
+                    slR.bsCode = jyR.bsCode
+                    slR.lDrg = If(ldrgCheck, jyR.LdrgGroup, "")
+
+                    tslValues.Add(String.Format("('{0}', '{1}', '{2}', '{3}', '{4}', '{5}', '{6}', {7}, '{8}', '{9}', 
+                '{10}', '{11}', 'Y', '{12}', '{13}', '{14}', '{15}', '{16}' ) ", slR.Saup, slR.Weibgu, slR.Chart, slR.Yuhyung, slR.Jinchal, slR.Ymd,
+                SqlStr(slR.Suname), Encryptsql(slR.Jumin), slR.Sex, SqlStr(slR.skCode), SqlStr(slR.Juso), SqlStr(slR.jinchalName), SqlStr(slR.bsCode),
+                SqlStr(slR.skMyung), SqlStr(slR.Tel), SqlStr(slR.hpTel), slR.lDrg))
+                End If
+
+                '약수가 (tsa): 원외 = 약(03,04)이면서 원외처방
+                saInOut = If((jyR.hCode = "03" Or jyR.hCode = "04") And jyR.DrugClass > "2" And jyR.Wecode = "", "2", "1")
+                tsaKey = Join({jyR.Saup, jyR.OutpatientDivision, jyR.Chart, jyR.Category, jyR.Jinchal, jyR.[Date], jyR.ysCode, jyR.Division, saInOut, jyR.Danga}, "|")
+
+                If tsaDic.TryGetValue(tsaKey, saR) Then
+                    saR.Toyeo = saR.Toyeo + jyR.Ilto * jyR.Chongto
+                    saR.Kumak = saR.Kumak + jyR.Kumak
+                    tsaDic(tsaKey) = saR
+                Else
+                    saR = New saRecord
+                    saR.Saup = jyR.Saup
+                    saR.Weibgu = jyR.OutpatientDivision
+                    saR.Chart = jyR.Chart
+                    saR.Yuhyung = jyR.Category
+                    saR.Jinchal = jyR.Jinchal
+                    saR.Ymd = jyR.[Date]
+                    saR.ysCode = SqlStr(jyR.ysCode)
+                    saR.yCode = SqlStr(yCodeSearch(jyR.ysCode, jyR.[Date]))
+                    saR.ysMyung = SqlStr(getName(Val(jyR.Myung)))
+                    saR.Gu = jyR.Division
+                    saR.inOut = saInOut
+                    saR.Danga = CDbl(jyR.Danga)
+                    saR.hCode = jyR.hCode
+                    saR.mCode = jyR.mCode
+                    saR.Toyeo = jyR.Ilto * jyR.Chongto
+                    saR.Kumak = jyR.Kumak
+                    saR.hCodeName = SqlStr(jyR.hCodeName)
+                    saR.mCodeName = SqlStr(jyR.mCodeName)
+                    saR.lDrg = If(ldrgCheck, jyR.LdrgGroup, "")
+                    tsaDic.Add(tsaKey, saR)
+                End If
+
+                Me.barMessageCallback?.Invoke(Record, rCount, "약수가데이터 정리중")
+            Next
+
+            jyList.Dispose()
+
+            tmpTableInsert(tslValues, tskValues, tsaDic)
+        End Sub
+
         Private Sub tmpTableInsert(tslValues As List(Of String), tskValues As List(Of String), tsaDic As Dictionary(Of String, saRecord))
             Dim sql As String
             Dim limit As Integer = 50000
