@@ -173,6 +173,68 @@ L999:
 		myRtn.Dispose()
 	End Sub
 
+	''' <summary>
+	''' The 진료 half of the report: what the unit's treatment from pSymd to pEymd came to, billed by
+	''' objBill month by month from the unit's visit (jr) and order (jy) tables, added into the entry
+	''' of DicTR for the unit's kind, "Y" 양방 or "H" 한방 (the 양방 and 한방 columns). bAppend is
+	''' False for the first unit of a search, which starts DicTR empty, and True for the later units,
+	''' whose amounts are added onto what the earlier units left.
+	''' </summary>
+	Private Sub Jinryo_Report(ByVal objBill As Object, ByVal DicTR As Dictionary(Of String, ilTong), ByVal Saup As String, ByVal pSymd As String, ByVal pEymd As String, ByVal bAppend As Boolean)
+
+		If bAppend = False Then DicTR.Clear()
+
+		Dim myDir As String = If(WKSREC(Saup).kSetup11 = "Y", WSREC.MisDir, WSREC.JinryoDir) & Saup
+		Dim yu As String = If(WKSREC(Saup).kSetup11 = "Y", "H", "Y")
+
+		Dim sYmd As Date = getDate(pSymd, Date.MinValue)
+		Dim eYmd As Date = getDate(pEymd, Date.MinValue)
+
+		Dim ilYmd As Date = sYmd
+		While True
+			' A month without its visit or order table has nothing to bill.
+			Dim ym As String = ilYmd.ToString("yyyyMM")
+			If TableExists(myDir, "jr" & ym) = True And TableExists(myDir, "jy" & ym) = True Then
+				Call objBill.billStatCalc(myCon, myDir, ym, Saup, pSymd, pEymd)
+			End If
+			ilYmd = ilYmd.AddMonths(1)
+			If ilYmd.ToString("yyyyMM") > eYmd.ToString("yyyyMM") Then Exit While
+		End While
+
+		Dim tITR As ilTong = If(DicTR.ContainsKey(yu), DicTR(yu), New ilTong)
+
+		' "2" outpatient goes to We, "1" inpatient to Ib, and both to All.
+		For Each weibgu As String In {"2", "1"}
+			Dim chong As Double = 0
+			Dim sujin As Double = 0
+			Dim chung As Double = 0
+			Dim bonin As Double = 0
+			Dim bigup As Double = 0
+			Call objBill.billStatTotal(Saup, weibgu, chong, sujin, chung, bonin, bigup)
+
+			Dim wKumak As ilTong.JinryoKumak = If(weibgu = "2", tITR.We, tITR.Ib)
+			wKumak.ChongKumak = wKumak.ChongKumak + chong
+			wKumak.SujinKumak = wKumak.SujinKumak + sujin
+			wKumak.ChungKumak = wKumak.ChungKumak + chung
+			wKumak.BoninKumak = wKumak.BoninKumak + bonin
+			wKumak.BigupKumak = wKumak.BigupKumak + bigup
+			If weibgu = "2" Then
+				tITR.We = wKumak
+			Else
+				tITR.Ib = wKumak
+			End If
+
+			tITR.All.ChongKumak = tITR.All.ChongKumak + chong
+			tITR.All.SujinKumak = tITR.All.SujinKumak + sujin
+			tITR.All.ChungKumak = tITR.All.ChungKumak + chung
+			tITR.All.BoninKumak = tITR.All.BoninKumak + bonin
+			tITR.All.BigupKumak = tITR.All.BigupKumak + bigup
+		Next
+
+		' ilTong is a Structure, so the entry is written back whole.
+		DicTR(yu) = tITR
+	End Sub
+
 	Private Sub ChojaeTong(ByRef tITR() As ilTong, ByVal Saup As String, ByVal pSymd As String, ByVal pEymd As String)
 
 		' Visit counts are per branch only; the all-branch view leaves them at zero.

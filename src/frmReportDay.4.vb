@@ -157,7 +157,7 @@ Partial Public Class frmReportDay
 
                         .Cells(iRow, .Columns("구분").Index).Value = If(i = 1, "입원", "퇴원")
                         .Cells(iRow, .Columns("일자").Index).Value = If(i = 1, sFormat(ibYmd, "0000-00-00"), sFormat(teymd, "0000-00-00"))
-                        .Cells(iRow, .Columns("병실").Index).Value = Global.cspModCommon.clsIt.GetBsCodeStr(bscode)
+                        .Cells(iRow, .Columns("병실").Index).Value = cspModCommon.clsIt.GetBsCodeStr(bscode)
                         .Cells(iRow, .Columns("성명").Index).Value = Trim(DR.Item("it_suname")) & ""
                         .Cells(iRow, .Columns("과목").Index).Value = JinMyung & " " & JinYuHyung
                         .Cells(iRow, .Columns("유형").Index).Value = JinYuHyung_Ym & " " & Protect_fn.Invoke(JinYuHyung_Ym)

@@ -38,7 +38,7 @@ Partial Public Class frmStatDailyReport
 
         iDay = Val(Mid(Eymd, 7, 2))
 
-        sym2 = Left(Eymd, 6) + "01"
+        sym2 = Strings.Left(Eymd, 6) + "01"
 
         dr = False
         fv = False
@@ -54,7 +54,7 @@ Partial Public Class frmStatDailyReport
 
         Dim j As Integer
         For j = 1 To sdrR.isR(2).Days
-            tYmd = Left(Eymd, 6) + Format(j, "00")
+            tYmd = Strings.Left(Eymd, 6) + Format(j, "00")
             sdrR.isR(2).bedCount += bedCountSeek(tYmd, "")
         Next
 
@@ -202,9 +202,9 @@ Partial Public Class frmStatDailyReport
     Private Function sunapCountSummary(ByRef sdrR As statDailyReportRecord, ByVal sSaup As String, ByVal Eymd As String) As Boolean
         Dim Sql, tableName, sYmd As String
 
-        tableName = "sn" + Left(Eymd, 4)
+        tableName = "sn" + Strings.Left(Eymd, 4)
 
-        sYmd = Left(Eymd, 6) + "01"
+        sYmd = Strings.Left(Eymd, 6) + "01"
 
         Sql = " SELECT * FROM " + tableName + " "
         Sql += " WHERE sn_ymd >= '" + sYmd + "' "
@@ -297,7 +297,7 @@ Partial Public Class frmStatDailyReport
     Private Function kitaSunapCountSummary(ByRef sdrR As statDailyReportRecord, ByVal sSaup As String, ByVal Eymd As String) As Boolean
         Dim Sql, sYmd As String
 
-        sYmd = Left(Eymd, 6) + "01"
+        sYmd = Strings.Left(Eymd, 6) + "01"
 
         Sql = " SELECT * FROM gb "
         Sql += " WHERE gb_ymd >= '" + sYmd + "' "

@@ -350,6 +350,83 @@ Public Class frmStatHomeNursing
         End Select
     End Function
     ''' <summary>
+    ''' 재계산: works the visit's fees out again from its own order lines (the jy table of its month,
+    ''' cancelled lines left out) into the c* amounts of hnR, which is passed ByRef. spreadInsertList
+    ''' shows them beside the receipt's and marks the ones that differ. By jy_gu, 5 and 6 (deleted)
+    ''' and 9 (free) are not charged, 2 and 8 are non-covered and 3 and 7 are 100/100, both paid by
+    ''' the patient; every other line is covered. The patient's share of the covered amount is the
+    ''' category's rate (categoryNameSeek), cut below 10 won; 장애인기금 or 지원금 pays it instead for
+    ''' the categories that they support, and the rest is claimed. 본인부담금 is all the patient pays,
+    ''' as restKumak in snCheck reads it, so the total is the claim plus 본인부담금, 장애인기금 and
+    ''' 지원금. For example, a 건강보험 visit with 60,000 covered and 5,000 non-covered gives a total of
+    ''' 65,000, a claim of 48,000 and 본인부담금 17,000.
+    ''' </summary>
+    Private Sub homeNursingCalcuate(ByRef hnR As homeNursingRecord)
+        Dim dR As New DataTable
+        Dim categoryName As String
+        Dim coverKumak As Double = 0
+        Dim bonRate As Double
+        Dim shareKumak As Double
+
+        ' The lines are in the visit database of the business, as in tmpDataAdd.
+        Using cmd As New MySqlCommand(" SELECT jy_gu, jy_kumak FROM `" & WSREC.JinryoDir & hnR.Saup & "`.jy" & Strings.Left(hnR.Ymd, 6) & vbCrLf &
+                                      "                WHERE jy_jrauto = @jrAuto " & vbCrLf &
+                                      "                AND jy_chart = @chart " & vbCrLf &
+                                      "                AND jy_dc <> '1' ", myCon)
+            cmd.Parameters.AddWithValue("@jrAuto", hnR.jrAuto)
+            cmd.Parameters.AddWithValue("@chart", hnR.Chart)
+            Using dA As New MySqlDataAdapter(cmd)
+                dA.Fill(dR)
+            End Using
+        End Using
+
+        ' The c* amounts are still 0 from Initialize in jrTableRead.
+        For Each jyR As DataRow In dR.Rows
+            Select Case UCase(Trim(jyR!jy_gu & ""))
+                Case "5", "6", "9"
+                Case "2", "8"
+                    hnR.cbigupKumak += jyR!jy_kumak
+                Case "3", "7"
+                    hnR.callKumak += jyR!jy_kumak
+                Case Else
+                    coverKumak += jyR!jy_kumak
+            End Select
+        Next
+        dR.Dispose()
+        dR = Nothing
+
+        categoryName = categoryNameSeek(hnR.Yuhyung, hnR.Jongbl, hnR.Gongsang)
+        ' The patient's share of the covered amount, in per cent.
+        Select Case categoryName
+            Case "건강보험", "보훈무자격자", "긴급복지의료지원대상자", "희귀난치성질환지원대상자"
+                bonRate = 20
+            Case "차상위2종", "차상위2종장애인"
+                bonRate = 14
+            Case "의료급여 2종", "의료급여 2종장애"
+                bonRate = 15
+            Case "보험100%", "일반"
+                bonRate = 100
+            Case Else
+                ' 공상, 보훈수급권자, 차상위1종, the other 의료급여 kinds, 자동차보험 and 산재보험.
+                bonRate = 0
+        End Select
+        ' Fix cuts the share below 10 won. For example, 20% of 12,345 is 2,469, which becomes 2,460.
+        shareKumak = Fix(coverKumak * bonRate / 100 / 10) * 10
+
+        hnR.cchongKumak = coverKumak + hnR.cbigupKumak + hnR.callKumak
+        hnR.cchungKumak = coverKumak - shareKumak
+        Select Case categoryName
+            Case "차상위2종장애인", "의료급여 2종장애"
+                hnR.cjangKumak = shareKumak
+            Case "긴급복지의료지원대상자", "희귀난치성질환지원대상자"
+                hnR.cjiwonKumak = shareKumak
+            Case Else
+                hnR.cbonKumak = shareKumak
+        End Select
+        hnR.cbonKumak += hnR.cbigupKumak + hnR.callKumak
+
+    End Sub
+    ''' <summary>
     ''' Adds the payment rows for the visit's chart, type, room and date into hnR, which is passed
     ''' ByRef. Returns False when none are found.
     ''' </summary>

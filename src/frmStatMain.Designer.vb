@@ -656,7 +656,7 @@ Partial Class frmStatMain
         Me.Tab_sMenu.TabIndex = 55
         Me.Tab_sMenu.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.btn_sChungGu, Me.btn_sJinryo, Me.btn_sSunap})
         Me.Tab_sMenu.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.Office2010BackstageBlue
-        Me.Tab_sMenu.Visible = False
+        Me.Tab_sMenu.Visible = True
         '
         'btn_sChungGu
         '

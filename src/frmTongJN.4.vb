@@ -96,23 +96,23 @@ Partial Public Class frmTongJN
         Dim firstF As Boolean = True
 
         sql = ""
-        tempQry = Left(SelectedRecord.Symd, 6)
+        tempQry = Strings.Left(SelectedRecord.Symd, 6)
         ' Dates are fixed-width yyyymm strings, so string comparison orders months correctly. The
         ' loop includes the end month.
-        While Trim(tempQry) <= Left(SelectedRecord.Eymd, 6)
-            yy = myVal(Left(tempQry, 4))
+        While Trim(tempQry) <= Strings.Left(SelectedRecord.Eymd, 6)
+            yy = myVal(Strings.Left(tempQry, 4))
             mm = myVal(Mid(tempQry, 5, 2))
             ' The first month starts at Symd and the last month stops at Eymd. Months in between
             ' run from day 01 to the day NalsuGaesan2 returns for that month.
-            If Trim(tempQry) = Left(SelectedRecord.Symd, 6) Then
+            If Trim(tempQry) = Strings.Left(SelectedRecord.Symd, 6) Then
                 tmpSymd1 = SelectedRecord.Symd
-                If Trim(tempQry) = Left(SelectedRecord.Eymd, 6) Then
+                If Trim(tempQry) = Strings.Left(SelectedRecord.Eymd, 6) Then
                     tmpEymd1 = SelectedRecord.Eymd
                 Else
                     tmpEymd1 = tempQry & NalsuGaesan2(yy, mm)
                 End If
             Else
-                If Trim(tempQry) = Left(SelectedRecord.Eymd, 6) Then
+                If Trim(tempQry) = Strings.Left(SelectedRecord.Eymd, 6) Then
                     tmpSymd1 = tempQry & "01"
                     tmpEymd1 = SelectedRecord.Eymd
                 Else

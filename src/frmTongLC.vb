@@ -403,7 +403,7 @@ Public Class frmTongLC
                     .Cells(row, 2).Value = ID
                     .Cells(row, 3).Value = strSido
                     ' Only the first seven digits are kept: "1234567…" shows as "123456-7******".
-                    .Cells(row, 4).Value = Format(myVal(Left(Jumin, 7)), "000000-0") + "******"
+                    .Cells(row, 4).Value = Format(myVal(Strings.Left(Jumin, 7)), "000000-0") + "******"
                     .Cells(row, 5).Value = strJinryo
                     .Cells(row, 6).Value = Dtrim(strIbymd)
                 End With
@@ -557,25 +557,25 @@ Public Class frmTongLC
         '외래
         If Trim(sWeibgu) = "2" Or Trim(sWeibgu) = "9" Then
             NowYmd = Symd
-            Syear = CInt(Left(NowYmd, 4))
+            Syear = CInt(Strings.Left(NowYmd, 4))
             Smonth = CInt(Mid(NowYmd, 5, 2))
-            Do While Left(NowYmd, 6) <= Left(Eymd, 6)
+            Do While Strings.Left(NowYmd, 6) <= Strings.Left(Eymd, 6)
                 Application.DoEvents()
-                oldtable = "jr" & Left(NowYmd, 6)
+                oldtable = "jr" & Strings.Left(NowYmd, 6)
 
                 ' Sets the day window for each monthly table. The first month starts at the start
                 ' day, the last month ends at the end day, and months between take 01 to 31. A
                 ' period from day 15 of the first month to day 10 of the third reads days 15-31,
                 ' 01-31 and 01-10. "31" serves every month because jr_dd is compared as a
                 ' two-digit string.
-                If Left(NowYmd, 6) = Left(Symd, 6) Then
+                If Strings.Left(NowYmd, 6) = Strings.Left(Symd, 6) Then
                     strSday = Mid(NowYmd, 7, 2)
-                    If Left(NowYmd, 6) = Left(Eymd, 6) Then
+                    If Strings.Left(NowYmd, 6) = Strings.Left(Eymd, 6) Then
                         strEday = Mid(Eymd, 7, 2)
                     Else
                         strEday = "31"
                     End If
-                ElseIf Left(NowYmd, 6) = Left(Eymd, 6) Then
+                ElseIf Strings.Left(NowYmd, 6) = Strings.Left(Eymd, 6) Then
                     strSday = "01"
                     strEday = Mid(Eymd, 7, 2)
                 Else
@@ -611,7 +611,7 @@ Public Class frmTongLC
                             chartID = Trim(dr("Chart") & "")
                             Yuhyung = Trim(dr("Yuhyung") & "")
                             strJinchal = Trim(dr("Jinchal") & "")
-                            strToday = Left(NowYmd, 6) & Trim(dr("dd") & "")
+                            strToday = Strings.Left(NowYmd, 6) & Trim(dr("dd") & "")
                             Jinryo = Trim(dr("Chojae") & "")
                             strSQL = ""
                             strSQL = strSQL & " REPLACE INTO " & TongOld
@@ -688,7 +688,7 @@ Public Class frmTongLC
                     strPost = "0"
                 End If
 
-                strAge = Left(NaiGaesan(ymd, strStrju), 3)
+                strAge = Strings.Left(NaiGaesan(ymd, strStrju), 3)
                 If Not IsNumeric(strNai) Then strAge = 0
                 ' Age bands: 0 gives 7 (기타), 1-9 gives 0, 10-19 gives 1, and so on up to 50-59
                 ' giving 5; 60 and over gives 6. The band plus one is the column on the age sheet,
@@ -1331,8 +1331,8 @@ Public Class frmTongLC
         ' current culture writes a four-digit year first with one-character separators. The date
         ' picker texts below are cut the same way.
         strDate = Mid(Date.Now, 1, 4) + "-" + Mid(Date.Now, 6, 2) + "-" + Mid(Date.Now, 9, 2)
-        strSymd = Left(Public_Main.dt_sYmd.Text, 4) + "." + Mid(Public_Main.dt_sYmd.Text, 6, 2) + "." + Mid(Public_Main.dt_sYmd.Text, 9, 2)
-        strEymd = Left(Public_Main.dt_eYmd.Text, 4) + "." + Mid(Public_Main.dt_eYmd.Text, 6, 2) + "." + Mid(Public_Main.dt_eYmd.Text, 9, 2)
+        strSymd = Strings.Left(Public_Main.dt_sYmd.Text, 4) + "." + Mid(Public_Main.dt_sYmd.Text, 6, 2) + "." + Mid(Public_Main.dt_sYmd.Text, 9, 2)
+        strEymd = Strings.Left(Public_Main.dt_eYmd.Text, 4) + "." + Mid(Public_Main.dt_eYmd.Text, 6, 2) + "." + Mid(Public_Main.dt_eYmd.Text, 9, 2)
         ' Drops the first two characters of the combo text.
         strJinchal = Trim(Mid(com_Jinchal.Text, 3))
 

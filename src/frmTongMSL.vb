@@ -119,7 +119,7 @@ Public Class frmTongMSL
         Saup = Public_Main.com_saup.SelectedValue
         ' The doctor code is the text before the first null char or double space. "00" means every
         ' doctor.
-        str = com_Jinchal.Text.Split({vbNullChar, Space(2)})
+        str = com_Jinchal.Text.Split({vbNullChar, Space(2)}, StringSplitOptions.None)
         Jinchal = str(0).ToString
         ' Weibgu is "1" with opt_Ib and "2" with opt_We. "9" means no weibgu filter.
         If Public_Main.opt_Ib.CheckState = CheckState.Checked Then
@@ -175,7 +175,7 @@ Public Class frmTongMSL
         Else
             Call TmpTableCreate()
             For ix = 1 To Public_Main.com_saup.Items.Count - 1
-                str = Public_Main.com_saup.Items(ix).ToString.Split({vbNullChar, ","})
+                str = Public_Main.com_saup.Items(ix).ToString.Split({vbNullChar, ","}, StringSplitOptions.None)
                 ' The business code is the two characters starting at position 2 of each item's
                 ' text.
                 Dim sSaup As String = Mid(str(0).ToString, 2, 2)

@@ -66,6 +66,17 @@ Partial Public Class frmTongMind
         End With
 
     End Sub
+
+    ''' <summary>
+    ''' Load fills the doctor list for the print date only; each drop-down rebuilds it for the
+    ''' main window's search period, with the same 한방 flag and "00 전체" entry as on load.
+    ''' </summary>
+    Private Sub com_Jinchal_DropDown(sender As Object, e As EventArgs) Handles com_Jinchal.DropDown
+        Dim sDate As String = Format(Public_Main.dt_sYmd.Value, "yyyyMMdd")
+        Dim eDate As String = Format(Public_Main.dt_eYmd.Value, "yyyyMMdd")
+
+        MCombox_Doctor(com_Jinchal, sDate, False, CBool(Public_Main.HanBang), True, eDate)
+    End Sub
 #End Region
 
 #Region " TEMP TABLE "
@@ -291,6 +302,48 @@ Partial Public Class frmTongMind
 
         End With
 
+    End Sub
+
+    ''' <summary>
+    ''' Prints the survey sheet as it is shown, with the title, print date, period and clinic at
+    ''' the top. The sheet is a fixed form wider than it is tall, so it is scaled onto one
+    ''' landscape page. Its row and column headers are hidden and stay unprinted.
+    ''' </summary>
+    Public Sub mPrint()
+        Dim Title As String
+        Dim Bottom As String
+        Dim Today As String
+        Dim DateT As String
+
+        Today = Format(Public_Main.dt_pYmd.Value, "yyyy-MM-dd")
+        DateT = Format(Public_Main.dt_sYmd.Value, "yyyy-MM-dd") & " ~ " & Format(Public_Main.dt_eYmd.Value, "yyyy-MM-dd")
+
+        ' /f1 and /f2 use the fonts set before them; /l, /c and /r align, /p and /pc are the page
+        ' number and count, and /n breaks the line. The first two characters of the clinic combo
+        ' text are its code, which the header leaves out.
+        Title = "/fn""돋움""/fz""16""/fb1/fi0/fu1/fk0/fs1" & "/f1/c정신의료기관현황조사표/n /n"
+        Bottom = "/fn""돋움""/fz""10""/fb1/fi0/fu0/fk0/fs2" & "/f2/l출력일자 : " & Today & "/c 기간 : " & DateT & Space(14) & "진료실 : " & Trim(Mid(com_Jinchal.Text, 3)) & "/rPage: /p///pc /n"
+
+        With sprList.Sheets(0).PrintInfo
+            .Orientation = PrintOrientation.Landscape
+            .ShowGrid = True
+            .ShowColumnHeader = PrintHeader.Inherit
+            .ShowRowHeader = PrintHeader.Inherit
+            .ShowColor = True
+            .ShowBorder = True
+            .ShowShadows = False
+            .Margin.Top = 40
+            .PrintType = PrintType.All
+            Dim rules As New SmartPrintRulesCollection()
+            rules.Add(New ScaleRule(ResetOption.All, 1.0F, 0.3F, 0.01F))
+            .SmartPrintRules = rules
+            .SmartPrintPagesWide = 1
+            .SmartPrintPagesTall = 1
+            .UseSmartPrint = True
+            .Centering = Centering.Horizontal
+            .Header = Title & Bottom
+        End With
+        sprList.SafePrint(sprList, 0)
     End Sub
 
 End Class

@@ -267,7 +267,7 @@ Public Class frmTongSunap
             ' Index 0 of the unit combo is the "all" entry, so the loop starts at 1. The unit code
             ' is characters 2-3 of the item text before its first comma.
             For ii As Integer = 1 To Public_Main.com_saup.Items.Count - 1
-                Saups = Public_Main.com_saup.Items(ii).ToString.Split({"", ","c})
+                Saups = Public_Main.com_saup.Items(ii).ToString.Split({"", ","c}, StringSplitOptions.None)
                 Dim TmpSaup As String = Mid(Saups(0).ToString, 2, 2)
 
                 For JobGubun As Integer = 0 To 1

@@ -285,7 +285,7 @@ Partial Public Class frmTongWeJin
                 .Cells(irecCount, .Columns("수진자명").Index).Value = Trim(sSuname)
                 ' The first 7 characters are formatted as a number, so the pattern restores
                 ' leading zeros. For example, "0501013" shows as 050101-3******.
-                .Cells(irecCount, .Columns("주민번호").Index).Value = Format(myVal(Left(bunho, 7)), "000000-0") & "******"
+                .Cells(irecCount, .Columns("주민번호").Index).Value = Format(myVal(Strings.Left(bunho, 7)), "000000-0") & "******"
                 .Cells(irecCount, .Columns("성").Index).Value = Trim(sSung)
                 ' Under 8 years, sAmtWon is shown as months next to the years.
                 If Val(sIlsu) < 8 Then
@@ -389,6 +389,16 @@ nextItem:
 
         GetBohunStr = sTemp
     End Function
+
+    ''' <summary>
+    ''' Fills the Bohun filter with the codes GetBohunStr names; the filter reads the first character.
+    ''' </summary>
+    Private Sub BohunComboSet(ByVal cmb As ComboBox)
+        cmb.Items.Clear()
+        For Each gubun As String In {"0", "1", "9", "S"}
+            cmb.Items.Add(GetBohunStr(gubun))
+        Next
+    End Sub
 
 
     Private Function wejinReadFromRs(ByVal dR As DataRow) As WeJinRecord
