@@ -8,15 +8,19 @@ Namespace My
     Partial Friend Class MyApplication
 
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
-            Connect()
+            lanraLio.AppStart.Connect()
         End Sub
+    End Class
+End Namespace
 
+Namespace lanraLio
+    Friend Module AppStart
         ''' <summary>
         ''' Opens myCon from the settings and fills the site and unit setup, the workstation name and
         ''' the current user.
         ''' </summary>
-        Friend Shared Sub Connect()
-            Dim s As MySettings = MySettings.Default
+        Friend Sub Connect()
+            Dim s As My.MySettings = My.MySettings.Default
             Dim csb As New MySqlConnectionStringBuilder With {
                 .Server = s.Server, .Port = CUInt(s.Port), .UserID = s.DbUser, .Password = s.DbPassword,
                 .Database = s.Database, .CharacterSet = "utf8mb4", .SslMode = MySqlSslMode.None}
@@ -25,7 +29,7 @@ Namespace My
             EncKey = s.EncKey
             COMNAME = Environment.MachineName.Replace("-", "_")
             SetupRead(myCon, s.Database)
-            With Global.lanraLio.modTong.CurrentUserRecord
+            With CurrentUserRecord
                 .ID = s.UserID
                 .Name = s.UserName
                 .aSelect = s.UserSelect
@@ -33,5 +37,5 @@ Namespace My
                 .aDelete = s.UserDelete
             End With
         End Sub
-    End Class
+    End Module
 End Namespace
