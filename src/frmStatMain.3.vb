@@ -158,7 +158,7 @@ Partial Public Class frmStatMain
         If Tab_Main.SelectedTab Is Nothing Then Exit Sub
         ' Both NUL and comma are separators here. Gubun(1) needs the "code,gubun" tag set by
         ' FormShow.
-        Gubun = Tab_Main.SelectedTab.Tag.split(vbNullChar, ",")
+        Gubun = Tab_Main.SelectedTab.Tag.ToString.Split(ControlChars.NullChar, ","c)
 
         If Pnl_Yuhyung.Visible = False Then
             Pnl_Yuhyung.Visible = True

@@ -191,7 +191,7 @@ Partial Public Class frmStatMain
         ' copied here before anything else.
         CType(Tab_Main.SelectedTab, DevComponents.DotNetBar.BaseItem).Tag = btn.Tag
 
-        ProCode = btn.Tag.split(ChrW(0), ",")    '(1)주.야.총,(2)외래.입원구분
+        ProCode = btn.Tag.ToString.Split(ChrW(0), ",")    '(1)주.야.총,(2)외래.입원구분
 
         ' Codes with an empty Case, and Case Else, still leave a new, empty tab behind.
         Select Case ProCode(0).ToString

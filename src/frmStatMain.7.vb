@@ -310,7 +310,7 @@ Partial Public Class frmStatMain
         Dim Dim2 As String()
         ' The tab Tag starts with the program code, ended by a NUL or a comma, and only that first
         ' part is passed to the PDF export.
-        Dim2 = Tab_Main.SelectedTab.Tag.split(Chr(0), ",")
+        Dim2 = Tab_Main.SelectedTab.Tag.ToString.Split(Chr(0), ",")
         displayValue("PDF", Dim2(0).ToString, "", "")
         controlEnabled(True)
     End Sub

@@ -65,7 +65,7 @@ Partial Public Class frmTongCSA
         ' The tag holds code,table pairs: even positions are type codes and the following odd
         ' position is the table for that code. The loop reads jh(i + 1) for every even i, so the
         ' tag must have an even number of items.
-        Dim jh() As String = Public_Main.com_Yuhyung.tag.split(",")
+        Dim jh() As String = Public_Main.com_Yuhyung.tag.ToString.Split(",")
         Dim arrY(0) As String
         Dim arrTable(0) As String
 

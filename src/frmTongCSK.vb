@@ -206,7 +206,7 @@ Public Class frmTongCSK
 
         Chasu = Trim(txt_Chasu.Text)
 
-        ArrdbGubun = Public_Main.com_Yuhyung.tag.split(New Char, ",")
+        ArrdbGubun = Public_Main.com_Yuhyung.tag.ToString.Split(New Char, ",")
 
         ReDim ArrList(0)
         ReDim Arrwhere(0)

@@ -150,7 +150,7 @@ Partial Public Class frmTongJN
     Private Function yuhyungSqlSeek() As String
         Dim strList() As String
         ''''''''''''''''''''''''''''''''''''''''''''
-        strList = Public_Main.com_Yuhyung.tag.split(New Char, ",")
+        strList = Public_Main.com_Yuhyung.tag.ToString.Split(New Char, ",")
         If strList(0).ToString = "99" Then
             yuhyungSqlSeek = ""
         Else

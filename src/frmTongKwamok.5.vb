@@ -283,7 +283,7 @@ Partial Public Class frmTongKwamok
         ' ReDim Preserve on Nothing creates a one-element array, so index 0 always exists.
         ReDim Preserve dbGB(0)
 
-        TmpStr = Public_Main.com_Yuhyung.tag.split(char.MinValue, ",")
+        TmpStr = Public_Main.com_Yuhyung.tag.ToString.Split(char.MinValue, ",")
         dbGubuns = ""
         dbYuhyungs = ""
         ' An empty tag still splits into one empty item. The Trim test sends it to the "99"

@@ -129,7 +129,7 @@ Public Class frmTongMSL
         Else
             Weibgu = "9"
         End If
-        str = Public_Main.com_Yuhyung.Tag.split(ControlChars.NullChar, ",")
+        str = Public_Main.com_Yuhyung.Tag.ToString.Split(ControlChars.NullChar, ",")
 
 
         Dim YuhyungList As New List(Of String)

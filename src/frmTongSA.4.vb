@@ -72,7 +72,7 @@ Partial Public Class frmTongSA
 
         ' The tag holds value/label pairs, and only even positions are kept, so "A,x,B,y" gives
         ' myList {"A","B"}. A leading "99" takes the single-entry path and sets myIptime to "0".
-        Dim myVal As String() = Public_Main.com_Yuhyung.tag.split(Chr(0), ",")
+        Dim myVal As String() = Public_Main.com_Yuhyung.tag.ToString.Split(Chr(0), ",")
         Dim myList(0) As String
         If myVal(0).ToString = "99" Then
             myIptime = "0"

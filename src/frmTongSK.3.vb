@@ -211,7 +211,7 @@ Partial Public Class frmTongSK
                 End If
             End If
 
-            tmpArray = Public_Main.com_Yuhyung.tag.split(ControlChars.NullChar, ",")
+            tmpArray = Public_Main.com_Yuhyung.tag.ToString.Split(ControlChars.NullChar, ",")
             ReDim xyuhyung(0)
 
             ' A first tag token of "99" is passed alone with tmpMsg "0". Otherwise the tag is read

@@ -298,7 +298,7 @@ Public Class frmTongSYS
         End If
 
         '선택된 유형 정보   *********************************************************************************************************
-        Dim txtArr() As String = Public_Main.com_Yuhyung.tag.split(ControlChars.NullChar, ",")
+        Dim txtArr() As String = Public_Main.com_Yuhyung.tag.ToString.Split(ControlChars.NullChar, ",")
         Dim yuCnt As Integer = 0
         ReDim tYuhyung(0)
         If txtArr(0).ToString = "99" Then
