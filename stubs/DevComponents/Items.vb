@@ -238,7 +238,11 @@ Namespace DevComponents.DotNetBar
         ''' <summary>Adds a tab with its own page at index (at most the end) and selects it.</summary>
         Public Function CreateTab(text As String, index As Integer) As SuperTabItem
             Dim item As New SuperTabItem With {.Text = text}
+            Dim shown = MyBase.SelectedTab
             Tabs.Insert(Math.Min(Math.Max(index, 0), Tabs.Count), item)
+            ' Inserted at the selected index, the new page takes that index while the shown page
+            ' stays shown (Mono switches pages only on an index change): step to the shown page first.
+            If shown IsNot Nothing Then MyBase.SelectedTab = shown
             SelectedTab = item
             Return item
         End Function
