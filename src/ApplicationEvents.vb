@@ -21,6 +21,9 @@ Namespace lanraLio
         ''' </summary>
         Friend Sub Connect()
             Dim s As My.MySettings = My.MySettings.Default
+            ' The records system runs in the Korean culture: dates and weekdays are shown and sliced in its form.
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("ko-KR")
+            Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
             Dim csb As New MySqlConnectionStringBuilder With {
                 .Server = s.Server, .Port = CUInt(s.Port), .UserID = s.DbUser, .Password = s.DbPassword,
                 .Database = s.Database, .CharacterSet = "utf8mb4", .SslMode = MySqlSslMode.None}
