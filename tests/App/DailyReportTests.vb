@@ -47,13 +47,24 @@ Namespace App
         End Sub
 
         ''' <summary>An admission of unit 01 still in hospital, in room bscode under doctor jinchal.</summary>
-        Friend Sub Admission(chart As String, ibymd As String, jinchal As String, bscode As String)
+        Friend Sub Admission(chart As String, ibymd As String, jinchal As String, bscode As String, Optional yuhyung As String = "04")
             Sql("INSERT INTO cs2002.it (it_saup, it_chart, it_ibymd, it_gubun, it_jinchal, it_bscode, it_suname) VALUES ('01', @p0, @p1, '1', @p2, @p3, @p0)", chart, ibymd, jinchal, bscode)
             Sql("INSERT INTO cs2002.ich (ch_itauto, ch_saup, ch_chart, ch_ibymd, ch_startymd, ch_yuhyung, ch_kwamok, ch_jabo, ch_gubun)" &
-                " VALUES (LAST_INSERT_ID(), '01', @p0, @p1, @p1, '04', '01', '0', '0')", chart, ibymd)
+                " VALUES (LAST_INSERT_ID(), '01', @p0, @p1, @p1, @p2, '01', '0', '0')", chart, ibymd, yuhyung)
             Sql("INSERT INTO cs2002.bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal, bsh_bscode) VALUES ((SELECT ch_itauto FROM cs2002.ich WHERE ch_chart = @p0), @p0, @p1, @p1, @p2, @p3)", chart, ibymd, jinchal, bscode)
+            Patient(chart)
+        End Sub
+
+        Friend Sub Patient(chart As String)
             Sql("INSERT INTO cs2002.wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES (@p0, @p0, 'M', '19700101')", chart)
         End Sub
+
+        ''' <summary>The texts of the first sheet of the Excel file at path, joined by "|".</summary>
+        Friend Function ExcelText(path As String) As String
+            Using fs = File.OpenRead(path)
+                Return String.Join("|", From r In New HSSFWorkbook(fs).GetSheetAt(0).Cast(Of NPOI.SS.UserModel.IRow)() From x In r.Cells Select s = x.ToString())
+            End Using
+        End Function
 
         ''' <summary>The report form shown in the selected tab.</summary>
         Friend Function Shown(Of T As Form)(main As lanraLio.frmStatMain) As T
@@ -135,11 +146,9 @@ Namespace App
                 main.btn_mSearch.PerformClick()
                 SaveAs(dir & "/day.xls")
                 main.btn_mExcel.PerformClick()
-                Using fs = File.OpenRead(dir & "/day_1.xls")
-                    Dim text = String.Join("|", From r In New HSSFWorkbook(fs).GetSheetAt(0).Cast(Of NPOI.SS.UserModel.IRow)() From x In r.Cells Select s = x.ToString())
-                    Assert.Contains("18,000", text)
-                    Assert.Contains("38,000", text)
-                End Using
+                Dim text = ExcelText(dir & "/day_1.xls")
+                Assert.Contains("18,000", text)
+                Assert.Contains("38,000", text)
 
                 main.btn_mSearch.PerformClick()
                 SaveAs(dir & "/day.pdf")

@@ -1,0 +1,51 @@
+Imports System.IO
+Imports Xunit
+
+Namespace App
+    ''' <summary>기간별인원건수 (frmTongInwon).</summary>
+    Public Class InwonTests
+        <Fact>
+        Public Sub SearchCountsPatientsAndDaysByTypePrintsAndSavesExcel()
+            Dim main = Ui.StartMain()
+            Dim xls = "/tmp/h15b-test/inwon.xls"
+            Try
+                Clean()
+                Visit("jinryo01", "01", "15100001", "20250805", "1")
+                Visit("jinryo01", "01", "15100001", "20250812", "2")
+                Visit("jinryo01", "01", "15100002", "20250812", "1", "05")
+                Patient("15100001")
+                Patient("15100002")
+                Admission("15100005", "20250810", "01", "1010101", "08")
+
+                Ui.OpenReport(main, "J0J2000028")
+                Dim f = Shown(Of lanraLio.frmTongInwon)(main)
+                main.com_saup.SelectedValue = "01"
+                main.dt_sYmd.Value = #8/1/2025#
+                main.dt_eYmd.Value = #8/31/2025#
+                main.btn_mSearch.PerformClick()
+
+                ' By type: 04 one outpatient on 2 days, 05 one on 1 day, 08 one inpatient 10th-31st (22 days).
+                With f.sprList.Sheets(0)
+                    Dim row = Function(code As String) Enumerable.Range(0, .RowCount).Single(Function(r) .Cells(r, 0).Text.StartsWith(code & " "))
+                    Dim c = Function(code As String, col As String) .Cells(row(code), .Columns(col).Index).Text
+                    Assert.Equal({"0", "0", "1", "2"}, {c("04", "실인원(입원)"), c("04", "연인원(입원)"), c("04", "실인원(외래)"), c("04", "연인원(외래)")})
+                    Assert.Equal({"1", "1"}, {c("05", "실인원"), c("05", "연인원")})
+                    Assert.Equal({"1", "22", "0", "22"}, {c("08", "실인원(입원)"), c("08", "연인원(입원)"), c("08", "실인원(외래)"), c("08", "연인원")})
+                End With
+
+                Dim since = DateTime.Now.AddSeconds(-1)
+                main.btn_mPrint.PerformClick()
+                Assert.True(NewPdf(since))
+
+                Directory.CreateDirectory(Path.GetDirectoryName(xls))
+                File.Delete(xls)
+                SaveAs(xls)
+                main.btn_mExcel.PerformClick()
+                Assert.Contains("08 산재", ExcelText(xls))
+            Finally
+                Clean()
+                main.Close()
+            End Try
+        End Sub
+    End Class
+End Namespace
