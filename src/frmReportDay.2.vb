@@ -107,7 +107,7 @@ Partial Public Class frmReportDay
 
         Dim sSelDt As Date = Public_Main.dt_sYmd.Value
         Dim sEelDt As Date = Public_Main.dt_eYmd.Value
-        Dim strSaup As String = _searchCriteria.Saup
+        Dim strSaup As String = Public_Main.com_saup.SelectedValue
 
         Dim sSelYmd As String = sSelDt.ToString("yyyyMMdd")
         Dim sEelYmd As String = sEelDt.ToString("yyyyMMdd")

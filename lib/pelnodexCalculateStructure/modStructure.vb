@@ -15,11 +15,14 @@ Namespace pelnodexCalculateStructure
 
     ''' <summary>Count slots of the daily report, used as array indexes.</summary>
     Public Module CalculateStructure
-        ''' <summary>Inpatient count slots; 계 is the total.</summary>
+        ''' <summary>
+        ''' Inpatient count slots, in the order of the report's columns 보험, 의료급여, 일반, 자동차보험,
+        ''' 산재보험, 보험100% (types 04, 05, others, 07, 08, 09); 계 is the total.
+        ''' </summary>
         Public Enum inCountPart
-            건강보험 = 1
-            의료보호 = 2
-            저소득층 = 3
+            의료보호 = 1
+            저소득층 = 2
+            건강보험 = 3
             무지구 = 4
             감면 = 5
             개보험 = 6

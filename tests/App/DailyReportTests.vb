@@ -34,11 +34,19 @@ Namespace App
             Sql("DELETE FROM cs2002.bsh WHERE bsh_chart LIKE '151000%'")
             Sql("DELETE FROM cs2002.wj WHERE wj_chart LIKE '151000%'")
             Sql("DELETE FROM cs2002.employee WHERE emp_meonheo LIKE 'L15%'")
+            Sql("DELETE FROM cs2002.bs WHERE bs_dong = '915'")
+            Sql("DELETE FROM cs2002.bsbase WHERE bsb_station = '915'")
         End Sub
 
         Friend Sub Visit(db As String, saup As String, chart As String, ymd As String, chojae As String, Optional yuhyung As String = "04", Optional jinchal As String = "01")
             Sql("INSERT INTO " & db & ".jr202508 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dd, jr_chojae, jr_suname)" &
                 " VALUES (@p0, '2', @p1, @p2, @p3, @p4, RIGHT(@p4, 2), @p5, @p1)", saup, chart, yuhyung, jinchal, ymd, chojae)
+        End Sub
+
+        ''' <summary>An order line of the chart's visit (the one visit of the chart in db's jr202508).</summary>
+        Friend Sub Line(db As String, chart As String, gu As String, kumak As Double, Optional dc As String = "0")
+            Sql("INSERT INTO " & db & ".jy202508 (jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_ymd, jy_gu, jy_kumak, jy_dc)" &
+                " SELECT jr_auto, jr_saup, jr_weibgu, jr_chart, jr_ymd, @p0, @p1, @p2 FROM " & db & ".jr202508 WHERE jr_chart = @p3", gu, kumak, dc, chart)
         End Sub
 
         Friend Sub Payment(saup As String, weibgu As String, chart As String, ymd As String, sunapgu As String, cash As Double, card As Double)
@@ -119,7 +127,9 @@ Namespace App
                 Payment("01", "2", "15100002", "20250812", "1", 3000, 0)
                 Payment("01", "1", "15100004", "20250805", "1", 0, 20000)
                 Payment("02", "2", "15100003", "20250812", "1", 7000, 0)
-                Admission("15100005", "20250810", "01", "1010101")
+                Admission("15100005", "20250810", "01", "9150101", "05")
+                Sql("INSERT INTO cs2002.bsbase (bsb_index, bsb_station, bsb_stationname) VALUES ('0', '915', '십오병동')")
+                Sql("INSERT INTO cs2002.bs (bs_dong, bs_sil, bs_symd, bs_eymd, bs_bed) VALUES ('915', '0101', '20250801', '20250831', 4)")
 
                 Ui.OpenReport(main, "J0J3000005")
                 Dim f = Shown(Of lanraLio.frmStatDailyReport)(main)
@@ -135,6 +145,11 @@ Namespace App
                     Dim c = Function(r As Integer, col As String) .Cells(r, .Columns(col).Index).Text
                     Assert.Equal({"2", "13,000", "5,000", "18,000"}, {c(0, "건수"), c(0, "현금수납"), c(0, "카드수납"), c(0, "수납합계")})
                     Assert.Equal({"18,000", "20,000", "38,000"}, {c(7, "수납합계"), c(8, "수납합계"), c(9, "수납합계")})
+                End With
+                With f.sprWardSummary.ActiveSheet   ' the ward's patient (type 05, 의료급여) in 1 of its 4 beds
+                    Dim r = Enumerable.Range(0, .RowCount).Single(Function(i) .Cells(i, .Columns("병동").Index).Text = "십오병동")
+                    Dim c = Function(col As String) .Cells(r, .Columns(col).Index).Text
+                    Assert.Equal({"", "1", "1", "4", "25.0"}, {c("보험"), c("의료급여"), c("합계"), c("병상수"), c("병상가동율")})
                 End With
 
                 Dim since = DateTime.Now.AddSeconds(-1)
@@ -155,6 +170,47 @@ Namespace App
                 main.btn_mPDF.PerformClick()
                 Assert.True(New FileInfo(dir & "/day_1.pdf").Length > 0)
                 Assert.Empty(Ui.Messages.Where(Function(m) m.Contains("오류")))
+            Finally
+                Sql("DELETE FROM cs2002.baselist WHERE bl_gubun = '통계' AND bl_code = '일계표'")
+                Clean()
+                main.Close()
+            End Try
+        End Sub
+
+        ''' <summary>All units (00): both units' visits and payments; payments by kind into their rows.</summary>
+        <Fact>
+        Public Sub AllUnitsSearchAddsBothUnitsAndSortsPaymentsByKind()
+            Dim main = Ui.StartMain()
+            Try
+                Clean()
+                Sql("REPLACE INTO cs2002.baselist (bl_gubun, bl_code) VALUES ('통계', '일계표')")
+                Visit("jinryo01", "01", "15100001", "20250812", "1")
+                Visit("hjinryo02", "02", "15100004", "20250812", "2")
+                Payment("01", "2", "15100001", "20250812", "1", 1000, 0)   ' 당일수납
+                Payment("01", "2", "15100002", "20250812", "1", 6000, 0)   ' … paid in by bank (sn_tongyn Y)
+                Sql("UPDATE cs2002.sn2025 SET sn_tongyn = 'Y' WHERE sn_chart = '15100002'")
+                Payment("01", "1", "15100001", "20250812", "3", 0, 3000)   ' 미불금수납
+                Payment("02", "2", "15100004", "20250812", "2", 2000, 0)   ' 환자미수금수납
+                Payment("01", "2", "15100001", "20250812", "6", 4000, 0)   ' 외래건진
+                Payment("01", "1", "15100001", "20250812", "6", 5000, 0)   ' 입원건진
+                Payment("01", "2", "15100001", "20250812", "5", 9999, 0)   ' refund: left out
+                Sql("INSERT INTO cs2002.gb (gb_ymd, gb_inkumak, gb_etc2) VALUES ('20250812', 7000, '2')")   ' 기타수납
+
+                Ui.OpenReport(main, "J0J3000005")
+                Dim f = Shown(Of lanraLio.frmStatDailyReport)(main)
+                main.com_saup.SelectedValue = "00"
+                main.dt_sYmd.Value = #8/12/2025#
+                main.btn_mSearch.PerformClick()
+
+                With f.sprOutSummary.ActiveSheet
+                    Assert.Equal({"1", "1", "2"}, {.Cells(0, 1).Text, .Cells(0, 2).Text, .Cells(0, 8).Text})
+                End With
+                With f.sprSunapSummary.ActiveSheet
+                    Dim c = Function(r As Integer, col As String) .Cells(r, .Columns(col).Index).Text
+                    Assert.Equal({"2", "1,000", "6,000", "7,000"}, {c(0, "건수"), c(0, "현금수납"), c(0, "통장수납"), c(0, "수납합계")})
+                    Assert.Equal({"3,000", "2,000", "4,000", "5,000", "7,000"}, {c(1, "카드수납"), c(2, "현금수납"), c(3, "현금수납"), c(4, "현금수납"), c(5, "현금수납")})
+                    Assert.Equal({"7", "28,000"}, {c(6, "건수"), c(6, "수납합계")})
+                End With
             Finally
                 Sql("DELETE FROM cs2002.baselist WHERE bl_gubun = '통계' AND bl_code = '일계표'")
                 Clean()

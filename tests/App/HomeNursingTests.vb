@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports Xunit
 
@@ -8,10 +9,9 @@ Namespace App
         Private Shared Sub Rows()
             Visit("jinryo01", "01", "15100001", "20250812", "B")
             Sql("UPDATE jinryo01.jr202508 SET jr_etc19 = CONCAT('X', 'L15001/L15002', CHAR(9), 'x') WHERE jr_chart = '15100001'")
-            For Each line In {({"1", "10000"}), ({"2", "2000"}), ({"5", "900"})}
-                Sql("INSERT INTO jinryo01.jy202508 (jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_ymd, jy_gu, jy_kumak)" &
-                    " SELECT jr_auto, '01', '2', jr_chart, jr_ymd, @p0, @p1 FROM jinryo01.jr202508 WHERE jr_chart = '15100001'", line(0), CDbl(line(1)))
-            Next
+            Line("jinryo01", "15100001", "1", 10000)
+            Line("jinryo01", "15100001", "2", 2000)
+            Line("jinryo01", "15100001", "5", 900)
             Sql("INSERT INTO cs2002.sn2025 (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_jinchal, sn_ymd, sn_jymd, sn_sunapgu, sn_etc6," &
                 " sn_chongkumak, sn_chungkumak, sn_boninkumak, sn_bigupkumak, sn_cash, sn_card)" &
                 " VALUES ('01', '2', '15100001', '04', '01', '20250812', '20250812', '1', '0', 12000, 7000, 5000, 2000, 3000, 2000)")
@@ -54,6 +54,46 @@ Namespace App
                 SaveAs(xls)
                 main.btn_mExcel.PerformClick()
                 Assert.Contains("L15001(간호가)", ExcelText(xls))
+            Finally
+                Clean()
+                main.Close()
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' 재계산 on the list sheet: each visit's fees worked out again from its lines by the
+        ''' patient's category, shown beside the receipt's and marked where they differ; a reversed
+        ''' period is refused.
+        ''' </summary>
+        <Fact>
+        Public Sub RecalculationWorksOutTheFeesByCategoryAndMarksTheDifferences()
+            Dim main = Ui.StartMain()
+            Try
+                Clean()
+                Rows()
+                Visit("jinryo01", "01", "15100002", "20250813", "C")   ' 차상위2종장애인: 14%, paid by 장애인기금
+                Sql("UPDATE jinryo01.jr202508 SET jr_gongsang = 'F' WHERE jr_chart = '15100002'")
+                Line("jinryo01", "15100002", "1", 10000)
+                Dim f = Open(main)
+                f.sprList.ActiveSheetIndex = 1
+                f.chkCalculate.Checked = True
+                main.btn_mSearch.PerformClick()
+
+                With f.sprList.Sheets(1)
+                    Dim c = Function(r As Integer, col As String) .Cells(r, .Columns(col).Index).Text
+                    ' 건강보험: 10,000 covered (20% = 2,000) and 2,000 비급여; the receipt says 청구액 7,000.
+                    Assert.Equal({"12,000", "8,000", "4,000", "2,000", ""}, {c(0, "총진료비2"), c(0, "청구액2"), c(0, "본인부담금2"), c(0, "비급여액2"), c(0, "장애인기금2")})
+                    Assert.Equal(Color.LightCoral, .Cells(0, .Columns("청구액").Index).BackColor)
+                    Assert.NotEqual(Color.LightCoral, .Cells(0, .Columns("총진료비").Index).BackColor)
+                    Assert.Equal("일합계", c(1, "수납일자"))
+                    Assert.Equal({"10,000", "8,600", "", "1,400"}, {c(2, "총진료비2"), c(2, "청구액2"), c(2, "본인부담금2"), c(2, "장애인기금2")})
+                    Assert.Equal({"총합계", "22,000"}, {c(4, "수납일자"), c(4, "총진료비2")})
+                End With
+
+                main.dt_sYmd.Value = #9/1/2025#
+                Ui.Watch()
+                main.btn_mSearch.PerformClick()
+                Assert.Equal({"시작일자가 종료일자 보다 큽니다.!!"}, Ui.Messages)
             Finally
                 Clean()
                 main.Close()

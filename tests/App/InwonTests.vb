@@ -47,5 +47,40 @@ Namespace App
                 main.Close()
             End Try
         End Sub
+
+        ''' <summary>병동별: a stay is split at each ward move (bsh), the days going to each ward; a reversed period is refused.</summary>
+        <Fact>
+        Public Sub WardViewSplitsAStayAtItsMovesAndAReversedPeriodIsRefused()
+            Dim main = Ui.StartMain()
+            Try
+                Clean()
+                Admission("15100005", "20250810", "01", "9010101", "08")
+                Sql("INSERT INTO cs2002.bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal, bsh_bscode)" &
+                    " SELECT bsh_itauto, bsh_chart, bsh_ibymd, '20250820', '01', '9020101' FROM cs2002.bsh WHERE bsh_chart = '15100005'")
+
+                Ui.OpenReport(main, "J0J2000028")
+                Dim f = Shown(Of lanraLio.frmTongInwon)(main)
+                main.com_saup.SelectedValue = "01"
+                main.dt_sYmd.Value = #8/1/2025#
+                main.dt_eYmd.Value = #8/31/2025#
+                f.optWard.Checked = True
+                main.btn_mSearch.PerformClick()
+
+                With f.sprList.Sheets(0)
+                    Dim row = Function(code As String) Enumerable.Range(0, .RowCount).Single(Function(r) .Cells(r, 0).Text.StartsWith(code & " "))
+                    Dim c = Function(code As String, col As String) .Cells(row(code), .Columns(col).Index).Text
+                    Assert.Equal({"1", "10"}, {c("901", "실인원(입원)"), c("901", "연인원(입원)")})   ' 10th-19th
+                    Assert.Equal({"1", "12"}, {c("902", "실인원(입원)"), c("902", "연인원(입원)")})   ' 20th-31st
+                End With
+
+                main.dt_sYmd.Value = #9/1/2025#
+                Ui.Watch()
+                main.btn_mSearch.PerformClick()
+                Assert.Equal({"시작일자가 종료일자 보다 큽니다.!!"}, Ui.Messages)
+            Finally
+                Clean()
+                main.Close()
+            End Try
+        End Sub
     End Class
 End Namespace
