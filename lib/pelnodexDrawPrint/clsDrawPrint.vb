@@ -17,17 +17,23 @@ Namespace pelnodexDrawPrint
         Private OffsetY As Single
         Private CurFont As Font = New Font(FontFamily.GenericSansSerif, 9)
         Private CurPen As Pen = New Pen(Brushes.Black, 1)
+        Private TextNoClip As Boolean
 
         ''' <summary>
-        ''' Binds the page being printed. The page becomes scaleX grid units across and scaleY down;
-        ''' offX and offY shift every coordinate by that many grid units.
+        ''' Binds the page being printed. The printable area becomes scaleX grid units across and
+        ''' scaleY down; offX and offY shift every coordinate by that many grid units.
         ''' </summary>
         Public Sub Set_Position(ByVal e As PrintPageEventArgs, ByVal scaleX As Single, ByVal scaleY As Single, ByVal offX As Single, ByVal offY As Single)
             G = e.Graphics
-            ' The page in points: Mono's printer graphics report an empty visible clip and place
-            ' text in points whatever the page unit.
-            G.PageUnit = GraphicsUnit.Point
-            Area = New RectangleF(0, 0, e.PageBounds.Width * 0.72F, e.PageBounds.Height * 0.72F)
+            Area = G.VisibleClipBounds
+            If Area.IsEmpty Then
+                ' Mono's printer graphics: no visible clip, no text laid out in a clipped rectangle
+                ' and text placed in points whatever the page unit. The page (hundredths of an
+                ' inch) is then laid out in points, its text unclipped.
+                TextNoClip = True
+                G.PageUnit = GraphicsUnit.Point
+                Area = New RectangleF(0, 0, e.PageBounds.Width * 0.72F, e.PageBounds.Height * 0.72F)
+            End If
             UnitX = Area.Width / scaleX
             UnitY = Area.Height / scaleY
             OffsetX = offX
@@ -83,8 +89,7 @@ Namespace pelnodexDrawPrint
                     Case Else : fmt.Alignment = StringAlignment.Near
                 End Select
                 fmt.LineAlignment = StringAlignment.Center
-                ' Unclipped: Mono's printer graphics draw no text laid out in a clipped rectangle.
-                fmt.FormatFlags = StringFormatFlags.NoClip
+                If TextNoClip Then fmt.FormatFlags = StringFormatFlags.NoClip
                 If Not wrap Then fmt.FormatFlags = fmt.FormatFlags Or StringFormatFlags.NoWrap
                 Using brush As New SolidBrush(If(color = -1, Drawing.Color.Black, ColorTranslator.FromOle(color)))
                     G.DrawString(text, If(font, CurFont), brush, cell, fmt)
