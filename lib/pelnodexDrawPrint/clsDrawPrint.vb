@@ -17,6 +17,7 @@ Namespace pelnodexDrawPrint
         Private OffsetY As Single
         Private CurFont As Font = New Font(FontFamily.GenericSansSerif, 9)
         Private CurPen As Pen = New Pen(Brushes.Black, 1)
+        Private TextNoClip As Boolean
 
         ''' <summary>
         ''' Binds the page being printed. The printable area becomes scaleX grid units across and
@@ -25,6 +26,14 @@ Namespace pelnodexDrawPrint
         Public Sub Set_Position(ByVal e As PrintPageEventArgs, ByVal scaleX As Single, ByVal scaleY As Single, ByVal offX As Single, ByVal offY As Single)
             G = e.Graphics
             Area = G.VisibleClipBounds
+            If Area.IsEmpty Then
+                ' Mono's printer graphics: no visible clip, no text laid out in a clipped rectangle
+                ' and text placed in points whatever the page unit. The page (hundredths of an
+                ' inch) is then laid out in points, its text unclipped.
+                TextNoClip = True
+                G.PageUnit = GraphicsUnit.Point
+                Area = New RectangleF(0, 0, e.PageBounds.Width * 0.72F, e.PageBounds.Height * 0.72F)
+            End If
             UnitX = Area.Width / scaleX
             UnitY = Area.Height / scaleY
             OffsetX = offX
@@ -80,7 +89,8 @@ Namespace pelnodexDrawPrint
                     Case Else : fmt.Alignment = StringAlignment.Near
                 End Select
                 fmt.LineAlignment = StringAlignment.Center
-                If Not wrap Then fmt.FormatFlags = StringFormatFlags.NoWrap
+                If TextNoClip Then fmt.FormatFlags = StringFormatFlags.NoClip
+                If Not wrap Then fmt.FormatFlags = fmt.FormatFlags Or StringFormatFlags.NoWrap
                 Using brush As New SolidBrush(If(color = -1, Drawing.Color.Black, ColorTranslator.FromOle(color)))
                     G.DrawString(text, If(font, CurFont), brush, cell, fmt)
                 End Using
