@@ -90,6 +90,8 @@ Partial Public Class frmStatMain
         ' Oriental mode comes from the last two characters of pName.
         HanBang = If(Strings.Right(pName.ToString, 2) = "한방", True, False)
         displayValue("생성", sender.Name, sender.Tag, sender.Text)
+        ' The layout saved for this report (화면저장) comes back when it is opened.
+        ControlsSizeLoad()
 
     End Sub
 

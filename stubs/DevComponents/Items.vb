@@ -37,6 +37,39 @@ Namespace DevComponents.DotNetBar
         Public Sub Focus()
             [Select]()
         End Sub
+
+        ' On a bar, a button with shown SubItems is split: its arrow part opens them and the rest
+        ' clicks the button (종료 with 화면저장/화면초기화, 출력 with PDF출력).
+        Private Const ArrowWidth As Integer = 14
+        Private onArrow As Boolean
+
+        Private ReadOnly Property IsSplit As Boolean
+            Get
+                Return Not IsOnDropDown AndAlso Not AutoExpandOnClick AndAlso
+                    DropDownItems.Cast(Of ToolStripItem).Any(Function(i) i.Available)
+            End Get
+        End Property
+
+        Public Overrides Function GetPreferredSize(constrainingSize As Size) As Size
+            Dim s As Size = MyBase.GetPreferredSize(constrainingSize)
+            Return If(IsSplit, New Size(s.Width + ArrowWidth, s.Height), s)
+        End Function
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            onArrow = IsSplit AndAlso Owner.PointToClient(Control.MousePosition).X >= Bounds.Right - ArrowWidth
+            If onArrow OrElse Not IsSplit Then MyBase.OnMouseDown(e)
+        End Sub
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            If Not (IsSplit AndAlso onArrow) Then MyBase.OnClick(e)
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If Not IsSplit Then Return
+            Dim x As Integer = Width - ArrowWidth \ 2, y As Integer = Height \ 2
+            e.Graphics.FillPolygon(SystemBrushes.ControlText, {New Point(x - 4, y - 2), New Point(x + 4, y - 2), New Point(x, y + 2)})
+        End Sub
     End Class
 
     ''' <summary>A tool bar showing its Items as buttons.</summary>
