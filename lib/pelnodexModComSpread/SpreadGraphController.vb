@@ -226,7 +226,11 @@ Namespace pelnodexModComSpread
             Dim stp As Single = NiceStep(hi - lo)
             lo = CSng(Math.Floor(lo / stp) * stp) : hi = CSng(Math.Ceiling(hi / stp) * stp)
             Dim fmt As String = If(stp >= 1, "#,##0", "#,##0.##")
-            Dim labelW As Single = Math.Max(g.MeasureString(hi.ToString(fmt), d.AxisFont).Width, g.MeasureString(lo.ToString(fmt), d.AxisFont).Width)
+            ' Room for the widest axis label ("1.5" is wider than "2").
+            Dim labelW As Single = 0
+            For v As Single = lo To hi + stp / 2 Step stp
+                labelW = Math.Max(labelW, g.MeasureString(v.ToString(fmt), d.AxisFont).Width)
+            Next
             Dim axisCaptionH As Single = If(Trim(d.AxisText) = "", 0, lineH)
             Dim plot As New RectangleF(bounds.Left + labelW + 8, top + 4, bounds.Width - labelW - legendW - 20, bounds.Bottom - top - 12 - 2 * lineH - axisCaptionH)
             If plot.Width <= 0 OrElse plot.Height <= 0 Then Return

@@ -1,0 +1,204 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports pelnodexModCommon.modCommon
+
+Namespace App
+    ''' <summary>
+    ''' The main window's own jobs beside the reports: layout save/reset, the graph panel, the
+    ''' business unit, the options, 유형, the chart range and 종료. Data: month 2025-06, charts
+    ''' 16000001-16000099.
+    ''' </summary>
+    Public Class MainWindowTests
+        Implements IDisposable
+
+        Private Const Cs As String = "Server=127.0.0.1;Port=3306;Uid=stat;Pwd=stat;CharSet=utf8mb4;SslMode=None;AllowPublicKeyRetrieval=true"
+
+        Public Sub New()
+            Clean()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Clean()
+        End Sub
+
+        Private Shared Sub Exec(sql As String)
+            Using con As New MySqlConnection(Cs), cmd As New MySqlCommand(sql, con)
+                cmd.Parameters.AddWithValue("@s", "16000001")
+                cmd.Parameters.AddWithValue("@e", "16000099")
+                con.Open()
+                cmd.ExecuteNonQuery()
+            End Using
+        End Sub
+
+        Private Shared Sub Clean()
+            Exec("DELETE FROM jinryo01.jr202506 WHERE jr_chart BETWEEN @s AND @e")
+            Exec("DELETE FROM jinryo01.js202506 WHERE js_chart BETWEEN @s AND @e")
+        End Sub
+
+        ''' <summary>The report form shown in the selected tab.</summary>
+        Private Shared Function Report(Of T As Form)(main As lanraLio.frmStatMain) As T
+            Return main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().First()
+        End Function
+
+        ''' <summary>Raises a control's event as the user's action does (OnDropDown, OnKeyDown, ...).</summary>
+        Private Shared Sub Raise(target As Control, onEvent As String, e As EventArgs)
+            target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+            Application.DoEvents()
+        End Sub
+
+        <Fact>
+        Public Sub LayoutSavedComesBackOnReopenAndResetForgetsIt()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J2000002")
+            Dim home As Point = Report(Of lanraLio.frmTongSK)(main).TongGraph1.Location
+            Try
+                Report(Of lanraLio.frmTongSK)(main).TongGraph1.Left = home.X + 300
+                main.btn화면저장.PerformClick()
+                Assert.Equal({"저장 되었습니다."}, Ui.Messages)
+                main.Close()
+
+                main = Ui.StartMain()
+                Ui.OpenReport(main, "J0J2000002")
+                Assert.Equal(home.X + 300, Report(Of lanraLio.frmTongSK)(main).TongGraph1.Left)
+                main.btn화면초기화.PerformClick()
+                Assert.Equal({"초기화 되었습니다."}, Ui.Messages)
+                main.Close()
+
+                main = Ui.StartMain()
+                Ui.OpenReport(main, "J0J2000002")
+                Assert.Equal(home, Report(Of lanraLio.frmTongSK)(main).TongGraph1.Location)
+            Finally
+                main.Close()
+                Dim s As New Global.My.MySettings
+                s.size_상병별통계 = Nothing
+                s.Save()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub GraphDrawsSearchedFiguresAndRedrawsOnItsChoices()
+            Exec("INSERT INTO jinryo01.jr202506 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dd, jr_suname) VALUES " &
+                 "('01','2','16000001','04','01','20250602','02','가'), ('01','2','16000002','04','01','20250603','03','나'), ('01','2','16000003','04','01','20250604','04','다')")
+            Exec("INSERT INTO jinryo01.js202506 (js_saup, js_weibgu, js_chart, js_yuhyung, js_jinchal, js_ymd, js_dup, js_skcode, js_kwamok) VALUES " &
+                 "('01','2','16000001','04','01','20250602',1,'J00','01'), ('01','2','16000002','04','01','20250603',1,'J00','01'), ('01','2','16000003','04','01','20250604',1,'K30','01')")
+            Dim main = Ui.StartMain()
+            Try
+                Ui.OpenReport(main, "J0J2000002")
+                main.dt_sYmd.Value = #6/1/2025#
+                main.dt_eYmd.Value = #6/30/2025#
+                main.btn_mSearch.PerformClick()
+                Dim g = Report(Of lanraLio.frmTongSK)(main).TongGraph1
+
+                g.SharedChkChecked = True
+                Dim view = Report(Of lanraLio.frmTongSK)(main).sprList.Controls.OfType(Of pelnodexModComSpread.ChartView)().Single()
+                Assert.True(view.Visible)
+                Assert.Equal({"J00", "K30"}, view.Data.Categories)
+                Assert.Equal({2.0F, 1.0F}, view.Data.Series(0).Values)
+
+                g.cmbOption.SelectedItem = "line"
+                Raise(g.cmbOption, "OnSelectionChangeCommitted", EventArgs.Empty)
+                Assert.Equal(pelnodexModComSpread.SpreadGraphController.KindOfSeries.Line, view.Data.Kind)
+
+                g.txtValue.Text = "1"
+                Raise(g.txtValue, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Assert.Equal({"J00"}, view.Data.Categories)
+            Finally
+                main.Close()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub BusinessUnitChangeRenamesTabAndResetsConditions()
+            Dim main = Ui.StartMain()
+            Try
+                Ui.OpenReport(main, "J0J2000003")
+                Raise(main.com_saup, "OnDropDown", EventArgs.Empty)
+                main.com_saup.SelectedValue = "02"
+                Application.DoEvents()
+
+                Assert.Equal("한방약수가통계", main.Tab_Main.SelectedTab.Text)
+                Assert.True(main.opt_Hanbang.Checked)
+                Assert.True(Report(Of lanraLio.frmTongSA)(main).pnlCode1_H.Visible)
+                Assert.False(Report(Of lanraLio.frmTongSA)(main).pnlCode1_Y.Visible)
+            Finally
+                main.Close()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub OptionsSwitchReportCriteriaAndMode()
+            Dim main = Ui.StartMain()
+            Try
+                Ui.OpenReport(main, "J0J2000006")
+                Dim old = Report(Of lanraLio.frmTongOld)(main)
+                main.opt_We.Checked = True
+                Assert.False(old.lblcrit.Visible Or old.pnlIbGubun.Visible)
+                main.opt_Ib.Checked = True
+                main.opt_We.Checked = False
+                Assert.True(old.lblcrit.Visible And old.pnlIbGubun.Visible)
+
+                main.opt_Hanbang.Checked = True
+                Assert.True(main.HanBang)
+            Finally
+                main.Close()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub YuhyungDropDownSetsTheChosenTypes()
+            Dim main = Ui.StartMain()
+            Try
+                Ui.OpenReport(main, "J0J2000002")
+                main.com_Yuhyung.Parent.Controls.OfType(Of Button)().First(Function(b) b.Text = "▼" AndAlso b.Right = main.com_Yuhyung.Right).PerformClick()
+                Assert.True(main.Pnl_Yuhyung.Visible)
+                Assert.False(main.opt_Yuhyung7.Visible)
+
+                main.opt_Yuhyung0.Checked = False
+                main.opt_Yuhyung1.Checked = True
+                Assert.Equal("보험", main.com_Yuhyung.Text)
+                Assert.Equal("04,z", main.com_Yuhyung.Tag)
+                Assert.Equal({"04"}, main.GetYuhyung())
+                Assert.False(main.Pnl_Yuhyung.Visible)
+            Finally
+                main.Close()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub ChartRangeIsPaddedAndLockedByAll()
+            Dim main = Ui.StartMain()
+            Try
+                Ui.OpenReport(main, "J0J2000003")
+                Assert.True(main.pnlChart.Visible)
+                main.chk_All.Checked = False
+                Assert.False(main.txt_sChart.ReadOnly)
+                main.txt_sChart.Text = "16000001"
+                main.txt_eChart.Text = "99"
+                Raise(main.txt_eChart, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Assert.Equal("00000099", main.txt_eChart.Text)
+
+                main.chk_All.Checked = True
+                Assert.True(main.txt_sChart.ReadOnly And main.txt_eChart.ReadOnly)
+            Finally
+                main.Close()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub ExitClosesTheWindowAndClearsItsNotice()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J2000007")
+            main.dt_sYmd.Value = #6/1/2025#
+            main.dt_eYmd.Value = #6/30/2025#
+            main.btn_mSearch.PerformClick()
+            Assert.Contains(LogoutTimerMessageList, Function(m) m.EndsWith(" 작업 진행중..."))
+
+            main.btn_mExit.PerformClick()
+            Application.DoEvents()
+            Assert.True(main.IsDisposed)
+            Assert.DoesNotContain(LogoutTimerMessageList, Function(m) m.EndsWith(" 작업 진행중..."))
+        End Sub
+    End Class
+End Namespace
