@@ -272,6 +272,9 @@ Namespace DevComponents.DotNetBar
         Public Function CreateTab(text As String, index As Integer) As SuperTabItem
             Dim item As New SuperTabItem With {.Text = text}
             Tabs.Insert(Math.Min(Math.Max(index, 0), Tabs.Count), item)
+            ' The page is named after its tab, so a layout saved (화면저장) for the report shown in it
+            ' is found again wherever its tab is placed.
+            item.AttachedControl.Name = text
             SelectedTab = item
             Return item
         End Function

@@ -60,6 +60,7 @@ Namespace App
                 main.Close()
 
                 main = Ui.StartMain()
+                Ui.OpenReport(main, "J0J3000002")
                 Ui.OpenReport(main, "J0J2000002")
                 Assert.Equal(home.X + 300, Report(Of lanraLio.frmTongSK)(main).TongGraph1.Left)
                 main.btn화면초기화.PerformClick()
