@@ -252,7 +252,17 @@ Namespace FarPoint.Win.Spread
                         e.HasMorePages = index < _pages.Count
                     End Sub
                 If _pi.Preview Then
-                    Using dlg As New PrintPreviewDialog() With {.Document = doc}
+                    Using dlg As New PrintPreviewDialog() With {.Document = doc, .Size = New Size(1000, 750)}
+                        ' Mono's preview window leaves its print button (tag 0) without action, and the
+                        ' document on its preview controller: it prints here, to the printer.
+                        For Each bar In dlg.Controls.OfType(Of ToolBar)()
+                            AddHandler bar.ButtonClick,
+                                Sub(s, e)
+                                    If Not Equals(e.Button.Tag, 0) Then Return
+                                    doc.PrintController = New StandardPrintController()
+                                    doc.Print()
+                                End Sub
+                        Next
                         dlg.ShowDialog()
                     End Using
                 Else
