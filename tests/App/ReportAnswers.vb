@@ -43,6 +43,14 @@ Namespace App
             End Using
         End Function
 
+        ''' <summary>An order line of a visit in 2025-04, "hcode/mcode/gu/amount" (e.g. "03//A/2000").</summary>
+        Friend Sub AddLine(db As String, jrAuto As Long, weibgu As String, chart As String, jinchal As String, dd As String, line As String)
+            Dim f = line.Split("/"c)
+            Exec("INSERT INTO " & db & ".jy202504 (jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_ymd, jy_dd, jy_hcode, jy_mcode, jy_gu, jy_kumak) " &
+                 "VALUES (@p0, @p1, @p2, @p3, '04', @p4, @p5, @p6, @p7, @p8, @p9, @p10)",
+                 jrAuto, If(db = "hjinryo02", "02", "01"), weibgu, chart, jinchal, "202504" & dd, dd, f(0), f(1), f(2), CDbl(f(3)))
+        End Sub
+
         ''' <summary>The report form shown in the selected tab.</summary>
         Friend Function ReportForm(Of T As Form)(main As lanraLio.frmStatMain) As T
             Return main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().Single()
