@@ -22,7 +22,7 @@ Namespace App
         Friend Sub ClearRows()
             If myCon Is Nothing OrElse myCon.State <> ConnectionState.Open Then lanraLio.AppStart.Connect()
             For Each t In {"cs2002.wj|wj", "jinryo01.jr202504|jr", "jinryo01.jy202504|jy", "hjinryo02.jr202504|jr",
-                           "hjinryo02.jy202504|jy", "cs2002.it|it", "cs2002.ich|ch", "cs2002.bsh|bsh"}
+                           "hjinryo02.jy202504|jy", "cs2002.it|it", "cs2002.ich|ch", "cs2002.bsh|bsh", "cs2002.sn2025|sn"}
                 Dim p = t.Split("|"c)
                 Exec("DELETE FROM " & p(0) & " WHERE " & p(1) & "_chart BETWEEN '14000001' AND '14000099'")
             Next

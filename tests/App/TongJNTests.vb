@@ -73,6 +73,26 @@ Namespace App
         End Sub
 
         <Fact>
+        Public Sub PaymentBasisTotalsReceiptsAndARefundOffsetsOnlyTheMoney()
+            For Each r In {"1|20000|9000|11000|7000|5000|4000", "5|0|0|0|0|1000|0"}
+                Dim v = r.Split("|"c)
+                Exec("INSERT INTO cs2002.sn2025 (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_jinchal, sn_ymd, sn_sunapgu, sn_chongkumak, " &
+                     "sn_boninkumak, sn_chungkumak, sn_bigupkumak, sn_cash, sn_card) VALUES ('01', '2', '14000044', '04', '01', '20250403', @p0, @p1, @p2, @p3, @p4, @p5, @p6)",
+                     v(0), CDbl(v(1)), CDbl(v(2)), CDbl(v(3)), CDbl(v(4)), CDbl(v(5)), CDbl(v(6)))
+            Next
+            Dim main = Open("J0J2000007")
+            ReportForm(Of lanraLio.frmTongJN)(main).opt_Sn.Checked = True
+            main.btn_mSearch.PerformClick()
+            Dim sheet = ReportForm(Of lanraLio.frmTongJN)(main).sprSunap.Sheets(0)
+            Assert.Equal("13,000|7,000|20,000", Block(sheet, "총금액"))
+            Assert.Equal("2,000|7,000|9,000", Block(sheet, "본인부담"))
+            Assert.Equal("11,000||11,000", Block(sheet, "청구액"))
+            Assert.Equal("4,000||4,000", Block(sheet, "현금수납"))
+            Assert.Equal("4,000||4,000", Block(sheet, "카드수납"))
+            main.Close()
+        End Sub
+
+        <Fact>
         Public Sub DischargeBasisTotalsTheStayWithItsMeals()
             AddPatient("14000042", "6001011234567", "06234")
             Exec("INSERT INTO cs2002.ich (ch_saup, ch_chart, ch_ibymd, ch_startymd, ch_endymd, ch_yuhyung, ch_gubun) " &
