@@ -252,7 +252,7 @@ Namespace FarPoint.Win.Spread
                         e.HasMorePages = index < _pages.Count
                     End Sub
                 If _pi.Preview Then
-                    Using dlg As New PrintPreviewDialog() With {.Document = doc, .Size = New Size(1000, 750)}
+                    Using dlg As New PrintPreviewDialog() With {.Document = doc}
                         ' Mono's preview window leaves its print button (tag 0) without action, and the
                         ' document on its preview controller: it prints here, to the printer.
                         For Each bar In dlg.Controls.OfType(Of ToolBar)()
