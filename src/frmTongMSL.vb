@@ -117,9 +117,9 @@ Public Class frmTongMSL
         Dim str() As String
         Dim Saup, Jinchal, Weibgu As String
         Saup = Public_Main.com_saup.SelectedValue
-        ' The doctor code is the text before the first null char or double space. "00" means every
+        ' The doctor code is the text before the first null char or space. "00" means every
         ' doctor.
-        str = com_Jinchal.Text.Split({vbNullChar, Space(2)}, StringSplitOptions.None)
+        str = com_Jinchal.Text.Split({vbNullChar, Space(1)}, StringSplitOptions.None)
         Jinchal = str(0).ToString
         ' Weibgu is "1" with opt_Ib and "2" with opt_We. "9" means no weibgu filter.
         If Public_Main.opt_Ib.CheckState = CheckState.Checked Then

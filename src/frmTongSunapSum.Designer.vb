@@ -419,7 +419,6 @@ Partial Class frmTongSunapSum
         Me.btnDelete.SymbolSize = 12.0!
         Me.btnDelete.TabIndex = 49
         Me.btnDelete.Text = "삭제"
-        Me.btnDelete.Visible = False
         '
         'btnSave
         '
@@ -434,7 +433,6 @@ Partial Class frmTongSunapSum
         Me.btnSave.SymbolSize = 12.0!
         Me.btnSave.TabIndex = 48
         Me.btnSave.Text = "저장"
-        Me.btnSave.Visible = False
         '
         'picJinryo
         '

@@ -1,0 +1,338 @@
+Imports System.IO
+Imports System.Linq
+Imports MySql.Data.MySqlClient
+Imports NPOI.HSSF.UserModel
+Imports pelnodexModCommon.modCommon
+Imports Xunit
+
+Namespace App
+    ''' <summary>
+    ''' 수납현황, 미수금현황 and 수납집계 from the menu, on payments of 2025-05 (charts 15000001-15000099)
+    ''' that each test puts in and takes out again.
+    ''' </summary>
+    Public Class SunapReportTests
+        Implements IDisposable
+
+        Public Sub New()
+            lanraLio.AppStart.Connect()
+            Cleanup()
+            Seed()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Cleanup()
+        End Sub
+
+        ' ---------------------------------------------------------------- 수납현황
+
+        <Fact>
+        Public Sub SunapShowsEachDayAndUnitTotals()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000002")
+            SetPeriod(main)
+            main.btn_mSearch.PerformClick()
+            Dim sh = Report(Of lanraLio.frmTongSunap)(main).sprList.Sheets(0)
+            Assert.Equal({"01 사업자 ", "2025-05-15", "1", "", "5,000"}, Cells(sh, 2, "사업자", "날짜", "건수", "요양비용총액", "현금수납"))
+            Assert.Equal({"3", "70,000", "15,000", "15,000", "8,000"}, Cells(sh, 6, "건수", "요양비용총액", "현금수납", "카드수납", "미수발생금"))
+            Assert.Equal({"3", "100,000", "20,000", "42,000"}, Cells(sh, 7, "건수", "요양비용총액", "현금수납", "미수발생금"))
+            Assert.Equal({"6", "170,000", "115,000", "35,000", "50,000"}, Cells(sh, 8, "건수", "요양비용총액", "청구액", "현금수납", "미수발생금"))
+            main.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SunapPrintsAndSavesExcel()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000002")
+            SetPeriod(main)
+            main.btn_mSearch.PerformClick()
+            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
+            Dim book = SavedExcel(main, "sunap.xls")
+            Assert.Contains("170,000", RowTexts(book, 9))
+            main.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SunapPaymentKinds()
+            ' A refund (5) turns cash and card negative; a row marked sn_etc6 '1' adds its payments
+            ' only; a unit change (3) keeps its care costs only with 중간수납 checked.
+            Insert("cs2002.sn2025", Sn & ", sn_etc6",
+                   {1510, "01", "2", "15000010", "04", "01", "20250526", "", "5", 9000, 0, 9000, 0, 2000, 1000, 0, ""},
+                   {1511, "01", "2", "15000010", "04", "01", "20250526", "", "1", 7000, 0, 7000, 0, 4000, 0, 0, "1"},
+                   {1512, "01", "2", "15000010", "04", "01", "20250526", "", "3", 6000, 0, 6000, 0, 0, 0, 0, ""})
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000002")
+            SetPeriod(main)
+            main.com_saup.SelectedValue = "01"
+            Dim f = Report(Of lanraLio.frmTongSunap)(main)
+            main.btn_mSearch.PerformClick()
+            Assert.Equal({"2025-05-26", "2", "", "2,000", "-1,000"}, Cells(f.sprList.Sheets(0), 3, "날짜", "건수", "요양비용총액", "현금수납", "카드수납"))
+            f.chk_Mid.Checked = True
+            main.btn_mSearch.PerformClick()
+            Assert.Equal({"2", "6,000"}, Cells(f.sprList.Sheets(0), 3, "건수", "요양비용총액"))
+            main.Close()
+        End Sub
+
+        ' ---------------------------------------------------------------- 미수금현황
+
+        <Fact>
+        Public Sub MisuListsRaisedAndCollectedPerPatient()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000003")
+            SetPeriod(main)
+            main.btn_mSearch.PerformClick()
+            Dim sh = Report(Of lanraLio.frmTongMSL)(main).sprList.Sheets(0)
+            Assert.Equal({"15000002", "일    반", "나일오", "8,000", "5,000"}, Cells(sh, 0, "차트번호", "유형", "수진자명", "미수발생금액", "미수수납금액"))
+            Assert.Equal({"15000003", "30,000"}, Cells(sh, 1, "차트번호", "미수발생금액"))
+            Assert.Equal({"15000004", "12,000"}, Cells(sh, 2, "차트번호", "미수발생금액"))
+            Assert.Equal({"전   체   합   계", "50,000", "5,000"}, Cells(sh, 5, "사업자", "미수발생금액", "미수수납금액"))
+            main.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MisuPrintsAndSavesExcel()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000003")
+            SetPeriod(main)
+            main.btn_mSearch.PerformClick()
+            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
+            Assert.Contains("출력하시겠습니까?", Ui.Messages)
+            Dim book = SavedExcel(main, "misu.xls")
+            Assert.Contains("50,000", RowTexts(book, 6))
+            main.Close()
+        End Sub
+
+        <Fact>
+        Public Sub MisuByTypeSplitsAdmittedDischargedAndOutpatients()
+            ' Opening balance from misu, closing = opening + raised - collected - discount; an
+            ' inpatient counts as admitted when his stay covers the end date.
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000003")
+            SetPeriod(main)
+            main.btn_mSearch.PerformClick()
+            Dim f = Report(Of lanraLio.frmTongMSL)(main)
+            f.CategoryCheckBox.Checked = True
+            Dim sh = f.sprList.Sheets(1)
+            Dim cols = {"이전잔액", "미수발생금액", "미수수납금액", "현재잔액", "증감액"}
+            Assert.Equal({"0", "30,000", "0", "30,000", "30,000"}, Cells(sh, 2, cols))        ' 재원 의료급여
+            Assert.Equal({"0", "12,000", "0", "12,000", "12,000"}, Cells(sh, 9, cols))        ' 퇴원 건강보험
+            Assert.Equal({"7,000", "0", "0", "7,000", "0"}, Cells(sh, 17, cols))             ' 외래 건강보험
+            Assert.Equal({"0", "8,000", "5,000", "3,000", "3,000"}, Cells(sh, 21, cols))     ' 외래 일반
+            Assert.Equal({"7,000", "50,000", "5,000", "52,000", "45,000"}, Cells(sh, 24, cols))
+            main.Close()
+        End Sub
+
+        ' ---------------------------------------------------------------- 수납집계
+
+        <Fact>
+        Public Sub SunapSumListsReceiptsWithUnitTotals()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000004")
+            SetPeriod(main)
+            main.btn_mSearch.PerformClick()
+            Dim sh = Report(Of lanraLio.frmTongSunapSum)(main).sprList.Sheets(0)
+            ' 1501: share 15,000 less 13,000 received leaves 2,000 unpaid.
+            Assert.Equal({"15000001", "2025-05-05", "50,000", "15,000", "13,000", "2,000"}, Cells(sh, 0, "차트번호", "수납일자", "총진료비", "본인부담금", "수납액", "미납금"))
+            Assert.Equal({"01사업자 =======> ", "70,000", "30,000", "25,000", "10,000"}, Cells(sh, 2, "구분", "총진료비", "급여본인", "수납액", "미납금"))
+            Assert.Equal({"합계 =======> ", "170,000", "115,000", "45,000", "52,000"}, Cells(sh, 7, "구분", "총진료비", "청구액", "수납액", "미납금"))
+            main.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SunapSumPrintsAndSavesExcel()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000004")
+            SetPeriod(main)
+            main.btn_mSearch.PerformClick()
+            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
+            Dim book = SavedExcel(main, "sunapsum.xls")
+            Assert.Contains("170,000", RowTexts(book, 8))
+            main.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SunapSumByMonthRebuildsTheAggregate()
+            Exec("INSERT INTO cs2002.snjip (snjip_saup, snjip_weibgu, snjip_ymd, snjip_number, snjip_chart, snjip_chongkumak) " &
+                 "VALUES ('01', '2', '20250502', 1599, '15000099', 999)")
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000004")
+            SetPeriod(main)
+            Dim f = Report(Of lanraLio.frmTongSunapSum)(main)
+            f.Opt_Jip.Checked = True
+            f.Opt_Month.Checked = True
+            main.btn_mSearch.PerformClick()
+            Assert.Equal({"2025-05", "170,000", "45,000"}, Cells(f.sprList.Sheets(0), 0, "수납일자", "총진료비", "수납액"))
+            Assert.Equal(5L, Scalar("SELECT COUNT(*) FROM cs2002.snjip WHERE snjip_ymd LIKE '202505%'"))
+            main.Close()
+        End Sub
+
+        <Fact>
+        Public Sub SunapSumSaveAndDeleteFollowTheUserRights()
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000004")
+            SetPeriod(main)
+            main.btn_mSearch.PerformClick()
+            Dim f = Report(Of lanraLio.frmTongSunapSum)(main)
+            Dim user = lanraLio.modTong.CurrentUserRecord
+            Try
+                lanraLio.modTong.CurrentUserRecord.aInsert = "0"
+                f.btnSave.PerformClick()
+                Assert.Contains(Ui.Messages, Function(m) m.Contains("`입력`권한이 없습니다"))
+                Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM cs2002.snjip WHERE snjip_ymd LIKE '202505%'"))
+
+                lanraLio.modTong.CurrentUserRecord.aInsert = "1"
+                f.btnSave.PerformClick()
+                Assert.Equal(5L, Scalar("SELECT COUNT(*) FROM cs2002.snjip WHERE snjip_ymd LIKE '202505%'"))
+                Assert.Equal(2000.0, Scalar("SELECT snjip_misukumak FROM cs2002.snjip WHERE snjip_number = 1501"))
+
+                Ui.Answer = DialogResult.Yes
+                lanraLio.modTong.CurrentUserRecord.aDelete = "0"
+                f.btnDelete.PerformClick()
+                Assert.Contains(Ui.Messages, Function(m) m.Contains("`삭제`권한이 없습니다"))
+                Assert.Equal(5L, Scalar("SELECT COUNT(*) FROM cs2002.snjip WHERE snjip_ymd LIKE '202505%'"))
+
+                lanraLio.modTong.CurrentUserRecord.aDelete = "1"
+                f.btnDelete.PerformClick()
+                Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM cs2002.snjip WHERE snjip_ymd LIKE '202505%'"))
+            Finally
+                lanraLio.modTong.CurrentUserRecord = user
+                main.Close()
+            End Try
+        End Sub
+
+        ' ---------------------------------------------------------------- mistakes
+
+        <Fact>
+        Public Sub MistakesGiveTheirMessages()
+            ' 수납현황: start after end; 미수금현황: nothing in the range; 수납집계 prints nothing empty.
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, "J0J3000002")
+            main.dt_sYmd.Value = New Date(2025, 5, 31)
+            main.dt_eYmd.Value = New Date(2025, 5, 1)
+            main.btn_mSearch.PerformClick()
+            Assert.Contains("시작일자가 종료일자보다 큽니다.!!", Ui.Messages)
+
+            Ui.OpenReport(main, "J0J3000003")
+            main.dt_sYmd.Value = New Date(2025, 5, 28)
+            main.dt_eYmd.Value = New Date(2025, 5, 31)
+            main.btn_mSearch.PerformClick()
+            Assert.Contains("미수 집계데이터가 없습니다.!!", Ui.Messages)
+
+            Ui.OpenReport(main, "J0J3000004")
+            main.btn_mSearch.PerformClick()
+            main.btn_mPrint.PerformClick()
+            Assert.Contains("인쇄할 데이터가 존재하지 않습니다.!!", Ui.Messages)
+            main.Close()
+        End Sub
+
+        ' ---------------------------------------------------------------- helpers
+
+        ''' <summary>The report form inside the selected tab.</summary>
+        Private Shared Function Report(Of T As Form)(main As lanraLio.frmStatMain) As T
+            Return main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().First()
+        End Function
+
+        Private Shared Sub SetPeriod(main As lanraLio.frmStatMain)
+            main.dt_sYmd.Value = New Date(2025, 5, 1)
+            main.dt_eYmd.Value = New Date(2025, 5, 31)
+            Application.DoEvents()
+        End Sub
+
+        ''' <summary>Texts of one row's cells in the columns named (by Tag).</summary>
+        Private Shared Function Cells(sh As FarPoint.Win.Spread.SheetView, row As Integer, ParamArray tags() As String) As String()
+            Return tags.Select(Function(t) sh.Cells(row, sh.Columns(t).Index).Text).ToArray()
+        End Function
+
+        ''' <summary>Runs act and tells whether a new PDF came out of the CUPS-PDF printer within 20 s.</summary>
+        Private Shared Function Printed(act As Action) As Boolean
+            Dim dir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+            Dim before = If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), {})
+            act()
+            Dim until = Date.Now.AddSeconds(20)
+            While Date.Now < until
+                If Directory.Exists(dir) AndAlso Directory.GetFiles(dir, "*.pdf").Except(before).Any() Then Return True
+                Threading.Thread.Sleep(200)
+            End While
+            Return False
+        End Function
+
+        ''' <summary>Clicks 엑셀, answers the save dialog with a scratch file of that name and reads it back.</summary>
+        Private Shared Function SavedExcel(main As lanraLio.frmStatMain, name As String) As HSSFWorkbook
+            Dim file = Path.Combine(Path.GetTempPath(), "h15a_" & name)
+            If IO.File.Exists(file) Then IO.File.Delete(file)
+            Using t As New Timer With {.Interval = 100}
+                AddHandler t.Tick,
+                    Sub()
+                        Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                        If dlg Is Nothing Then Return
+                        t.Stop()
+                        dlg.Controls.OfType(Of ComboBox).First(Function(c) Not c.Text.Contains("(*.")).Text = file
+                        dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                    End Sub
+                t.Start()
+                main.btn_mExcel.PerformClick()
+            End Using
+            Using s = IO.File.OpenRead(file)
+                Return New HSSFWorkbook(s)
+            End Using
+        End Function
+
+        Private Shared Function RowTexts(book As HSSFWorkbook, row As Integer) As String()
+            Return book.GetSheetAt(0).GetRow(row).Cells.Select(Function(c) c.ToString()).ToArray()
+        End Function
+
+        Private Shared Sub Exec(sql As String, ParamArray values() As Object)
+            Using cmd As New MySqlCommand(sql, myCon)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Sub
+
+        Private Shared Function Scalar(sql As String) As Object
+            Using cmd As New MySqlCommand(sql, myCon)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Function
+
+        ''' <summary>Inserts rows (one array of values each) into table's columns, as parameters.</summary>
+        Private Shared Sub Insert(table As String, columns As String, ParamArray rows()() As Object)
+            Dim n = columns.Split(","c).Length
+            For Each row In rows
+                Exec("INSERT INTO " & table & " (" & columns & ") VALUES (" &
+                     String.Join(",", Enumerable.Range(0, n).Select(Function(i) "@p" & i)) & ")", row)
+            Next
+        End Sub
+
+        Private Shared Sub Cleanup()
+            Exec("DELETE FROM cs2002.sn2025 WHERE sn_chart BETWEEN '15000001' AND '15000099'")
+            Exec("DELETE FROM cs2002.wj WHERE wj_chart BETWEEN '15000001' AND '15000099'")
+            Exec("DELETE FROM cs2002.misu WHERE ms_chart BETWEEN '15000001' AND '15000099'")
+            Exec("DELETE FROM cs2002.it WHERE it_chart BETWEEN '15000001' AND '15000099'")
+            TableCreate(myCon, "", "cs2002", "snjip")
+            Exec("DELETE FROM cs2002.snjip WHERE snjip_ymd LIKE '202505%'")
+        End Sub
+
+        Private Const Sn = "sn_number, sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_jinchal, sn_ymd, sn_suname, sn_sunapgu, " &
+            "sn_chongkumak, sn_chungkumak, sn_boninkumak, sn_bigupkumak, sn_cash, sn_card, sn_misukumak"
+
+        ''' <summary>
+        ''' Four patients in both units: outpatients of unit 01 (types 04 and 06, rooms 01 and 02, one
+        ''' paying off an unpaid amount), an inpatient of unit 02 still admitted and one discharged,
+        ''' on six days of May 2025; one unpaid amount left from April.
+        ''' </summary>
+        Private Shared Sub Seed()
+            Insert("cs2002.wj", "wj_chart, wj_suname", {"15000001", "가일오"}, {"15000002", "나일오"}, {"15000003", "다일오"}, {"15000004", "라일오"})
+            Insert("cs2002.sn2025", Sn,
+                   {1501, "01", "2", "15000001", "04", "01", "20250505", "가일오", "1", 50000, 35000, 15000, 0, 10000, 3000, 0},
+                   {1502, "01", "2", "15000002", "06", "02", "20250512", "나일오", "1", 20000, 0, 20000, 5000, 0, 12000, 8000},
+                   {1504, "01", "2", "15000002", "06", "02", "20250515", "나일오", "6", 0, 0, 0, 0, 5000, 0, 0},
+                   {1506, "02", "1", "15000004", "04", "11", "20250508", "라일오", "2", 0, 0, 0, 0, 0, 0, 12000},
+                   {1503, "02", "1", "15000003", "05", "11", "20250520", "다일오", "2", 100000, 80000, 20000, 0, 20000, 0, 0},
+                   {1505, "02", "1", "15000003", "05", "11", "20250521", "다일오", "2", 0, 0, 0, 0, 0, 0, 30000})
+            Insert("cs2002.misu", "ms_saup, ms_weibgu, ms_chart, ms_yuhyung, ms_gubun, ms_ymd, ms_end, ms_restkumak",
+                   {"01", "2", "15000001", "04", "0", "20250420", "", 7000})
+            Insert("cs2002.it", "it_saup, it_chart, it_ibymd, it_teymd", {"02", "15000003", "20250518", ""}, {"02", "15000004", "20250501", "20250510"})
+        End Sub
+    End Class
+End Namespace
