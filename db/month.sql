@@ -108,7 +108,7 @@ BEGIN
     'gi_weibgu CHAR(1) NOT NULL DEFAULT '''', gi_chart CHAR(8) NOT NULL DEFAULT '''', gi_yuhyung CHAR(2) NOT NULL DEFAULT '''', ',
     'gi_ackgubun VARCHAR(3) NOT NULL DEFAULT '''', gi_inymd CHAR(8) NOT NULL DEFAULT '''', gi_dup INT NOT NULL DEFAULT 0, ',
     'gi_suname VARCHAR(50) NOT NULL DEFAULT '''', gi_jumin VARCHAR(48) NOT NULL DEFAULT '''', ',
-    'gi_enctype CHAR(1) NOT NULL DEFAULT ''Y'', gi_yulaek CHAR(1) NOT NULL DEFAULT '''', gi_naewonil INT NOT NULL DEFAULT 0, ',
+    'gi_enctype CHAR(1) NOT NULL DEFAULT ''Y'', gi_yulaek CHAR(1) NOT NULL DEFAULT '''', gi_naewonil VARCHAR(31) NOT NULL DEFAULT '''', ',
     'gi_ibymd CHAR(8) NOT NULL DEFAULT '''', gi_chymd CHAR(8) NOT NULL DEFAULT '''', gi_teymd CHAR(8) NOT NULL DEFAULT '''', ',
     'gi_ilsu INT NOT NULL DEFAULT 0, gi_chong DOUBLE NOT NULL DEFAULT 0, gi_chung DOUBLE NOT NULL DEFAULT 0, ',
     'gi_bon DOUBLE NOT NULL DEFAULT 0, gi_jangkikum DOUBLE NOT NULL DEFAULT 0, gi_daebulkum DOUBLE NOT NULL DEFAULT 0, ',

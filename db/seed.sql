@@ -32,6 +32,9 @@ REPLACE INTO doctor (doctor_code, doctor_ymd, doctor_jungji, doctor_myung, docto
 -- Department names ('16' + kwamok)
 REPLACE INTO kt (kt_code, kt_myung) VALUES ('1601', '내과'), ('1603', '정신건강의학과');
 REPLACE INTO hkt (kt_code, kt_myung) VALUES ('1680', '한방내과');
+-- Fee categories ('hh00', the 항 of the claim lines gn_etc1) named as on the 청구행위별 screen
+REPLACE INTO kt (kt_code, kt_myung) VALUES ('0100', '진찰'), ('0200', '입원'), ('0300', '투약'), ('0400', '주사'), ('0500', '마취'), ('0600', '물리치료'), ('0700', '정신요법'), ('0800', '처치'), ('0900', '검사'), ('1000', '방사선'), ('1100', 'CT'), ('1200', 'MRI'), ('1300', '예방접종'), ('1400', '장기요양'), ('1500', '기타');
+REPLACE INTO hkt (kt_code, kt_myung) VALUES ('0100', '진찰'), ('0200', '입원'), ('0300', '투약'), ('0400', '시술'), ('0500', '검사'), ('0600', '물리치료'), ('0700', '한방요법'), ('0800', '기타');
 
 -- Menu: one row per report code of frmStatMain.pName. pro_groupseq picks the panel
 -- (1 청구내역통계, 2 진료내역통계, 3 수납통계); pro_hanbang '1' western, '2' 한방 variant, '0' both.

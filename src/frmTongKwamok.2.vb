@@ -146,13 +146,15 @@ Partial Public Class frmTongKwamok
                 i = i + 1
 
                 ReDim Preserve spreadChasuSetting(i)
+                ' spreadChasuSetting(i) would call this function again: the fields are set through dg, the same array.
+                Dim dg() As dbGubunRecord = spreadChasuSetting
 
-                spreadChasuSetting(i).Ym = Trim(.Cells(r, .Columns("진료월").Index).Value)
-                spreadChasuSetting(i).Chasu = Trim(.Cells(r, .Columns("차수").Index).Value)
-                spreadChasuSetting(i).Saup = Trim(.Cells(r, .Columns("사업").Index).Value)
-                spreadChasuSetting(i).Gubun = Trim(.Cells(r, .Columns("gubun").Index).Value)
-                spreadChasuSetting(i).Yuhyung = Trim(.Cells(r, .Columns("유형").Index).Value)
-                spreadChasuSetting(i).Weibgu = Trim(.Cells(r, .Columns("외입").Index).Value)
+                dg(i).Ym = Trim(.Cells(r, .Columns("진료월").Index).Value)
+                dg(i).Chasu = Trim(.Cells(r, .Columns("차수").Index).Value)
+                dg(i).Saup = Trim(.Cells(r, .Columns("사업").Index).Value)
+                dg(i).Gubun = Trim(.Cells(r, .Columns("gubun").Index).Value)
+                dg(i).Yuhyung = Trim(.Cells(r, .Columns("유형").Index).Value)
+                dg(i).Weibgu = Trim(.Cells(r, .Columns("외입").Index).Value)
 
             Next r
 
