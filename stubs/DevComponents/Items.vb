@@ -238,7 +238,11 @@ Namespace DevComponents.DotNetBar
         ''' <summary>Adds a tab with its own page at index (at most the end) and selects it.</summary>
         Public Function CreateTab(text As String, index As Integer) As SuperTabItem
             Dim item As New SuperTabItem With {.Text = text}
+            Dim shown = MyBase.SelectedTab
             Tabs.Insert(Math.Min(Math.Max(index, 0), Tabs.Count), item)
+            ' A page inserted at or before the selected index leaves the index naming another page than
+            ' the one shown (and the new page then never shows): the shown page is selected again first.
+            If shown IsNot Nothing AndAlso MyBase.SelectedTab IsNot shown Then MyBase.SelectedTab = shown
             SelectedTab = item
             Return item
         End Function
