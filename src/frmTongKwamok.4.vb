@@ -304,7 +304,7 @@ Partial Public Class frmTongKwamok
         Dim sSaup As String = Public_Main.com_saup.SelectedValue
         ' kSetup11 = "Y" for the selected com_saup value switches the title to the 한방 wording.
         If WKSREC(CInt(sSaup)).kSetup11 <> "Y" Then
-            Header = FnsBO & "/f1/청구 과목별 통계(" & Gubun & " )/n /n"
+            Header = FnsBO & "/f1/c청구 과목별 통계(" & Gubun & " )/n /n"
         Else
             Header = FnsBO & "/f1/c한방 청구 과목별 통계(" & Gubun & " )/n /n"
         End If

@@ -296,7 +296,7 @@ Namespace FarPoint.Win.Spread
     ''' <summary>One line of page header/footer text: left, centre and right parts. The text uses
     ''' the control codes /l /c /r (part), /n (new line), /p and /pc (page number and count),
     ''' // (a slash), /fn"name" /fz"size" /fb1 /fi1 /fu1 /fk1 (font), /fsN (keep the font as N) and
-    ''' /fN (take font N).</summary>
+    ''' /fN (take font N; one never kept is the default font).</summary>
     Friend Class HeaderLine
         Friend ReadOnly Parts(2) As String
         Friend ReadOnly Fonts(2) As Font
@@ -333,7 +333,7 @@ Namespace FarPoint.Win.Spread
                     ElseIf rest.Length >= 3 AndAlso rest.StartsWith("fs") AndAlso Char.IsDigit(rest(2)) Then
                         saved(rest(2)) = MakeFont(name, size, style) : i += 4 : Continue While
                     ElseIf rest.Length >= 2 AndAlso rest(0) = "f"c AndAlso Char.IsDigit(rest(1)) Then
-                        If saved.ContainsKey(rest(1)) Then cur = saved(rest(1))
+                        cur = If(saved.ContainsKey(rest(1)), saved(rest(1)), MakeFont("", 10.0F, FontStyle.Regular))
                         i += 3 : Continue While
                     ElseIf rest.StartsWith("pc") Then
                         line.Add(part, ChrW(2), cur) : i += 3 : Continue While

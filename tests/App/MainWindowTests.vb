@@ -189,6 +189,7 @@ Namespace App
 
         <Fact>
         Public Sub ExitClosesTheWindowAndClearsItsNotice()
+            LogoutTimerMessageList.Clear()
             Dim main = Ui.StartMain()
             Ui.OpenReport(main, "J0J2000007")
             main.dt_sYmd.Value = #6/1/2025#
