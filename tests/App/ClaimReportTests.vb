@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Reflection
-Imports MySql.Data.MySqlClient
-Imports NPOI.HSSF.UserModel
 Imports Xunit
 Imports pelnodexModCommon.modCommon
 
@@ -15,47 +12,38 @@ Namespace App
     Public Class ClaimReportTests
         Private Const Dir As String = "/tmp/h12-test"
 
-        Private Shared Sub Sql(text As String, ParamArray values() As Object)
-            Using cmd As New MySqlCommand(text, myCon)
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Sub
-
         Private Shared Sub Clean()
             For Each db In {"chung01", "gchung01", "hchung02", "hgchung02"}
-                Sql("CALL cs2002.add_claim(@p0, 'eb0202502')", db)
+                Exec("CALL cs2002.add_claim(@p0, 'eb0202502')", db)
                 For Each t In {"gi", "gn", "gs"}
-                    Sql("DELETE FROM " & db & "." & t & "eb0202502 WHERE " & t & "_chart LIKE '120000%'")
+                    Exec("DELETE FROM " & db & "." & t & "eb0202502 WHERE " & t & "_chart LIKE '120000%'")
                 Next
             Next
-            Sql("DELETE FROM jinryo01.jr202502 WHERE jr_chart LIKE '120000%'")
-            Sql("DELETE FROM hjinryo02.jr202502 WHERE jr_chart LIKE '120000%'")
-            Sql("DELETE FROM cs2002.wj WHERE wj_chart LIKE '120000%'")
-            Sql("DELETE FROM cs2002.chasulist WHERE cl_ym = '202502'")
-            Sql("DELETE FROM cs2002.jk WHERE jk_code = 'ZZZ91001' AND jk_ymd = '20250101'")
+            Exec("DELETE FROM jinryo01.jr202502 WHERE jr_chart LIKE '120000%'")
+            Exec("DELETE FROM hjinryo02.jr202502 WHERE jr_chart LIKE '120000%'")
+            Exec("DELETE FROM cs2002.wj WHERE wj_chart LIKE '120000%'")
+            Exec("DELETE FROM cs2002.chasulist WHERE cl_ym = '202502'")
+            Exec("DELETE FROM cs2002.jk WHERE jk_code = 'ZZZ91001' AND jk_ymd = '20250101'")
         End Sub
 
         Private Shared Sub Claim(db As String, saup As String, weibgu As String, chart As String, name As String, jumin As String, inymd As String, dup As Integer,
                                  naewonil As String, ilsu As Integer, chong As Double, chung As Double, bon As Double)
-            Sql("INSERT INTO " & db & ".gieb0202502 (gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_inymd, gi_dup, gi_suname, gi_jumin, gi_enctype, gi_naewonil, " &
+            Exec("INSERT INTO " & db & ".gieb0202502 (gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_inymd, gi_dup, gi_suname, gi_jumin, gi_enctype, gi_naewonil, " &
                 "gi_ibymd, gi_chymd, gi_teymd, gi_ilsu, gi_chong, gi_chung, gi_bon, gi_etc18) VALUES (@p0, @p1, @p2, '04', @p3, @p4, @p5, " &
                 "HEX(AES_ENCRYPT(@p6, @p7)), 'Y', @p8, @p9, @p9, @p10, @p11, @p12, @p13, @p14, '01')",
                 saup, weibgu, chart, inymd, dup, name, jumin, EncKey, naewonil, If(weibgu = "1", inymd, ""), If(weibgu = "1", "20250210", ""), ilsu, chong, chung, bon)
-            Sql("INSERT INTO cs2002.wj (wj_chart, wj_suname, wj_jumin, wj_enctype, wj_juso, wj_tel) VALUES (@p0, @p1, HEX(AES_ENCRYPT(@p2, @p3)), 'Y', '서울', '02-000-0000')",
+            Exec("INSERT INTO cs2002.wj (wj_chart, wj_suname, wj_jumin, wj_enctype, wj_juso, wj_tel) VALUES (@p0, @p1, HEX(AES_ENCRYPT(@p2, @p3)), 'Y', '서울', '02-000-0000')",
                 chart, name, jumin, EncKey)
         End Sub
 
         Private Shared Sub Diag(db As String, saup As String, weibgu As String, chart As String, inymd As String, gidup As Integer, dup As Integer, code As String, main As String, kwamok As String, name As String)
-            Sql("INSERT INTO " & db & ".gseb0202502 (gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_inymd, gs_gidup, gs_dup, gs_skcode, gs_skgubun, gs_ymd, gs_kwamok, gs_etc3) " &
+            Exec("INSERT INTO " & db & ".gseb0202502 (gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_inymd, gs_gidup, gs_dup, gs_skcode, gs_skgubun, gs_ymd, gs_kwamok, gs_etc3) " &
                 "VALUES (@p0, @p1, @p2, '04', @p3, @p4, @p5, @p6, @p7, @p3, @p8, @p9)", saup, weibgu, chart, inymd, gidup, dup, code, main, kwamok, name)
         End Sub
 
         Private Shared Sub Line(db As String, saup As String, weibgu As String, chart As String, inymd As String, gidup As Integer, code As String, name As String, hang As String,
                                 qty As Double, days As Double, danga As Double, kumak1 As Double, kumak2 As Double, gasan As String)
-            Sql("INSERT INTO " & db & ".gneb0202502 (gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_gidup, gn_inymd, gn_symd, gn_yscode, gn_ycode, gn_myung, gn_etc1, gn_etc2, " &
+            Exec("INSERT INTO " & db & ".gneb0202502 (gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_gidup, gn_inymd, gn_symd, gn_yscode, gn_ycode, gn_myung, gn_etc1, gn_etc2, " &
                 "gn_yakgu, gn_gasangu, gn_ilto, gn_chongto, gn_danga, gn_kumak1, gn_kumak2) VALUES (@p0, @p1, @p2, '04', @p3, @p4, @p4, @p5, @p5, @p6, @p7, '01', '1', @p8, @p9, @p10, @p11, @p12, @p13)",
                 saup, weibgu, chart, gidup, inymd, code, name, hang, gasan, qty, days, danga, kumak1, kumak2)
         End Sub
@@ -78,10 +66,10 @@ Namespace App
             Line("chung01", "01", "1", "12000003", "20250201", 1, "AB200", "입원료", "02", 1, 10, 30000, 0, 300000, "2")
             Line("hgchung02", "02", "2", "12000004", "20250212", 1, "40011", "침술", "04", 1, 1, 5000, 5000, 0, "")
             ' Outpatient doctors: 가환자 on the 5th with 01 김내과, 나환자 on the 10th with 02 이정신.
-            Sql("INSERT INTO jinryo01.jr202502 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dd, jr_chojae) VALUES " &
+            Exec("INSERT INTO jinryo01.jr202502 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dd, jr_chojae) VALUES " &
                 "('01', '2', '12000001', '04', '01', '20250205', '05', '1'), ('01', '2', '12000002', '04', '02', '20250210', '10', '2')")
-            Sql("INSERT INTO hjinryo02.jr202502 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dd, jr_chojae) VALUES ('02', '2', '12000004', '04', '11', '20250212', '12', '1')")
-            Sql("INSERT INTO cs2002.chasulist (cl_yh, cl_saup, cl_sde, cl_ym, cl_weibgu, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_dc) VALUES " &
+            Exec("INSERT INTO hjinryo02.jr202502 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dd, jr_chojae) VALUES ('02', '2', '12000004', '04', '11', '20250212', '12', '1')")
+            Exec("INSERT INTO cs2002.chasulist (cl_yh, cl_saup, cl_sde, cl_ym, cl_weibgu, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_dc) VALUES " &
                 "('0', '01', 'e', '202502', '1', 'b', '0', '04', '0', '0'), ('0', '01', 'e', '202502', '2', 'b', '0', '04', '0', '0'), ('1', '02', 'e', '202502', '2', 'b', '0', '04', '0', '0')")
         End Sub
 
@@ -90,19 +78,7 @@ Namespace App
             Ui.OpenReport(main, proCode)
             main.dt_sYmd.Value = New Date(2025, 2, 1)
             main.dt_eYmd.Value = New Date(2025, 2, 28)
-            ' The form loads (its work tables named) once its tab is laid out, as before a user's next click.
-            Dim f = main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().First()
-            For i = 1 To 100
-                Application.DoEvents()
-                If f.Created Then Exit For
-                Threading.Thread.Sleep(10)
-            Next
-            Return f
-        End Function
-
-        ''' <summary>The row's cell texts from column first to last, joined by "|".</summary>
-        Private Shared Function RowText(sheet As FarPoint.Win.Spread.SheetView, row As Integer, last As Integer, Optional first As Integer = 0) As String
-            Return String.Join("|", Enumerable.Range(first, last - first + 1).Select(Function(c) sheet.Cells(row, c).Text))
+            Return ReportForm(Of T)(main)
         End Function
 
         ''' <summary>출력 with the sheet's print sent to a PDF file instead of the printer.</summary>
@@ -114,32 +90,6 @@ Namespace App
             main.btn_mPrint.PerformClick()
             Assert.True(New FileInfo(file).Length > 1000)
         End Sub
-
-        ''' <summary>엑셀, answering the save dialog with file; returns the cell texts of sheet index of the file.</summary>
-        Private Shared Function ExcelTo(main As lanraLio.frmStatMain, file As String, index As Integer) As String
-            Directory.CreateDirectory(Dir)
-            If IO.File.Exists(file) Then IO.File.Delete(file)
-            Dim t As New Timer With {.Interval = 200}
-            AddHandler t.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms
-                        Dim dlg = TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), FileDialog)
-                        If dlg Is Nothing OrElse Not f.Visible Then Continue For
-                        t.Stop()
-                        Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
-                        CType(field("fileNameComboBox"), ComboBox).Text = file
-                        CType(field("openSaveButton"), Button).PerformClick()
-                        Exit For
-                    Next
-                End Sub
-            t.Start()
-            main.btn_mExcel.PerformClick()
-            t.Stop()
-            Using fs = IO.File.OpenRead(file)
-                Dim sheet = New HSSFWorkbook(fs).GetSheetAt(index)
-                Return String.Join("|", From r In sheet.Cast(Of NPOI.SS.UserModel.IRow)() From x In r.Cells Select v = x.ToString())
-            End Using
-        End Function
 
         <Fact>
         Public Sub DiagnosisReportCountsMainDiagnosesAndPrintsAndExports()
@@ -155,7 +105,7 @@ Namespace App
                 Assert.Equal("3|540,000|180,000|13|41,538", RowText(s, 2, 6, 2))
 
                 PrintTo(main, s, Dir & "/csk.pdf")
-                Dim xls = ExcelTo(main, Dir & "/csk.xls", 0)
+                Dim xls = ExcelText(SavesAs(Dir & "/csk.xls", Sub() main.btn_mExcel.PerformClick()))
                 Assert.Contains("급성비인두염|2|40,000|20,000|3|13,333", xls)
                 Assert.Contains("540,000|180,000|13|41,538", xls)
             Finally
@@ -203,7 +153,7 @@ Namespace App
                 Assert.Equal("18.00|4|329,600", String.Join("|", {4, 5, 6}.Select(Function(c) s.Cells(3, c).Text)))
 
                 PrintTo(main, s, Dir & "/csa.pdf")
-                Dim xls = ExcelTo(main, Dir & "/csa.xls", 0)
+                Dim xls = ExcelText(SavesAs(Dir & "/csa.xls", Sub() main.btn_mExcel.PerformClick()))
                 Assert.Contains("진찰|2.00|2|29,000", xls)
                 Assert.Contains("18.00|4|329,600", xls)
             Finally
@@ -228,7 +178,7 @@ Namespace App
                 Assert.Equal("01||진찰|2.00|2|29,000", RowText(s, 0, 6, 1))
 
                 ' 종별가산: 15% (jk ZZZ91001) on the 입원료 line marked gn_gasangu 2.
-                Sql("INSERT INTO cs2002.jk (jk_code, jk_ymd, jk_bodanga) VALUES ('ZZZ91001', '20250101', 15)")
+                Exec("INSERT INTO cs2002.jk (jk_code, jk_ymd, jk_bodanga) VALUES ('ZZZ91001', '20250101', 15)")
                 csa.chkHang0_Y.Checked = True
                 csa.chkAddGasan.Checked = True
                 main.btn_mSearch.PerformClick()
@@ -279,8 +229,7 @@ Namespace App
                 Assert.Equal("김내과|보    험|입원|1|10", RowText(s, 0, 4))
                 Assert.Equal("이정신|보    험|외래|1|1", RowText(s, 3, 4))
 
-                Dim args = Activator.CreateInstance(GetType(FarPoint.Win.Spread.CellClickEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Object() {0, 0, False, False, MouseButtons.Left}, Nothing)
-                kwa.GetType().GetMethod("sprList_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(kwa, {kwa.sprList, args})
+                DoubleClick(kwa.sprList, 0)
                 Dim detail = DirectCast(Application.OpenForms("frmTongDetail"), lanraLio.frmTongDetail)
                 Dim d = detail.sprList.Sheets(0)
                 Assert.Equal(2, d.RowCount)
@@ -289,7 +238,7 @@ Namespace App
                 detail.Close()
 
                 PrintTo(main, s, Dir & "/kwa.pdf")
-                Assert.Contains("이정신|보    험|외래|1|1|0|0|10,000|10,000|0", ExcelTo(main, Dir & "/kwa.xls", 0))
+                Assert.Contains("이정신|보    험|외래|1|1|0|0|10,000|10,000|0", ExcelText(SavesAs(Dir & "/kwa.xls", Sub() main.btn_mExcel.PerformClick())))
             Finally
                 main.Close()
                 Clean()

@@ -1,113 +1,57 @@
 Imports System.IO
-Imports System.Reflection
-Imports MySql.Data.MySqlClient
-Imports NPOI.HSSF.UserModel
 Imports Xunit
-Imports pelnodexModCommon.modCommon
 
 Namespace App
     ''' <summary>
     ''' Rows of the 2025-08 range (charts 1510000x) that the daily report, 기간별인원건수 and 가정간호
-    ''' tests put in, and what they share: the form in the selected tab and the save dialog.
+    ''' tests put in.
     ''' </summary>
     Friend Module Data15b
-        ''' <summary>Runs sql on the program's connection; @p0, @p1, … take the values.</summary>
-        Friend Sub Sql(text As String, ParamArray values() As Object)
-            Using cmd As New MySqlCommand(text, myCon)
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Sub
-
         ''' <summary>Removes every row of the range (charts 15100001-15100099, dates in 2025-08).</summary>
         Friend Sub Clean()
             For Each db In {"jinryo01", "hjinryo02"}
-                Sql("DELETE FROM " & db & ".jr202508 WHERE jr_chart LIKE '151000%'")
-                Sql("DELETE FROM " & db & ".jy202508 WHERE jy_chart LIKE '151000%'")
+                Exec("DELETE FROM " & db & ".jr202508 WHERE jr_chart LIKE '151000%'")
+                Exec("DELETE FROM " & db & ".jy202508 WHERE jy_chart LIKE '151000%'")
             Next
-            Sql("DELETE FROM cs2002.sn2025 WHERE sn_ymd LIKE '202508%'")
-            Sql("DELETE FROM cs2002.gb WHERE gb_ymd LIKE '202508%'")
-            Sql("DELETE FROM cs2002.it WHERE it_chart LIKE '151000%'")
-            Sql("DELETE FROM cs2002.ich WHERE ch_chart LIKE '151000%'")
-            Sql("DELETE FROM cs2002.bsh WHERE bsh_chart LIKE '151000%'")
-            Sql("DELETE FROM cs2002.wj WHERE wj_chart LIKE '151000%'")
-            Sql("DELETE FROM cs2002.employee WHERE emp_meonheo LIKE 'L15%'")
-            Sql("DELETE FROM cs2002.bs WHERE bs_dong = '915'")
-            Sql("DELETE FROM cs2002.bsbase WHERE bsb_station = '915'")
+            Exec("DELETE FROM cs2002.sn2025 WHERE sn_ymd LIKE '202508%'")
+            Exec("DELETE FROM cs2002.gb WHERE gb_ymd LIKE '202508%'")
+            Exec("DELETE FROM cs2002.it WHERE it_chart LIKE '151000%'")
+            Exec("DELETE FROM cs2002.ich WHERE ch_chart LIKE '151000%'")
+            Exec("DELETE FROM cs2002.bsh WHERE bsh_chart LIKE '151000%'")
+            Exec("DELETE FROM cs2002.wj WHERE wj_chart LIKE '151000%'")
+            Exec("DELETE FROM cs2002.employee WHERE emp_meonheo LIKE 'L15%'")
+            Exec("DELETE FROM cs2002.bs WHERE bs_dong = '915'")
+            Exec("DELETE FROM cs2002.bsbase WHERE bsb_station = '915'")
         End Sub
 
         Friend Sub Visit(db As String, saup As String, chart As String, ymd As String, chojae As String, Optional yuhyung As String = "04", Optional jinchal As String = "01")
-            Sql("INSERT INTO " & db & ".jr202508 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dd, jr_chojae, jr_suname)" &
+            Exec("INSERT INTO " & db & ".jr202508 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_dd, jr_chojae, jr_suname)" &
                 " VALUES (@p0, '2', @p1, @p2, @p3, @p4, RIGHT(@p4, 2), @p5, @p1)", saup, chart, yuhyung, jinchal, ymd, chojae)
         End Sub
 
         ''' <summary>An order line of the chart's visit (the one visit of the chart in db's jr202508).</summary>
         Friend Sub Line(db As String, chart As String, gu As String, kumak As Double, Optional dc As String = "0")
-            Sql("INSERT INTO " & db & ".jy202508 (jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_ymd, jy_gu, jy_kumak, jy_dc)" &
+            Exec("INSERT INTO " & db & ".jy202508 (jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_ymd, jy_gu, jy_kumak, jy_dc)" &
                 " SELECT jr_auto, jr_saup, jr_weibgu, jr_chart, jr_ymd, @p0, @p1, @p2 FROM " & db & ".jr202508 WHERE jr_chart = @p3", gu, kumak, dc, chart)
         End Sub
 
         Friend Sub Payment(saup As String, weibgu As String, chart As String, ymd As String, sunapgu As String, cash As Double, card As Double)
-            Sql("INSERT INTO cs2002.sn2025 (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_jinchal, sn_ymd, sn_jymd, sn_sunapgu, sn_etc6, sn_cash, sn_card)" &
+            Exec("INSERT INTO cs2002.sn2025 (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_jinchal, sn_ymd, sn_jymd, sn_sunapgu, sn_etc6, sn_cash, sn_card)" &
                 " VALUES (@p0, @p1, @p2, '04', '01', @p3, @p3, @p4, '0', @p5, @p6)", saup, weibgu, chart, ymd, sunapgu, cash, card)
         End Sub
 
         ''' <summary>An admission of unit 01 still in hospital, in room bscode under doctor jinchal.</summary>
         Friend Sub Admission(chart As String, ibymd As String, jinchal As String, bscode As String, Optional yuhyung As String = "04")
-            Sql("INSERT INTO cs2002.it (it_saup, it_chart, it_ibymd, it_gubun, it_jinchal, it_bscode, it_suname) VALUES ('01', @p0, @p1, '1', @p2, @p3, @p0)", chart, ibymd, jinchal, bscode)
-            Sql("INSERT INTO cs2002.ich (ch_itauto, ch_saup, ch_chart, ch_ibymd, ch_startymd, ch_yuhyung, ch_kwamok, ch_jabo, ch_gubun)" &
+            Exec("INSERT INTO cs2002.it (it_saup, it_chart, it_ibymd, it_gubun, it_jinchal, it_bscode, it_suname) VALUES ('01', @p0, @p1, '1', @p2, @p3, @p0)", chart, ibymd, jinchal, bscode)
+            Exec("INSERT INTO cs2002.ich (ch_itauto, ch_saup, ch_chart, ch_ibymd, ch_startymd, ch_yuhyung, ch_kwamok, ch_jabo, ch_gubun)" &
                 " VALUES (LAST_INSERT_ID(), '01', @p0, @p1, @p1, @p2, '01', '0', '0')", chart, ibymd, yuhyung)
-            Sql("INSERT INTO cs2002.bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal, bsh_bscode) VALUES ((SELECT ch_itauto FROM cs2002.ich WHERE ch_chart = @p0), @p0, @p1, @p1, @p2, @p3)", chart, ibymd, jinchal, bscode)
+            Exec("INSERT INTO cs2002.bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal, bsh_bscode) VALUES ((SELECT ch_itauto FROM cs2002.ich WHERE ch_chart = @p0), @p0, @p1, @p1, @p2, @p3)", chart, ibymd, jinchal, bscode)
             Patient(chart)
         End Sub
 
         Friend Sub Patient(chart As String)
-            Sql("INSERT INTO cs2002.wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES (@p0, @p0, 'M', '19700101')", chart)
+            Exec("INSERT INTO cs2002.wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES (@p0, @p0, 'M', '19700101')", chart)
         End Sub
-
-        ''' <summary>The texts of the first sheet of the Excel file at path, joined by "|".</summary>
-        Friend Function ExcelText(path As String) As String
-            Using fs = File.OpenRead(path)
-                Return String.Join("|", From r In New HSSFWorkbook(fs).GetSheetAt(0).Cast(Of NPOI.SS.UserModel.IRow)() From x In r.Cells Select s = x.ToString())
-            End Using
-        End Function
-
-        ''' <summary>The report form shown in the selected tab.</summary>
-        Friend Function Shown(Of T As Form)(main As lanraLio.frmStatMain) As T
-            Return main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().Last()
-        End Function
-
-        ''' <summary>Answers the next save dialog with path (waits for it on a timer while the dialog runs).</summary>
-        Friend Sub SaveAs(path As String)
-            Dim t As New Timer With {.Interval = 200}
-            AddHandler t.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms
-                        Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
-                        Dim dlg = TryCast(owner?.GetValue(f), FileDialog)
-                        If dlg Is Nothing OrElse Not f.Visible Then Continue For
-                        t.Stop()
-                        Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
-                        CType(field("fileNameComboBox"), ComboBox).Text = path
-                        CType(field("openSaveButton"), Button).PerformClick()
-                        Exit For
-                    Next
-                End Sub
-            t.Start()
-        End Sub
-
-        ''' <summary>Waits up to 20 s for a PDF newer than since in the CUPS-PDF folder.</summary>
-        Friend Function NewPdf(since As DateTime) As Boolean
-            Dim dir = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-            For i = 1 To 100
-                If Directory.Exists(dir) AndAlso Directory.GetFiles(dir, "*.pdf").Any(Function(f) File.GetLastWriteTime(f) >= since) Then Return True
-                Threading.Thread.Sleep(200)
-                Application.DoEvents()
-            Next
-            Return False
-        End Function
     End Module
 
     ''' <summary>일일진료실적보고서 with the baselist row 통계/일계표: frmStatDailyReport.</summary>
@@ -118,7 +62,7 @@ Namespace App
             Dim dir = "/tmp/h15b-test"
             Try
                 Clean()
-                Sql("REPLACE INTO cs2002.baselist (bl_gubun, bl_code) VALUES ('통계', '일계표')")
+                Exec("REPLACE INTO cs2002.baselist (bl_gubun, bl_code) VALUES ('통계', '일계표')")
                 Visit("jinryo01", "01", "15100001", "20250812", "1")
                 Visit("jinryo01", "01", "15100002", "20250812", "2")
                 Visit("jinryo01", "01", "15100003", "20250812", "B")
@@ -128,11 +72,11 @@ Namespace App
                 Payment("01", "1", "15100004", "20250805", "1", 0, 20000)
                 Payment("02", "2", "15100003", "20250812", "1", 7000, 0)
                 Admission("15100005", "20250810", "01", "9150101", "05")
-                Sql("INSERT INTO cs2002.bsbase (bsb_index, bsb_station, bsb_stationname) VALUES ('0', '915', '십오병동')")
-                Sql("INSERT INTO cs2002.bs (bs_dong, bs_sil, bs_symd, bs_eymd, bs_bed) VALUES ('915', '0101', '20250801', '20250831', 4)")
+                Exec("INSERT INTO cs2002.bsbase (bsb_index, bsb_station, bsb_stationname) VALUES ('0', '915', '십오병동')")
+                Exec("INSERT INTO cs2002.bs (bs_dong, bs_sil, bs_symd, bs_eymd, bs_bed) VALUES ('915', '0101', '20250801', '20250831', 4)")
 
                 Ui.OpenReport(main, "J0J3000005")
-                Dim f = Shown(Of lanraLio.frmStatDailyReport)(main)
+                Dim f = ReportForm(Of lanraLio.frmStatDailyReport)(main)
                 main.com_saup.SelectedValue = "01"
                 main.dt_sYmd.Value = #8/12/2025#
                 main.btn_mSearch.PerformClick()
@@ -152,26 +96,21 @@ Namespace App
                     Assert.Equal({"", "1", "1", "4", "25.0"}, {c("보험"), c("의료급여"), c("합계"), c("병상수"), c("병상가동율")})
                 End With
 
-                Dim since = DateTime.Now.AddSeconds(-1)
-                main.btn_mPrint.PerformClick()
-                Assert.True(NewPdf(since))
+                Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
 
                 If Directory.Exists(dir) Then Directory.Delete(dir, True)
-                Directory.CreateDirectory(dir)
                 main.btn_mSearch.PerformClick()
-                SaveAs(dir & "/day.xls")
-                main.btn_mExcel.PerformClick()
+                SavesAs(dir & "/day.xls", Sub() main.btn_mExcel.PerformClick())
                 Dim text = ExcelText(dir & "/day_1.xls")
                 Assert.Contains("18,000", text)
                 Assert.Contains("38,000", text)
 
                 main.btn_mSearch.PerformClick()
-                SaveAs(dir & "/day.pdf")
-                main.btn_mPDF.PerformClick()
+                SavesAs(dir & "/day.pdf", Sub() main.btn_mPDF.PerformClick())
                 Assert.True(New FileInfo(dir & "/day_1.pdf").Length > 0)
                 Assert.Empty(Ui.Messages.Where(Function(m) m.Contains("오류")))
             Finally
-                Sql("DELETE FROM cs2002.baselist WHERE bl_gubun = '통계' AND bl_code = '일계표'")
+                Exec("DELETE FROM cs2002.baselist WHERE bl_gubun = '통계' AND bl_code = '일계표'")
                 Clean()
                 main.Close()
             End Try
@@ -183,21 +122,21 @@ Namespace App
             Dim main = Ui.StartMain()
             Try
                 Clean()
-                Sql("REPLACE INTO cs2002.baselist (bl_gubun, bl_code) VALUES ('통계', '일계표')")
+                Exec("REPLACE INTO cs2002.baselist (bl_gubun, bl_code) VALUES ('통계', '일계표')")
                 Visit("jinryo01", "01", "15100001", "20250812", "1")
                 Visit("hjinryo02", "02", "15100004", "20250812", "2")
                 Payment("01", "2", "15100001", "20250812", "1", 1000, 0)   ' 당일수납
                 Payment("01", "2", "15100002", "20250812", "1", 6000, 0)   ' … paid in by bank (sn_tongyn Y)
-                Sql("UPDATE cs2002.sn2025 SET sn_tongyn = 'Y' WHERE sn_chart = '15100002'")
+                Exec("UPDATE cs2002.sn2025 SET sn_tongyn = 'Y' WHERE sn_chart = '15100002'")
                 Payment("01", "1", "15100001", "20250812", "3", 0, 3000)   ' 미불금수납
                 Payment("02", "2", "15100004", "20250812", "2", 2000, 0)   ' 환자미수금수납
                 Payment("01", "2", "15100001", "20250812", "6", 4000, 0)   ' 외래건진
                 Payment("01", "1", "15100001", "20250812", "6", 5000, 0)   ' 입원건진
                 Payment("01", "2", "15100001", "20250812", "5", 9999, 0)   ' refund: left out
-                Sql("INSERT INTO cs2002.gb (gb_ymd, gb_inkumak, gb_etc2) VALUES ('20250812', 7000, '2')")   ' 기타수납
+                Exec("INSERT INTO cs2002.gb (gb_ymd, gb_inkumak, gb_etc2) VALUES ('20250812', 7000, '2')")   ' 기타수납
 
                 Ui.OpenReport(main, "J0J3000005")
-                Dim f = Shown(Of lanraLio.frmStatDailyReport)(main)
+                Dim f = ReportForm(Of lanraLio.frmStatDailyReport)(main)
                 main.com_saup.SelectedValue = "00"
                 main.dt_sYmd.Value = #8/12/2025#
                 main.btn_mSearch.PerformClick()
@@ -212,7 +151,7 @@ Namespace App
                     Assert.Equal({"7", "28,000"}, {c(6, "건수"), c(6, "수납합계")})
                 End With
             Finally
-                Sql("DELETE FROM cs2002.baselist WHERE bl_gubun = '통계' AND bl_code = '일계표'")
+                Exec("DELETE FROM cs2002.baselist WHERE bl_gubun = '통계' AND bl_code = '일계표'")
                 Clean()
                 main.Close()
             End Try

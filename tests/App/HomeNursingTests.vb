@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.IO
 Imports Xunit
 
 Namespace App
@@ -8,14 +7,14 @@ Namespace App
         ''' <summary>A home visit (chojae B) of unit 01 by nurses L15001 and L15002, its lines and its receipt.</summary>
         Private Shared Sub Rows()
             Visit("jinryo01", "01", "15100001", "20250812", "B")
-            Sql("UPDATE jinryo01.jr202508 SET jr_etc19 = CONCAT('X', 'L15001/L15002', CHAR(9), 'x') WHERE jr_chart = '15100001'")
+            Exec("UPDATE jinryo01.jr202508 SET jr_etc19 = CONCAT('X', 'L15001/L15002', CHAR(9), 'x') WHERE jr_chart = '15100001'")
             Line("jinryo01", "15100001", "1", 10000)
             Line("jinryo01", "15100001", "2", 2000)
             Line("jinryo01", "15100001", "5", 900)
-            Sql("INSERT INTO cs2002.sn2025 (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_jinchal, sn_ymd, sn_jymd, sn_sunapgu, sn_etc6," &
+            Exec("INSERT INTO cs2002.sn2025 (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_jinchal, sn_ymd, sn_jymd, sn_sunapgu, sn_etc6," &
                 " sn_chongkumak, sn_chungkumak, sn_boninkumak, sn_bigupkumak, sn_cash, sn_card)" &
                 " VALUES ('01', '2', '15100001', '04', '01', '20250812', '20250812', '1', '0', 12000, 7000, 5000, 2000, 3000, 2000)")
-            Sql("INSERT INTO cs2002.employee (emp_code, emp_name, emp_bcode, emp_ymd, emp_meonheo) VALUES ('L15001', '간호가', '30', '20250101', 'L15001')")
+            Exec("INSERT INTO cs2002.employee (emp_code, emp_name, emp_bcode, emp_ymd, emp_meonheo) VALUES ('L15001', '간호가', '30', '20250101', 'L15001')")
         End Sub
 
         Private Shared Function Open(main As lanraLio.frmStatMain) As lanraLio.frmStatHomeNursing
@@ -23,7 +22,7 @@ Namespace App
             main.com_saup.SelectedValue = "01"
             main.dt_sYmd.Value = #8/1/2025#
             main.dt_eYmd.Value = #8/31/2025#
-            Return Shown(Of lanraLio.frmStatHomeNursing)(main)
+            Return ReportForm(Of lanraLio.frmStatHomeNursing)(main)
         End Function
 
         <Fact>
@@ -45,15 +44,9 @@ Namespace App
                     Assert.Equal({"2025-08-12", "1", "1", "2"}, {.Cells(4, 0).Text, .Cells(4, 1).Text, .Cells(4, 2).Text, .Cells(4, 3).Text})
                 End With
 
-                Dim since = DateTime.Now.AddSeconds(-1)
-                main.btn_mPrint.PerformClick()
-                Assert.True(NewPdf(since))
+                Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
 
-                Directory.CreateDirectory(Path.GetDirectoryName(xls))
-                File.Delete(xls)
-                SaveAs(xls)
-                main.btn_mExcel.PerformClick()
-                Assert.Contains("L15001(간호가)", ExcelText(xls))
+                Assert.Contains("L15001(간호가)", ExcelText(SavesAs(xls, Sub() main.btn_mExcel.PerformClick())))
             Finally
                 Clean()
                 main.Close()
@@ -72,7 +65,7 @@ Namespace App
                 Clean()
                 Rows()
                 Visit("jinryo01", "01", "15100002", "20250813", "C")   ' 차상위2종장애인: 14%, paid by 장애인기금
-                Sql("UPDATE jinryo01.jr202508 SET jr_gongsang = 'F' WHERE jr_chart = '15100002'")
+                Exec("UPDATE jinryo01.jr202508 SET jr_gongsang = 'F' WHERE jr_chart = '15100002'")
                 Line("jinryo01", "15100002", "1", 10000)
                 Dim f = Open(main)
                 f.sprList.ActiveSheetIndex = 1

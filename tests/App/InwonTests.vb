@@ -1,4 +1,3 @@
-Imports System.IO
 Imports Xunit
 
 Namespace App
@@ -18,7 +17,7 @@ Namespace App
                 Admission("15100005", "20250810", "01", "1010101", "08")
 
                 Ui.OpenReport(main, "J0J2000028")
-                Dim f = Shown(Of lanraLio.frmTongInwon)(main)
+                Dim f = ReportForm(Of lanraLio.frmTongInwon)(main)
                 main.com_saup.SelectedValue = "01"
                 main.dt_sYmd.Value = #8/1/2025#
                 main.dt_eYmd.Value = #8/31/2025#
@@ -33,15 +32,9 @@ Namespace App
                     Assert.Equal({"1", "22", "0", "22"}, {c("08", "실인원(입원)"), c("08", "연인원(입원)"), c("08", "실인원(외래)"), c("08", "연인원")})
                 End With
 
-                Dim since = DateTime.Now.AddSeconds(-1)
-                main.btn_mPrint.PerformClick()
-                Assert.True(NewPdf(since))
+                Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
 
-                Directory.CreateDirectory(Path.GetDirectoryName(xls))
-                File.Delete(xls)
-                SaveAs(xls)
-                main.btn_mExcel.PerformClick()
-                Assert.Contains("08 산재", ExcelText(xls))
+                Assert.Contains("08 산재", ExcelText(SavesAs(xls, Sub() main.btn_mExcel.PerformClick())))
             Finally
                 Clean()
                 main.Close()
@@ -55,11 +48,11 @@ Namespace App
             Try
                 Clean()
                 Admission("15100005", "20250810", "01", "9010101", "08")
-                Sql("INSERT INTO cs2002.bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal, bsh_bscode)" &
+                Exec("INSERT INTO cs2002.bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal, bsh_bscode)" &
                     " SELECT bsh_itauto, bsh_chart, bsh_ibymd, '20250820', '01', '9020101' FROM cs2002.bsh WHERE bsh_chart = '15100005'")
 
                 Ui.OpenReport(main, "J0J2000028")
-                Dim f = Shown(Of lanraLio.frmTongInwon)(main)
+                Dim f = ReportForm(Of lanraLio.frmTongInwon)(main)
                 main.com_saup.SelectedValue = "01"
                 main.dt_sYmd.Value = #8/1/2025#
                 main.dt_eYmd.Value = #8/31/2025#

@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.Reflection
 Imports MySql.Data.MySqlClient
 Imports Xunit
 Imports pelnodexModCommon.modCommon
@@ -37,24 +36,13 @@ Namespace App
             Exec("DELETE FROM jinryo01.js202506 WHERE js_chart BETWEEN @s AND @e")
         End Sub
 
-        ''' <summary>The report form shown in the selected tab.</summary>
-        Private Shared Function Report(Of T As Form)(main As lanraLio.frmStatMain) As T
-            Return main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().First()
-        End Function
-
-        ''' <summary>Raises a control's event as the user's action does (OnDropDown, OnKeyDown, ...).</summary>
-        Private Shared Sub Raise(target As Control, onEvent As String, e As EventArgs)
-            target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-            Application.DoEvents()
-        End Sub
-
         <Fact>
         Public Sub LayoutSavedComesBackOnReopenAndResetForgetsIt()
             Dim main = Ui.StartMain()
             Ui.OpenReport(main, "J0J2000002")
-            Dim home As Point = Report(Of lanraLio.frmTongSK)(main).TongGraph1.Location
+            Dim home As Point = ReportForm(Of lanraLio.frmTongSK)(main).TongGraph1.Location
             Try
-                Report(Of lanraLio.frmTongSK)(main).TongGraph1.Left = home.X + 300
+                ReportForm(Of lanraLio.frmTongSK)(main).TongGraph1.Left = home.X + 300
                 main.btn화면저장.PerformClick()
                 Assert.Equal({"저장 되었습니다."}, Ui.Messages)
                 main.Close()
@@ -62,14 +50,14 @@ Namespace App
                 main = Ui.StartMain()
                 Ui.OpenReport(main, "J0J3000002")
                 Ui.OpenReport(main, "J0J2000002")
-                Assert.Equal(home.X + 300, Report(Of lanraLio.frmTongSK)(main).TongGraph1.Left)
+                Assert.Equal(home.X + 300, ReportForm(Of lanraLio.frmTongSK)(main).TongGraph1.Left)
                 main.btn화면초기화.PerformClick()
                 Assert.Equal({"초기화 되었습니다."}, Ui.Messages)
                 main.Close()
 
                 main = Ui.StartMain()
                 Ui.OpenReport(main, "J0J2000002")
-                Assert.Equal(home, Report(Of lanraLio.frmTongSK)(main).TongGraph1.Location)
+                Assert.Equal(home, ReportForm(Of lanraLio.frmTongSK)(main).TongGraph1.Location)
             Finally
                 main.Close()
                 Dim s As New Global.My.MySettings
@@ -90,10 +78,10 @@ Namespace App
                 main.dt_sYmd.Value = #6/1/2025#
                 main.dt_eYmd.Value = #6/30/2025#
                 main.btn_mSearch.PerformClick()
-                Dim g = Report(Of lanraLio.frmTongSK)(main).TongGraph1
+                Dim g = ReportForm(Of lanraLio.frmTongSK)(main).TongGraph1
 
                 g.SharedChkChecked = True
-                Dim view = Report(Of lanraLio.frmTongSK)(main).sprList.Controls.OfType(Of pelnodexModComSpread.ChartView)().Single()
+                Dim view = ReportForm(Of lanraLio.frmTongSK)(main).sprList.Controls.OfType(Of pelnodexModComSpread.ChartView)().Single()
                 Assert.True(view.Visible)
                 Assert.Equal({"J00", "K30"}, view.Data.Categories)
                 Assert.Equal({2.0F, 1.0F}, view.Data.Series(0).Values)
@@ -103,7 +91,7 @@ Namespace App
                 Assert.Equal(pelnodexModComSpread.SpreadGraphController.KindOfSeries.Line, view.Data.Kind)
 
                 g.txtValue.Text = "1"
-                Raise(g.txtValue, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                PressEnter(g.txtValue)
                 Assert.Equal({"J00"}, view.Data.Categories)
             Finally
                 main.Close()
@@ -121,8 +109,8 @@ Namespace App
 
                 Assert.Equal("한방약수가통계", main.Tab_Main.SelectedTab.Text)
                 Assert.True(main.opt_Hanbang.Checked)
-                Assert.True(Report(Of lanraLio.frmTongSA)(main).pnlCode1_H.Visible)
-                Assert.False(Report(Of lanraLio.frmTongSA)(main).pnlCode1_Y.Visible)
+                Assert.True(ReportForm(Of lanraLio.frmTongSA)(main).pnlCode1_H.Visible)
+                Assert.False(ReportForm(Of lanraLio.frmTongSA)(main).pnlCode1_Y.Visible)
             Finally
                 main.Close()
             End Try
@@ -133,7 +121,7 @@ Namespace App
             Dim main = Ui.StartMain()
             Try
                 Ui.OpenReport(main, "J0J2000006")
-                Dim old = Report(Of lanraLio.frmTongOld)(main)
+                Dim old = ReportForm(Of lanraLio.frmTongOld)(main)
                 main.opt_We.Checked = True
                 Assert.False(old.lblcrit.Visible Or old.pnlIbGubun.Visible)
                 main.opt_Ib.Checked = True
@@ -177,7 +165,7 @@ Namespace App
                 Assert.False(main.txt_sChart.ReadOnly)
                 main.txt_sChart.Text = "16000001"
                 main.txt_eChart.Text = "99"
-                Raise(main.txt_eChart, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                PressEnter(main.txt_eChart)
                 Assert.Equal("00000099", main.txt_eChart.Text)
 
                 main.chk_All.Checked = True

@@ -14,7 +14,7 @@ Namespace App
             main.com_saup.SelectedValue = saup
             main.dt_sYmd.Value = #8/12/2025#
             main.dt_eYmd.Value = #8/12/2025#
-            Return Shown(Of lanraLio.frmReportDay)(main)
+            Return ReportForm(Of lanraLio.frmReportDay)(main)
         End Function
 
         Private Shared Sub Rows()
@@ -40,9 +40,7 @@ Namespace App
                 Assert.Equal({"13,000", "5,000", "18,000"}, {Cell(f, 1, 2), Cell(f, 3, 2), Cell(f, 5, 2)})   ' 현금, 카드, 외래 수납액
                 Assert.Equal({"3", "1", "1", "1", "1"}, {Cell(f, 11, 2), Cell(f, 12, 2), Cell(f, 13, 2), Cell(f, 14, 2), Cell(f, 11, 1)})
 
-                Dim since = DateTime.Now.AddSeconds(-1)
-                main.btn_mPrint.PerformClick()
-                Assert.True(NewPdf(since))
+                Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Finally
                 Clean()
                 main.Close()
@@ -83,7 +81,7 @@ Namespace App
             Dim main = Ui.StartMain()
             Dim saved = Function() CStr(My_SELECT(myCon, "SELECT bl_etc1 FROM baselist WHERE bl_gubun = 'STA' AND bl_code = 'EMRSILJUK'", "cs2002").Rows.Cast(Of DataRow)().Select(Function(r) r(0)).FirstOrDefault())
             Try
-                Sql("DELETE FROM cs2002.baselist WHERE bl_gubun = 'STA' AND bl_code = 'EMRSILJUK'")
+                Exec("DELETE FROM cs2002.baselist WHERE bl_gubun = 'STA' AND bl_code = 'EMRSILJUK'")
                 Dim f = Open(main, "01")
                 Dim cells = f.SprSanction.Sheets(0).Cells
                 f.chkSanction.Checked = True
@@ -113,7 +111,7 @@ Namespace App
                 Assert.Equal("결재란을 입력하세요.!!", Ui.Messages.Last())
                 Assert.Equal("팀장|원무과장|총무과장|부 장|", saved())
             Finally
-                Sql("DELETE FROM cs2002.baselist WHERE bl_gubun = 'STA' AND bl_code = 'EMRSILJUK'")
+                Exec("DELETE FROM cs2002.baselist WHERE bl_gubun = 'STA' AND bl_code = 'EMRSILJUK'")
                 main.Close()
             End Try
         End Sub
@@ -133,7 +131,7 @@ Namespace App
                 Line("jinryo01", "15100001", "5", 900)         ' deleted, not billed
                 Line("jinryo01", "15100001", "1", 5000, "1")   ' cancelled
                 Visit("jinryo01", "01", "15100002", "20250812", "1")
-                Sql("UPDATE jinryo01.jr202508 SET jr_weibgu = '1' WHERE jr_chart = '15100002'")
+                Exec("UPDATE jinryo01.jr202508 SET jr_weibgu = '1' WHERE jr_chart = '15100002'")
                 Line("jinryo01", "15100002", "1", 20000)       ' inpatient: 20% share
                 Visit("hjinryo02", "02", "15100004", "20250812", "2")
                 Line("hjinryo02", "15100004", "3", 1000)       ' 100/100, all the patient's

@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Linq
 Imports MySql.Data.MySqlClient
-Imports NPOI.HSSF.UserModel
 Imports pelnodexModCommon.modCommon
 Imports Xunit
 
@@ -31,7 +30,7 @@ Namespace App
             Ui.OpenReport(main, "J0J3000002")
             SetPeriod(main)
             main.btn_mSearch.PerformClick()
-            Dim sh = Report(Of lanraLio.frmTongSunap)(main).sprList.Sheets(0)
+            Dim sh = ReportForm(Of lanraLio.frmTongSunap)(main).sprList.Sheets(0)
             Assert.Equal({"01 사업자 ", "2025-05-15", "1", "", "5,000"}, Cells(sh, 2, "사업자", "날짜", "건수", "요양비용총액", "현금수납"))
             Assert.Equal({"3", "70,000", "15,000", "15,000", "8,000"}, Cells(sh, 6, "건수", "요양비용총액", "현금수납", "카드수납", "미수발생금"))
             Assert.Equal({"3", "100,000", "20,000", "42,000"}, Cells(sh, 7, "건수", "요양비용총액", "현금수납", "미수발생금"))
@@ -45,9 +44,9 @@ Namespace App
             Ui.OpenReport(main, "J0J3000002")
             SetPeriod(main)
             main.btn_mSearch.PerformClick()
-            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
-            Dim book = SavedExcel(main, "sunap.xls")
-            Assert.Contains("170,000", RowTexts(book, 9))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
+            Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_sunap.xls"), Sub() main.btn_mExcel.PerformClick())
+            Assert.Contains("170,000", ExcelTexts(xls, row:=9))
             main.Close()
         End Sub
 
@@ -63,7 +62,7 @@ Namespace App
             Ui.OpenReport(main, "J0J3000002")
             SetPeriod(main)
             main.com_saup.SelectedValue = "01"
-            Dim f = Report(Of lanraLio.frmTongSunap)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSunap)(main)
             main.btn_mSearch.PerformClick()
             Assert.Equal({"2025-05-26", "2", "", "2,000", "-1,000"}, Cells(f.sprList.Sheets(0), 3, "날짜", "건수", "요양비용총액", "현금수납", "카드수납"))
             f.chk_Mid.Checked = True
@@ -80,7 +79,7 @@ Namespace App
             Ui.OpenReport(main, "J0J3000003")
             SetPeriod(main)
             main.btn_mSearch.PerformClick()
-            Dim sh = Report(Of lanraLio.frmTongMSL)(main).sprList.Sheets(0)
+            Dim sh = ReportForm(Of lanraLio.frmTongMSL)(main).sprList.Sheets(0)
             Assert.Equal({"15000002", "일    반", "나일오", "8,000", "5,000"}, Cells(sh, 0, "차트번호", "유형", "수진자명", "미수발생금액", "미수수납금액"))
             Assert.Equal({"15000003", "30,000"}, Cells(sh, 1, "차트번호", "미수발생금액"))
             Assert.Equal({"15000004", "12,000"}, Cells(sh, 2, "차트번호", "미수발생금액"))
@@ -94,10 +93,10 @@ Namespace App
             Ui.OpenReport(main, "J0J3000003")
             SetPeriod(main)
             main.btn_mSearch.PerformClick()
-            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.Contains("출력하시겠습니까?", Ui.Messages)
-            Dim book = SavedExcel(main, "misu.xls")
-            Assert.Contains("50,000", RowTexts(book, 6))
+            Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_misu.xls"), Sub() main.btn_mExcel.PerformClick())
+            Assert.Contains("50,000", ExcelTexts(xls, row:=6))
             main.Close()
         End Sub
 
@@ -109,7 +108,7 @@ Namespace App
             Ui.OpenReport(main, "J0J3000003")
             SetPeriod(main)
             main.btn_mSearch.PerformClick()
-            Dim f = Report(Of lanraLio.frmTongMSL)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongMSL)(main)
             f.CategoryCheckBox.Checked = True
             Dim sh = f.sprList.Sheets(1)
             Dim cols = {"이전잔액", "미수발생금액", "미수수납금액", "현재잔액", "증감액"}
@@ -129,7 +128,7 @@ Namespace App
             Ui.OpenReport(main, "J0J3000004")
             SetPeriod(main)
             main.btn_mSearch.PerformClick()
-            Dim sh = Report(Of lanraLio.frmTongSunapSum)(main).sprList.Sheets(0)
+            Dim sh = ReportForm(Of lanraLio.frmTongSunapSum)(main).sprList.Sheets(0)
             ' 1501: share 15,000 less 13,000 received leaves 2,000 unpaid.
             Assert.Equal({"15000001", "2025-05-05", "50,000", "15,000", "13,000", "2,000"}, Cells(sh, 0, "차트번호", "수납일자", "총진료비", "본인부담금", "수납액", "미납금"))
             Assert.Equal({"01사업자 =======> ", "70,000", "30,000", "25,000", "10,000"}, Cells(sh, 2, "구분", "총진료비", "급여본인", "수납액", "미납금"))
@@ -143,9 +142,9 @@ Namespace App
             Ui.OpenReport(main, "J0J3000004")
             SetPeriod(main)
             main.btn_mSearch.PerformClick()
-            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
-            Dim book = SavedExcel(main, "sunapsum.xls")
-            Assert.Contains("170,000", RowTexts(book, 8))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
+            Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_sunapsum.xls"), Sub() main.btn_mExcel.PerformClick())
+            Assert.Contains("170,000", ExcelTexts(xls, row:=8))
             main.Close()
         End Sub
 
@@ -156,7 +155,7 @@ Namespace App
             Dim main = Ui.StartMain()
             Ui.OpenReport(main, "J0J3000004")
             SetPeriod(main)
-            Dim f = Report(Of lanraLio.frmTongSunapSum)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSunapSum)(main)
             f.Opt_Jip.Checked = True
             f.Opt_Month.Checked = True
             main.btn_mSearch.PerformClick()
@@ -171,7 +170,7 @@ Namespace App
             Ui.OpenReport(main, "J0J3000004")
             SetPeriod(main)
             main.btn_mSearch.PerformClick()
-            Dim f = Report(Of lanraLio.frmTongSunapSum)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSunapSum)(main)
             Dim user = lanraLio.modTong.CurrentUserRecord
             Try
                 lanraLio.modTong.CurrentUserRecord.aInsert = "0"
@@ -226,11 +225,6 @@ Namespace App
 
         ' ---------------------------------------------------------------- helpers
 
-        ''' <summary>The report form inside the selected tab.</summary>
-        Private Shared Function Report(Of T As Form)(main As lanraLio.frmStatMain) As T
-            Return main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().First()
-        End Function
-
         Private Shared Sub SetPeriod(main As lanraLio.frmStatMain)
             main.dt_sYmd.Value = New Date(2025, 5, 1)
             main.dt_eYmd.Value = New Date(2025, 5, 31)
@@ -242,67 +236,11 @@ Namespace App
             Return tags.Select(Function(t) sh.Cells(row, sh.Columns(t).Index).Text).ToArray()
         End Function
 
-        ''' <summary>Runs act and tells whether a new PDF came out of the CUPS-PDF printer within 20 s.</summary>
-        Private Shared Function Printed(act As Action) As Boolean
-            Dim dir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-            Dim before = If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), {})
-            act()
-            Dim until = Date.Now.AddSeconds(20)
-            While Date.Now < until
-                If Directory.Exists(dir) AndAlso Directory.GetFiles(dir, "*.pdf").Except(before).Any() Then Return True
-                Threading.Thread.Sleep(200)
-            End While
-            Return False
-        End Function
-
-        ''' <summary>Clicks 엑셀, answers the save dialog with a scratch file of that name and reads it back.</summary>
-        Private Shared Function SavedExcel(main As lanraLio.frmStatMain, name As String) As HSSFWorkbook
-            Dim file = Path.Combine(Path.GetTempPath(), "h15a_" & name)
-            If IO.File.Exists(file) Then IO.File.Delete(file)
-            Using t As New Timer With {.Interval = 100}
-                AddHandler t.Tick,
-                    Sub()
-                        Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
-                        If dlg Is Nothing Then Return
-                        t.Stop()
-                        dlg.Controls.OfType(Of ComboBox).First(Function(c) Not c.Text.Contains("(*.")).Text = file
-                        dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
-                    End Sub
-                t.Start()
-                main.btn_mExcel.PerformClick()
-            End Using
-            Using s = IO.File.OpenRead(file)
-                Return New HSSFWorkbook(s)
-            End Using
-        End Function
-
-        Private Shared Function RowTexts(book As HSSFWorkbook, row As Integer) As String()
-            Return book.GetSheetAt(0).GetRow(row).Cells.Select(Function(c) c.ToString()).ToArray()
-        End Function
-
-        Private Shared Sub Exec(sql As String, ParamArray values() As Object)
-            Using cmd As New MySqlCommand(sql, myCon)
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Sub
-
         Private Shared Function Scalar(sql As String) As Object
             Using cmd As New MySqlCommand(sql, myCon)
                 Return cmd.ExecuteScalar()
             End Using
         End Function
-
-        ''' <summary>Inserts rows (one array of values each) into table's columns, as parameters.</summary>
-        Private Shared Sub Insert(table As String, columns As String, ParamArray rows()() As Object)
-            Dim n = columns.Split(","c).Length
-            For Each row In rows
-                Exec("INSERT INTO " & table & " (" & columns & ") VALUES (" &
-                     String.Join(",", Enumerable.Range(0, n).Select(Function(i) "@p" & i)) & ")", row)
-            Next
-        End Sub
 
         Private Shared Sub Cleanup()
             Exec("DELETE FROM cs2002.sn2025 WHERE sn_chart BETWEEN '15000001' AND '15000099'")

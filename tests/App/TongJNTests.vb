@@ -8,15 +8,7 @@ Namespace App
     ''' non-covered, "3" paid in full by the patient, "5" not charged.
     ''' </summary>
     Public Class TongJNTests
-        Implements IDisposable
-
-        Public Sub New()
-            ClearRows()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            ClearRows()
-        End Sub
+        Inherits ClearsRowsBeforeAndAfterEachTest
 
         ''' <summary>An outpatient of unit 01 seen on 04-03 by doctor 01, with the given lines.</summary>
         Private Shared Sub AddOutpatient(ParamArray lines() As String)
@@ -28,10 +20,7 @@ Namespace App
         End Sub
 
         Private Function Open(code As String) As lanraLio.frmStatMain
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, code)
-            main.dt_sYmd.Value = #4/1/2025#
-            main.dt_eYmd.Value = #4/30/2025#
+            Dim main = OpenInApril(code)
             main.opt_We.Checked = True
             ReportForm(Of lanraLio.frmTongJN)(main).opt_Jin.Checked = True
             Return main
@@ -131,7 +120,7 @@ Namespace App
             AddOutpatient("01///10000@01")
             Dim main = Open("J0J2000007")
             main.btn_mSearch.PerformClick()
-            Assert.True(PrintsPdf(Sub() main.btn_mPrint.PerformClick()))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             main.Close()
         End Sub
 

@@ -7,36 +7,11 @@ Namespace App
     ''' with no postcode.
     ''' </summary>
     Public Class TongLCTests
-        Implements IDisposable
-
-        Public Sub New()
-            ClearRows()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            ClearRows()
-        End Sub
+        Inherits ClearsRowsBeforeAndAfterEachTest
 
         Private Function Open(code As String, Optional seed As Boolean = True) As lanraLio.frmStatMain
-            Dim main = Ui.StartMain()
-            If seed Then
-                AddPatient("14000001", "8501011234567", "06234")
-                AddPatient("14000002", "9505052234567", "48058")
-                AddPatient("14000003", "1503033234567", "")
-                AddVisit("jinryo01", "01", "2", "14000001", "01", "03")
-                AddVisit("jinryo01", "01", "2", "14000001", "01", "10")
-                AddVisit("jinryo01", "01", "2", "14000002", "01", "05")
-                AddVisit("jinryo01", "01", "2", "14000003", "01", "07", "1")
-                AddVisit("hjinryo02", "02", "2", "14000003", "11", "08")
-            End If
-            Ui.OpenReport(main, code)
-            main.dt_sYmd.Value = #4/1/2025#
-            main.dt_eYmd.Value = #4/30/2025#
-            Return main
-        End Function
-
-        Private Shared Function Row(sheet As FarPoint.Win.Spread.SheetView, r As Integer, Optional last As Integer = 5) As String
-            Return String.Join("|", Enumerable.Range(0, last + 1).Select(Function(c) sheet.Cells(r, c).Text))
+            If seed Then AddAprilVisits(14000001, "")
+            Return OpenInApril(code)
         End Function
 
         <Fact>
@@ -45,15 +20,15 @@ Namespace App
             main.btn_mSearch.PerformClick()
             Dim sheet = ReportForm(Of lanraLio.frmTongLC)(main).sprList.Sheets(0)
             Assert.Equal(3, sheet.RowCount)
-            Assert.Equal("001|서울특별시|2|0|0|2", Row(sheet, 0))
-            Assert.Equal("011|부산광역시|0|1|0|1", Row(sheet, 1))
-            Assert.Equal(" 합 계||2|1|0|3", Row(sheet, 2))
+            Assert.Equal("001|서울특별시|2|0|0|2", RowText(sheet, 0, 5))
+            Assert.Equal("011|부산광역시|0|1|0|1", RowText(sheet, 1, 5))
+            Assert.Equal(" 합 계||2|1|0|3", RowText(sheet, 2, 5))
 
             Ui.OpenReport(main, "J0J2000023")
             Assert.Equal("02", main.com_saup.SelectedValue)
             main.btn_mSearch.PerformClick()
             sheet = ReportForm(Of lanraLio.frmTongLC)(main).sprList.Sheets(0)
-            Assert.Equal("999|기   타|1|0|0|1", Row(sheet, 0))
+            Assert.Equal("999|기   타|1|0|0|1", RowText(sheet, 0, 5))
             main.Close()
         End Sub
 
@@ -61,7 +36,7 @@ Namespace App
         Public Sub PrintSendsTheRegionSheetToThePrinter()
             Dim main = Open("J0J2000005")
             main.btn_mSearch.PerformClick()
-            Assert.True(PrintsPdf(Sub() main.btn_mPrint.PerformClick()))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.Empty(Ui.Messages)
             main.Close()
         End Sub
@@ -94,12 +69,12 @@ Namespace App
             main.btn_mSearch.PerformClick()
             Dim lc = ReportForm(Of lanraLio.frmTongLC)(main)
             lc.Opt_inwon.Checked = True
-            Assert.Equal("001|서울특별시|1|0|0|1", Row(lc.sprList.Sheets(0), 0))
+            Assert.Equal("001|서울특별시|1|0|0|1", RowText(lc.sprList.Sheets(0), 0, 5))
 
             lc.chk_Old.Checked = True
             ' Columns: region, 10대 <, 10대, 20대, 30대, 40대, 50대, 60대 >, 기타, 합계.
-            Assert.Equal("서울특별시|0|0|0|0|1|0|0|0|1", Row(lc.sprList.Sheets(2), 0, 9))
-            Assert.Equal("부산광역시|0|0|1|0|0|0|0|0|1", Row(lc.sprList.Sheets(2), 1, 9))
+            Assert.Equal("서울특별시|0|0|0|0|1|0|0|0|1", RowText(lc.sprList.Sheets(2), 0, 9))
+            Assert.Equal("부산광역시|0|0|1|0|0|0|0|0|1", RowText(lc.sprList.Sheets(2), 1, 9))
             main.Close()
         End Sub
 
@@ -118,7 +93,7 @@ Namespace App
             lc.opt_Te.Checked = True
             main.btn_mSearch.PerformClick()
             Assert.Equal(2, lc.sprList.Sheets(0).RowCount)
-            Assert.Equal("001|서울특별시|1|0|0|1", Row(lc.sprList.Sheets(0), 0))
+            Assert.Equal("001|서울특별시|1|0|0|1", RowText(lc.sprList.Sheets(0), 0, 5))
             main.Close()
         End Sub
     End Class

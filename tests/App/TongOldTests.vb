@@ -7,37 +7,13 @@ Namespace App
     ''' unit 02 a boy of 10.
     ''' </summary>
     Public Class TongOldTests
-        Implements IDisposable
-
-        Public Sub New()
-            ClearRows()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            ClearRows()
-        End Sub
+        Inherits ClearsRowsBeforeAndAfterEachTest
 
         Private Function Open(code As String, Optional seed As Boolean = True) As lanraLio.frmStatMain
-            Dim main = Ui.StartMain()
-            If seed Then
-                AddPatient("14000021", "8501011234567", "06234")
-                AddPatient("14000022", "9505052234567", "48058")
-                AddPatient("14000023", "1503033234567", "06234")
-                AddVisit("jinryo01", "01", "2", "14000021", "01", "03")
-                AddVisit("jinryo01", "01", "2", "14000021", "01", "10")
-                AddVisit("jinryo01", "01", "2", "14000022", "01", "05")
-                AddVisit("jinryo01", "01", "2", "14000023", "01", "07", "1")
-                AddVisit("hjinryo02", "02", "2", "14000023", "11", "08")
-            End If
-            Ui.OpenReport(main, code)
-            main.dt_sYmd.Value = #4/1/2025#
-            main.dt_eYmd.Value = #4/30/2025#
+            If seed Then AddAprilVisits(14000021, "06234")
+            Dim main = OpenInApril(code)
             main.opt_We.Checked = True
             Return main
-        End Function
-
-        Private Shared Function Row(sheet As FarPoint.Win.Spread.SheetView, r As Integer, last As Integer) As String
-            Return String.Join("|", Enumerable.Range(0, last + 1).Select(Function(c) sheet.Cells(r, c).Text))
         End Function
 
         <Fact>
@@ -46,17 +22,17 @@ Namespace App
             main.btn_mSearch.PerformClick()
             Dim sheet = ReportForm(Of lanraLio.frmTongOld)(main).sprList.Sheets(0)
             ' Columns: band, 남성, 여성, 기타, 합계; the last row holds the totals.
-            Assert.Equal("2 0   대|0|1|0|1", Row(sheet, 4, 4))
-            Assert.Equal("4 0   대|2|0|0|2", Row(sheet, 6, 4))
-            Assert.Equal("총합계|2|1|0|3", Row(sheet, 12, 4))
+            Assert.Equal("2 0   대|0|1|0|1", RowText(sheet, 4, 4))
+            Assert.Equal("4 0   대|2|0|0|2", RowText(sheet, 6, 4))
+            Assert.Equal("총합계|2|1|0|3", RowText(sheet, 12, 4))
 
             Ui.OpenReport(main, "J0J2000024")
             Assert.Equal("02", main.com_saup.SelectedValue)
             main.opt_We.Checked = True
             main.btn_mSearch.PerformClick()
             sheet = ReportForm(Of lanraLio.frmTongOld)(main).sprList.Sheets(0)
-            Assert.Equal("1 0   대|1|0|0|1", Row(sheet, 3, 4))
-            Assert.Equal("총합계|1|0|0|1", Row(sheet, 12, 4))
+            Assert.Equal("1 0   대|1|0|0|1", RowText(sheet, 3, 4))
+            Assert.Equal("총합계|1|0|0|1", RowText(sheet, 12, 4))
             main.Close()
         End Sub
 
@@ -64,7 +40,7 @@ Namespace App
         Public Sub PrintSendsTheSheetToThePrinter()
             Dim main = Open("J0J2000006")
             main.btn_mSearch.PerformClick()
-            Assert.True(PrintsPdf(Sub() main.btn_mPrint.PerformClick()))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             main.Close()
         End Sub
 

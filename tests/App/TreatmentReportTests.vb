@@ -1,8 +1,6 @@
 Imports System.IO
 Imports System.Linq
 Imports System.Reflection
-Imports MySql.Data.MySqlClient
-Imports NPOI.HSSF.UserModel
 Imports pelnodexModCommon.modCommon
 Imports Xunit
 
@@ -29,22 +27,22 @@ Namespace App
         <Fact>
         Public Sub Sangbyung_SearchPrintExcel()
             Dim main = Open("J0J2000002", "01")
-            Dim f = Report(Of lanraLio.frmTongSK)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSK)(main)
 
             main.btn_mSearch.PerformClick()
 
             ' One row per code and department, counted per visit; T13B2 twice in two departments.
             Assert.Equal({"T13A1|일삼감기|01,  내과|3", "T13B2|일삼두통|01,  내과|1", "T13B2|일삼두통|03,  정신건강의학과|1"}, Rows(f.sprList.Sheets(0), 4).Take(3))
             Assert.Equal("5", f.sprList.Sheets(0).Cells(3, 3).Text)
-            Assert.NotNull(Printed(Sub() main.btn_mPrint.PerformClick()))
-            Assert.Contains("일삼두통", Xls(SaveAs(Sub() main.btn_mExcel.PerformClick(), "sk.xls")))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
+            Assert.Contains("일삼두통", ExcelText(SavesAs(Scratch("sk.xls"), Sub() main.btn_mExcel.PerformClick())))
             main.Close()
         End Sub
 
         <Fact>
         Public Sub SangbyungHanbang_CountsOnlyTheCodePickedInTheSearch()
             Dim main = Open("J0J2000020", "02")
-            Dim f = Report(Of lanraLio.frmTongSK)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSK)(main)
             f.chk_All.Checked = False
 
             Seek(Sub() Click(f.txt_Input.ButtonCustom), "T13", 0)
@@ -58,7 +56,7 @@ Namespace App
         <Fact>
         Public Sub Sangbyung_MainDiagnosesAndPatientList()
             Dim main = Open("J0J2000002", "01")
-            Dim f = Report(Of lanraLio.frmTongSK)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSK)(main)
 
             ' 주상병 drops the secondary T13B2 of 13000001.
             f.opt_mSkcode.Checked = True
@@ -79,7 +77,7 @@ Namespace App
         <Fact>
         Public Sub Sangbyung_NoCodeChosen_SaysSo()
             Dim main = Open("J0J2000002", "01")
-            Dim f = Report(Of lanraLio.frmTongSK)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSK)(main)
             f.chk_All.Checked = False
 
             main.btn_mSearch.PerformClick()
@@ -94,7 +92,7 @@ Namespace App
         <Fact>
         Public Sub Yaksuga_SearchPrintExcel()
             Dim main = Open("J0J2000003", "01")
-            Dim f = Report(Of lanraLio.frmTongSA)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSA)(main)
             f.optCode.Checked = True
             f.optPCode.Checked = True
 
@@ -106,15 +104,15 @@ Namespace App
             ' Quantity = daily dose × days, summed over visits: 2×3 + 1×3 and 1×1.
             Assert.Equal({"T13Y1|Y13001|일삼정|원내||9.00|100.00|900.00", "T13Y2|Y13002|일삼처치|원내||1.00|5,000.00|5,000.00",
                           "|| 【 합 계 】‥‥‥‥‥‥‥‥‥‥▶| | |10.00| |5,900.00"}, Rows(f.sprList.Sheets(1), 9, 1))
-            Assert.NotNull(Printed(Sub() main.btn_mPrint.PerformClick()))
-            Assert.Contains("5,900.00", Xls(SaveAs(Sub() main.btn_mExcel.PerformClick(), "sa.xls")))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
+            Assert.Contains("5,900.00", ExcelText(SavesAs(Scratch("sa.xls"), Sub() main.btn_mExcel.PerformClick())))
             main.Close()
         End Sub
 
         <Fact>
         Public Sub YaksugaHanbang_FavouriteGroupKeptAndPicked()
             Dim main = Open("J0J2000021", "02")
-            Dim f = Report(Of lanraLio.frmTongSA)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSA)(main)
 
             ' 즐겨찾기: a group T13F1 of one drug, kept for unit 02.
             f.btnFavorit.PerformClick()
@@ -155,7 +153,7 @@ Namespace App
             ' A drug line of 약구분 above 2 without an in-house mark is an outside prescription (원외).
             SeedOrders("jinryo01", "01", {"13000003", "20250310", "T13S1", "일삼특정약", "03", 200, 1, 5, 1000, ""})
             Dim main = Open("J0J2000003", "01")
-            Dim f = Report(Of lanraLio.frmTongSA)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSA)(main)
             f.optCode.Checked = True
             f.optPCode.Checked = True
             f.txtInput.Text = "T13S1"
@@ -174,7 +172,7 @@ Namespace App
         <Fact>
         Public Sub Yaksuga_NothingChosen_SaysSo()
             Dim main = Open("J0J2000003", "01")
-            Dim f = Report(Of lanraLio.frmTongSA)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSA)(main)
 
             f.chkHang0_Y.Checked = False
             main.btn_mSearch.PerformClick()
@@ -190,7 +188,7 @@ Namespace App
         <Fact>
         Public Sub SpecificDrugs_SearchPrintPdfExcel()
             Dim main = Open("J0J2000004", "01")
-            Dim f = Report(Of lanraLio.frmTongSYS)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSYS)(main)
 
             main.btn_mSearch.PerformClick()
 
@@ -199,16 +197,16 @@ Namespace App
                           "일삼제약|T13S1|Y13003|일삼특정약|원내|T|1|3.00|300|900.00",
                           "일삼제약|T13S2|Y13004|일삼주사|원내|A|1|2.00|1,000|2,000.00",
                           "||| 총 합 계 ============> |||3|11.00||4,100.00"}, Rows(f.sprList.Sheets(0), 10))
-            Assert.NotNull(Printed(Sub() main.btn_mPrint.PerformClick()))
-            Assert.True(New FileInfo(SaveAs(Sub() main.btn_mPDF.PerformClick(), "sys.pdf")).Length > 0)
-            Assert.Contains("4,100.00", Xls(SaveAs(Sub() main.btn_mExcel.PerformClick(), "sys.xls")))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
+            Assert.True(New FileInfo(SavesAs(Scratch("sys.pdf"), Sub() main.btn_mPDF.PerformClick())).Length > 0)
+            Assert.Contains("4,100.00", ExcelText(SavesAs(Scratch("sys.xls"), Sub() main.btn_mExcel.PerformClick())))
             main.Close()
         End Sub
 
         <Fact>
         Public Sub SpecificDrugs_ByDrugCompanyAndSupplierSearches()
             Dim main = Open("J0J2000004", "01")
-            Dim f = Report(Of lanraLio.frmTongSYS)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSYS)(main)
             f.chk_All.Checked = False
 
             Seek(Sub() Click(f.txt_Input.ButtonCustom), "T13S2", 0)
@@ -228,7 +226,7 @@ Namespace App
         <Fact>
         Public Sub SpecificDrugs_HarmlessMistakes_SayOrSkip()
             Dim main = Open("J0J2000004", "01")
-            Dim f = Report(Of lanraLio.frmTongSYS)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSYS)(main)
             f.chk_All.Checked = False
             f.txt_Input.Text = "T13NONE"
             PressEnter(f.txt_Input)
@@ -242,7 +240,7 @@ Namespace App
             Assert.Equal(0, f.sprList.Sheets(0).RowCount)
 
             ' PDF with the save dialog cancelled.
-            SaveAs(Sub() main.btn_mPDF.PerformClick(), Nothing)
+            SavesAs(Nothing, Sub() main.btn_mPDF.PerformClick())
             Assert.Equal({"등록된 약수가 코드가 아닙니다.!!", "파일저장위치를 선택하여야 합니다.!!"}, Ui.Messages)
             main.Close()
         End Sub
@@ -260,33 +258,15 @@ Namespace App
             Return main
         End Function
 
-        ''' <summary>The report form inside the selected tab.</summary>
-        Private Shared Function Report(Of T As Form)(main As lanraLio.frmStatMain) As T
-            Return main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().First()
-        End Function
-
         ''' <summary>Cell texts of the first columns of each row, joined by "|" (from column first).</summary>
         Private Shared Function Rows(sh As FarPoint.Win.Spread.SheetView, columns As Integer, Optional first As Integer = 0) As String()
             Return Enumerable.Range(0, sh.RowCount).Select(
-                Function(r) String.Join("|", Enumerable.Range(first, columns - first).Select(Function(c) sh.Cells(r, c).Text))).ToArray()
+                Function(r) RowText(sh, r, columns - 1, first)).ToArray()
         End Function
-
-        ''' <summary>The Enter key in a box, as typed.</summary>
-        Private Shared Sub PressEnter(box As Control)
-            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Enter)})
-        End Sub
 
         ''' <summary>Clicks the button that an input box's button settings put beside it.</summary>
         Private Shared Sub Click(settings As Object)
             DirectCast(settings.GetType().GetField("_button", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(settings), Button).PerformClick()
-        End Sub
-
-        ''' <summary>A double click on a data row of the grid.</summary>
-        Private Shared Sub DoubleClick(spread As FarPoint.Win.Spread.FpSpread, row As Integer)
-            spread.ActiveSheet.ActiveRowIndex = row
-            Dim handler = DirectCast(GetType(FarPoint.Win.Spread.FpSpread).GetField("CellDoubleClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(spread), [Delegate])
-            handler.DynamicInvoke(spread, Activator.CreateInstance(GetType(FarPoint.Win.Spread.CellClickEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance,
-                                                                   Nothing, {row, 0, False, False, MouseButtons.Left}, Nothing))
         End Sub
 
         ''' <summary>Runs act; in the code search it opens, finds text and picks that row.</summary>
@@ -312,69 +292,12 @@ Namespace App
             Assert.True(shown, "no search dialog")
         End Sub
 
-        ''' <summary>
-        ''' Runs act; the save dialog it opens is answered with a file of that name in the temporary
-        ''' folder (whose path is returned), or cancelled when name is Nothing.
-        ''' </summary>
-        Private Shared Function SaveAs(act As Action, name As String) As String
-            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "h13_" & name)
-            If File.Exists(path) Then File.Delete(path)
-            Using t As New Timer With {.Interval = 100}
-                AddHandler t.Tick,
-                    Sub()
-                        Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "DialogForm")
-                        If dlg Is Nothing Then Exit Sub
-                        t.Stop()
-                        dlg.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = path
-                        dlg.Controls.OfType(Of Button).First(Function(b) b.Text = If(name Is Nothing, "Cancel", "Save")).PerformClick()
-                    End Sub
-                t.Start()
-                act()
-            End Using
-            Return path
-        End Function
-
-        ''' <summary>Every cell text of the first sheet of a written .xls, one per line.</summary>
-        Private Shared Function Xls(path As String) As String
-            Using s = File.OpenRead(path)
-                Dim sheet = New HSSFWorkbook(s).GetSheetAt(0)
-                Return String.Join(vbLf, Enumerable.Range(0, sheet.LastRowNum + 1).Where(Function(r) sheet.GetRow(r) IsNot Nothing).
-                                   SelectMany(Function(r) sheet.GetRow(r).Cells.Select(Function(c) c.ToString())))
-            End Using
-        End Function
-
-        ''' <summary>Runs act and waits (up to 20 s) for the PDF the CUPS-PDF printer writes; Nothing if none comes.</summary>
-        Private Shared Function Printed(act As Action) As String
-            Dim dir = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-            Dim before = If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), {})
-            act()
-            For i = 1 To 200
-                Dim fresh = If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf").Except(before).FirstOrDefault(), Nothing)
-                If fresh IsNot Nothing Then Return fresh
-                Threading.Thread.Sleep(100)
-            Next
-            Return Nothing
+        ''' <summary>A scratch file of that name in the temporary folder.</summary>
+        Private Shared Function Scratch(name As String) As String
+            Return Path.Combine(Path.GetTempPath(), "h13_" & name)
         End Function
 
         ' ---------------------------------------------------------------- data
-
-        Private Shared Sub Exec(sql As String, ParamArray values() As Object)
-            Using cmd As New MySqlCommand(sql, myCon)
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Sub
-
-        ''' <summary>Inserts rows (one array of values each) into table's columns, as parameters.</summary>
-        Private Shared Sub Insert(table As String, columns As String, ParamArray rows()() As Object)
-            Dim n = columns.Split(","c).Length
-            For Each row In rows
-                Exec("INSERT INTO " & table & " (" & columns & ") VALUES (" &
-                     String.Join(",", Enumerable.Range(0, n).Select(Function(i) "@p" & i)) & ")", row)
-            Next
-        End Sub
 
         Private Shared Sub Cleanup()
             For Each db In {"jinryo01", "hjinryo02"}

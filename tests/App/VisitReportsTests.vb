@@ -9,7 +9,6 @@ Namespace App
     ''' </summary>
     Public Class VisitReportsTests
         Private Const Charts As String = "BETWEEN '14100001' AND '14100099'"
-        Private Const PdfDir As String = "/root/PDF"
 
         ''' <summary>Patients, receptions, payments, visits of both units, facilities and one admission.</summary>
         Private Shared Sub InsertRows()
@@ -50,7 +49,7 @@ Namespace App
             Ui.OpenReport(main, proCode)
             main.dt_sYmd.Value = New Date(2025, 7, 1)
             main.dt_eYmd.Value = New Date(2025, 7, 31)
-            frm = main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().First()
+            frm = ReportForm(Of T)(main)
             Return main
         End Function
 
@@ -60,65 +59,6 @@ Namespace App
 
         Private Shared Function Col(sheet As FarPoint.Win.Spread.SheetView, name As String) As Integer
             Return sheet.Columns(name).Index
-        End Function
-
-        ''' <summary>Runs a toolbar action while a timer answers the choice window (printMsg) with the
-        ''' given button and the save dialog with the given file; returns the PDFs printed meanwhile.</summary>
-        Private Shared Function Run(action As Action, Optional choice As Integer = -1, Optional saveAs As String = Nothing, Optional waitPdf As Boolean = False) As Integer
-            Dim before = If(Directory.Exists(PdfDir), Directory.GetFiles(PdfDir).Length, 0)
-            If saveAs IsNot Nothing AndAlso File.Exists(saveAs) Then File.Delete(saveAs)
-            Using t As New Timer With {.Interval = 100}
-                AddHandler t.Tick,
-                    Sub()
-                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                            If Not f.Visible Then Continue For
-                            Dim pm = TryCast(f, lanraLio.printMsg)
-                            If pm IsNot Nothing AndAlso choice >= 0 Then
-                                CType({pm.mPrint, pm.jPrint, pm.Cancel}(choice), DevComponents.DotNetBar.ButtonX).PerformClick()
-                            ElseIf saveAs IsNot Nothing Then
-                                Dim all = Descendants(f).ToList()
-                                Dim save = all.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
-                                If save Is Nothing Then Continue For
-                                ' The file name box: a plain combo that is not the file-type filter.
-                                all.OfType(Of ComboBox).First(Function(cb) cb.GetType() Is GetType(ComboBox) AndAlso Not cb.Text.Contains("*")).Text = saveAs
-                                save.PerformClick()
-                            End If
-                        Next
-                    End Sub
-                t.Start()
-                action()
-            End Using
-            Dim limit = Date.Now.AddSeconds(20)
-            Do While waitPdf AndAlso Directory.GetFiles(PdfDir).Length = before AndAlso Date.Now < limit
-                Threading.Thread.Sleep(200)
-            Loop
-            Return If(Directory.Exists(PdfDir), Directory.GetFiles(PdfDir).Length, 0) - before
-        End Function
-
-        Private Shared Iterator Function Descendants(c As Control) As IEnumerable(Of Control)
-            For Each k As Control In c.Controls
-                Yield k
-                For Each d In Descendants(k)
-                    Yield d
-                Next
-            Next
-        End Function
-
-        ''' <summary>Every text of the first sheet of an Excel file.</summary>
-        Private Shared Function ExcelTexts(path As String) As List(Of String)
-            Using fs As New FileStream(path, FileMode.Open, FileAccess.Read)
-                Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook(fs)
-                Dim sh = wb.GetSheetAt(0)
-                Dim texts As New List(Of String)
-                For r = 0 To sh.LastRowNum
-                    Dim row = sh.GetRow(r)
-                    If row Is Nothing Then Continue For
-                    For Each c In row.Cells
-                        texts.Add(c.ToString())
-                    Next
-                Next
-                Return texts
-            End Using
         End Function
 
         <Fact>
@@ -133,7 +73,8 @@ Namespace App
                 Assert.Equal({"1", "1", "2", "1", "", "1", "2"}, Enumerable.Range(0, 7).Select(Function(c) Cell(counts, 0, c)))
                 Assert.Equal({"1", "", "", "", "1"}, Enumerable.Range(0, 5).Select(Function(c) Cell(counts, 1, c)))
                 Assert.Equal({"2", "1", "2", "1", "1"}, Enumerable.Range(0, 5).Select(Function(c) Cell(counts, 6, c)))
-                Assert.Equal(1, Run(Sub() main.btn_mPrint.PerformClick(), choice:=0, waitPdf:=True))
+                Ui.Choice = 0   ' 화면출력
+                Assert.Equal(1, PrintedPdfs(Sub() main.btn_mPrint.PerformClick()).Length)
 
                 frm.sprList.ActiveSheetIndex = 1
                 main.btn_mSearch.PerformClick()
@@ -143,7 +84,7 @@ Namespace App
                 Assert.Equal("라환자", Cell(list, 3, Col(list, "수진자명")))
                 Assert.Equal({"2", "1", "3"}, {"접수시간", "수납시간", "진료시간"}.Select(Function(n) Cell(list, 4, Col(list, n))))
                 Dim xls = Path.Combine(Path.GetTempPath(), "h14b-wejin.xls")
-                Run(Sub() main.btn_mExcel.PerformClick(), choice:=0, saveAs:=xls)
+                SavesAs(xls, Sub() main.btn_mExcel.PerformClick())
                 Assert.Contains("라환자", ExcelTexts(xls))
                 Assert.Contains("엑셀 파일로 저장 되었습니다.", Ui.Messages)
             Finally
@@ -175,8 +116,9 @@ Namespace App
             Dim frm As lanraLio.frmTongWeJin = Nothing
             Dim main = Open("J0J2000008", frm)
             Try
-                Run(Sub() main.btn_mPrint.PerformClick(), choice:=0)
-                Run(Sub() main.btn_mExcel.PerformClick(), choice:=0)
+                Ui.Choice = 0   ' 화면출력
+                main.btn_mPrint.PerformClick()
+                main.btn_mExcel.PerformClick()
                 Assert.Equal({"출력할 자료가 없습니다. 조회 후 출력해 주세요!!", "저장할 자료가 없습니다. 조회 후 저장해 주세요!!"}, Ui.Messages)
             Finally
                 DeleteRows()
@@ -197,9 +139,9 @@ Namespace App
                 Assert.Equal({"14100006", "입원", "6"}, {"차트번호", "입원/외래", "일수"}.Select(Function(n) Cell(sh, 3, Col(sh, n))))
                 Assert.Equal({"2", "7"}, {"차트번호", "일수"}.Select(Function(n) Cell(sh, 4, Col(sh, n))))
                 Assert.Equal({"3", "9"}, {"차트번호", "일수"}.Select(Function(n) Cell(sh, 5, Col(sh, n))))
-                Assert.Equal(1, Run(Sub() main.btn_mPrint.PerformClick(), waitPdf:=True))
+                Assert.Equal(1, PrintedPdfs(Sub() main.btn_mPrint.PerformClick()).Length)
                 Dim xls = Path.Combine(Path.GetTempPath(), "h14b-center.xls")
-                Run(Sub() main.btn_mExcel.PerformClick(), saveAs:=xls)
+                SavesAs(xls, Sub() main.btn_mExcel.PerformClick())
                 Assert.Contains("H14B-02", ExcelTexts(xls))
             Finally
                 DeleteRows()
@@ -261,9 +203,9 @@ Namespace App
                 Assert.Equal("1", Cell(sh, 3, 5))  ' 정신분열증
                 Assert.Equal("1", Cell(sh, 5, 5))  ' 1개월미만
                 Assert.Equal("1", Cell(sh, 6, 11)) ' 입원한 환자누계
-                Assert.Equal(1, Run(Sub() main.btn_mPrint.PerformClick(), waitPdf:=True))
+                Assert.Equal(1, PrintedPdfs(Sub() main.btn_mPrint.PerformClick()).Length)
                 Dim xls = Path.Combine(Path.GetTempPath(), "h14b-mind.xls")
-                Run(Sub() main.btn_mExcel.PerformClick(), saveAs:=xls)
+                SavesAs(xls, Sub() main.btn_mExcel.PerformClick())
                 Assert.Contains("정신분열증", ExcelTexts(xls))
             Finally
                 DeleteRows()
@@ -279,12 +221,12 @@ Namespace App
                 ' A psychiatrist who left in August 2025: not listed today, listed for July 2025.
                 My_EXECUTE(myCon, "INSERT INTO doctor (doctor_code, doctor_ymd, doctor_jungji, doctor_myung, doctor_kwamok, doctor_saup, doctor_kind, doctor_meonheo) VALUES ('Z9', '20250101', '20250801', '전정신', '03', '01', '1', '10099')", "cs2002")
                 Ui.OpenReport(main, "J0J2000010")
-                frm = main.Tab_Main.SelectedPanel.Controls.OfType(Of lanraLio.frmTongMind)().First()
+                frm = ReportForm(Of lanraLio.frmTongMind)(main)
                 Dim items = Function() frm.com_Jinchal.Items.Cast(Of Object).Select(Function(i) CStr(i.Value)).ToList()
                 Assert.DoesNotContain("Z9 전정신", items())
                 main.dt_sYmd.Value = New Date(2025, 7, 1)
                 main.dt_eYmd.Value = New Date(2025, 7, 31)
-                frm.com_Jinchal.GetType().GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.com_Jinchal, {EventArgs.Empty})
+                Raise(frm.com_Jinchal, "OnDropDown", EventArgs.Empty)
                 Assert.Equal("00 전체", items()(0))
                 Assert.Contains("Z9 전정신", items())
             Finally
