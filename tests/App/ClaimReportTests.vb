@@ -75,9 +75,7 @@ Namespace App
 
         ''' <summary>The menu button of the report, then the month 2025-02 as the period; returns the form in the new tab.</summary>
         Private Shared Function Open(Of T As Form)(main As lanraLio.frmStatMain, proCode As String) As T
-            Ui.OpenReport(main, proCode)
-            main.dt_sYmd.Value = New Date(2025, 2, 1)
-            main.dt_eYmd.Value = New Date(2025, 2, 28)
+            Ui.OpenReport(main, proCode, New Date(2025, 2, 1), New Date(2025, 2, 28))
             Return ReportForm(Of T)(main)
         End Function
 

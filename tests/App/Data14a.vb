@@ -60,22 +60,16 @@ Namespace App
         ''' <summary>Starts the program, clicks the report's menu button and sets April 2025 as the period.</summary>
         Friend Function OpenInApril(proCode As String) As lanraLio.frmStatMain
             Dim main = Ui.StartMain()
-            Ui.OpenReport(main, proCode)
-            main.dt_sYmd.Value = #4/1/2025#
-            main.dt_eYmd.Value = #4/30/2025#
+            Ui.OpenReport(main, proCode, #4/1/2025#, #4/30/2025#)
             Return main
         End Function
     End Module
 
     ''' <summary>The tests on the rows of charts 14000001-14000099: the rows are cleared before each test and after it.</summary>
     Public MustInherit Class ClearsRowsBeforeAndAfterEachTest
-        Implements IDisposable
+        Inherits CleanedUpAroundEachTest
 
-        Protected Sub New()
-            ClearRows()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
+        Protected Overrides Sub Cleanup()
             ClearRows()
         End Sub
     End Class

@@ -18,10 +18,7 @@ Namespace App
         End Sub
 
         Private Shared Function Open(main As lanraLio.frmStatMain) As lanraLio.frmStatHomeNursing
-            Ui.OpenReport(main, "J0J2000029")
-            main.com_saup.SelectedValue = "01"
-            main.dt_sYmd.Value = #8/1/2025#
-            main.dt_eYmd.Value = #8/31/2025#
+            Ui.OpenReport(main, "J0J2000029", #8/1/2025#, #8/31/2025#, "01")
             Return ReportForm(Of lanraLio.frmStatHomeNursing)(main)
         End Function
 

@@ -16,11 +16,8 @@ Namespace App
                 Patient("15100002")
                 Admission("15100005", "20250810", "01", "1010101", "08")
 
-                Ui.OpenReport(main, "J0J2000028")
+                Ui.OpenReport(main, "J0J2000028", #8/1/2025#, #8/31/2025#, "01")
                 Dim f = ReportForm(Of lanraLio.frmTongInwon)(main)
-                main.com_saup.SelectedValue = "01"
-                main.dt_sYmd.Value = #8/1/2025#
-                main.dt_eYmd.Value = #8/31/2025#
                 main.btn_mSearch.PerformClick()
 
                 ' By type: 04 one outpatient on 2 days, 05 one on 1 day, 08 one inpatient 10th-31st (22 days).
@@ -51,11 +48,8 @@ Namespace App
                 Exec("INSERT INTO cs2002.bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal, bsh_bscode)" &
                     " SELECT bsh_itauto, bsh_chart, bsh_ibymd, '20250820', '01', '9020101' FROM cs2002.bsh WHERE bsh_chart = '15100005'")
 
-                Ui.OpenReport(main, "J0J2000028")
+                Ui.OpenReport(main, "J0J2000028", #8/1/2025#, #8/31/2025#, "01")
                 Dim f = ReportForm(Of lanraLio.frmTongInwon)(main)
-                main.com_saup.SelectedValue = "01"
-                main.dt_sYmd.Value = #8/1/2025#
-                main.dt_eYmd.Value = #8/31/2025#
                 f.optWard.Checked = True
                 main.btn_mSearch.PerformClick()
 

@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports MySql.Data.MySqlClient
 Imports Xunit
 Imports pelnodexModCommon.modCommon
 
@@ -10,30 +9,11 @@ Namespace App
     ''' 16000001-16000099.
     ''' </summary>
     Public Class MainWindowTests
-        Implements IDisposable
+        Inherits CleanedUpAroundEachTest
 
-        Private Const Cs As String = "Server=127.0.0.1;Port=3306;Uid=stat;Pwd=stat;CharSet=utf8mb4;SslMode=None;AllowPublicKeyRetrieval=true"
-
-        Public Sub New()
-            Clean()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Clean()
-        End Sub
-
-        Private Shared Sub Exec(sql As String)
-            Using con As New MySqlConnection(Cs), cmd As New MySqlCommand(sql, con)
-                cmd.Parameters.AddWithValue("@s", "16000001")
-                cmd.Parameters.AddWithValue("@e", "16000099")
-                con.Open()
-                cmd.ExecuteNonQuery()
-            End Using
-        End Sub
-
-        Private Shared Sub Clean()
-            Exec("DELETE FROM jinryo01.jr202506 WHERE jr_chart BETWEEN @s AND @e")
-            Exec("DELETE FROM jinryo01.js202506 WHERE js_chart BETWEEN @s AND @e")
+        Protected Overrides Sub Cleanup()
+            Exec("DELETE FROM jinryo01.jr202506 WHERE jr_chart BETWEEN @p0 AND @p1", "16000001", "16000099")
+            Exec("DELETE FROM jinryo01.js202506 WHERE js_chart BETWEEN @p0 AND @p1", "16000001", "16000099")
         End Sub
 
         <Fact>
@@ -74,9 +54,7 @@ Namespace App
                  "('01','2','16000001','04','01','20250602',1,'J00','01'), ('01','2','16000002','04','01','20250603',1,'J00','01'), ('01','2','16000003','04','01','20250604',1,'K30','01')")
             Dim main = Ui.StartMain()
             Try
-                Ui.OpenReport(main, "J0J2000002")
-                main.dt_sYmd.Value = #6/1/2025#
-                main.dt_eYmd.Value = #6/30/2025#
+                Ui.OpenReport(main, "J0J2000002", #6/1/2025#, #6/30/2025#)
                 main.btn_mSearch.PerformClick()
                 Dim g = ReportForm(Of lanraLio.frmTongSK)(main).TongGraph1
 
@@ -179,9 +157,7 @@ Namespace App
         Public Sub ExitClosesTheWindowAndClearsItsNotice()
             LogoutTimerMessageList.Clear()
             Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J2000007")
-            main.dt_sYmd.Value = #6/1/2025#
-            main.dt_eYmd.Value = #6/30/2025#
+            Ui.OpenReport(main, "J0J2000007", #6/1/2025#, #6/30/2025#)
             main.btn_mSearch.PerformClick()
             Assert.Contains(LogoutTimerMessageList, Function(m) m.EndsWith(" 작업 진행중..."))
 

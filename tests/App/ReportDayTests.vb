@@ -10,10 +10,7 @@ Namespace App
         End Function
 
         Private Shared Function Open(main As lanraLio.frmStatMain, saup As String) As lanraLio.frmReportDay
-            Ui.OpenReport(main, "J0J3000005")
-            main.com_saup.SelectedValue = saup
-            main.dt_sYmd.Value = #8/12/2025#
-            main.dt_eYmd.Value = #8/12/2025#
+            Ui.OpenReport(main, "J0J3000005", #8/12/2025#, #8/12/2025#, saup)
             Return ReportForm(Of lanraLio.frmReportDay)(main)
         End Function
 

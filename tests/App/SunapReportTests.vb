@@ -10,25 +10,13 @@ Namespace App
     ''' that each test puts in and takes out again.
     ''' </summary>
     Public Class SunapReportTests
-        Implements IDisposable
-
-        Public Sub New()
-            lanraLio.AppStart.Connect()
-            Cleanup()
-            Seed()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Cleanup()
-        End Sub
+        Inherits CleanedUpAroundEachTest
 
         ' ---------------------------------------------------------------- 수납현황
 
         <Fact>
         Public Sub SunapShowsEachDayAndUnitTotals()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000002")
-            SetPeriod(main)
+            Dim main = Open("J0J3000002")
             main.btn_mSearch.PerformClick()
             Dim sh = ReportForm(Of lanraLio.frmTongSunap)(main).sprList.Sheets(0)
             Assert.Equal({"01 사업자 ", "2025-05-15", "1", "", "5,000"}, Cells(sh, 2, "사업자", "날짜", "건수", "요양비용총액", "현금수납"))
@@ -40,9 +28,7 @@ Namespace App
 
         <Fact>
         Public Sub SunapPrintsAndSavesExcel()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000002")
-            SetPeriod(main)
+            Dim main = Open("J0J3000002")
             main.btn_mSearch.PerformClick()
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_sunap.xls"), Sub() main.btn_mExcel.PerformClick())
@@ -58,9 +44,7 @@ Namespace App
                    {1510, "01", "2", "15000010", "04", "01", "20250526", "", "5", 9000, 0, 9000, 0, 2000, 1000, 0, ""},
                    {1511, "01", "2", "15000010", "04", "01", "20250526", "", "1", 7000, 0, 7000, 0, 4000, 0, 0, "1"},
                    {1512, "01", "2", "15000010", "04", "01", "20250526", "", "3", 6000, 0, 6000, 0, 0, 0, 0, ""})
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000002")
-            SetPeriod(main)
+            Dim main = Open("J0J3000002")
             main.com_saup.SelectedValue = "01"
             Dim f = ReportForm(Of lanraLio.frmTongSunap)(main)
             main.btn_mSearch.PerformClick()
@@ -75,9 +59,7 @@ Namespace App
 
         <Fact>
         Public Sub MisuListsRaisedAndCollectedPerPatient()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000003")
-            SetPeriod(main)
+            Dim main = Open("J0J3000003")
             main.btn_mSearch.PerformClick()
             Dim sh = ReportForm(Of lanraLio.frmTongMSL)(main).sprList.Sheets(0)
             Assert.Equal({"15000002", "일    반", "나일오", "8,000", "5,000"}, Cells(sh, 0, "차트번호", "유형", "수진자명", "미수발생금액", "미수수납금액"))
@@ -89,9 +71,7 @@ Namespace App
 
         <Fact>
         Public Sub MisuPrintsAndSavesExcel()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000003")
-            SetPeriod(main)
+            Dim main = Open("J0J3000003")
             main.btn_mSearch.PerformClick()
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.Contains("출력하시겠습니까?", Ui.Messages)
@@ -104,9 +84,7 @@ Namespace App
         Public Sub MisuByTypeSplitsAdmittedDischargedAndOutpatients()
             ' Opening balance from misu, closing = opening + raised - collected - discount; an
             ' inpatient counts as admitted when his stay covers the end date.
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000003")
-            SetPeriod(main)
+            Dim main = Open("J0J3000003")
             main.btn_mSearch.PerformClick()
             Dim f = ReportForm(Of lanraLio.frmTongMSL)(main)
             f.CategoryCheckBox.Checked = True
@@ -124,9 +102,7 @@ Namespace App
 
         <Fact>
         Public Sub SunapSumListsReceiptsWithUnitTotals()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000004")
-            SetPeriod(main)
+            Dim main = Open("J0J3000004")
             main.btn_mSearch.PerformClick()
             Dim sh = ReportForm(Of lanraLio.frmTongSunapSum)(main).sprList.Sheets(0)
             ' 1501: share 15,000 less 13,000 received leaves 2,000 unpaid.
@@ -138,9 +114,7 @@ Namespace App
 
         <Fact>
         Public Sub SunapSumPrintsAndSavesExcel()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000004")
-            SetPeriod(main)
+            Dim main = Open("J0J3000004")
             main.btn_mSearch.PerformClick()
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_sunapsum.xls"), Sub() main.btn_mExcel.PerformClick())
@@ -152,9 +126,7 @@ Namespace App
         Public Sub SunapSumByMonthRebuildsTheAggregate()
             Exec("INSERT INTO cs2002.snjip (snjip_saup, snjip_weibgu, snjip_ymd, snjip_number, snjip_chart, snjip_chongkumak) " &
                  "VALUES ('01', '2', '20250502', 1599, '15000099', 999)")
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000004")
-            SetPeriod(main)
+            Dim main = Open("J0J3000004")
             Dim f = ReportForm(Of lanraLio.frmTongSunapSum)(main)
             f.Opt_Jip.Checked = True
             f.Opt_Month.Checked = True
@@ -166,9 +138,7 @@ Namespace App
 
         <Fact>
         Public Sub SunapSumSaveAndDeleteFollowTheUserRights()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000004")
-            SetPeriod(main)
+            Dim main = Open("J0J3000004")
             main.btn_mSearch.PerformClick()
             Dim f = ReportForm(Of lanraLio.frmTongSunapSum)(main)
             Dim user = lanraLio.modTong.CurrentUserRecord
@@ -204,15 +174,11 @@ Namespace App
         Public Sub MistakesGiveTheirMessages()
             ' 수납현황: start after end; 미수금현황: nothing in the range; 수납집계 prints nothing empty.
             Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000002")
-            main.dt_sYmd.Value = New Date(2025, 5, 31)
-            main.dt_eYmd.Value = New Date(2025, 5, 1)
+            Ui.OpenReport(main, "J0J3000002", New Date(2025, 5, 31), New Date(2025, 5, 1))
             main.btn_mSearch.PerformClick()
             Assert.Contains("시작일자가 종료일자보다 큽니다.!!", Ui.Messages)
 
-            Ui.OpenReport(main, "J0J3000003")
-            main.dt_sYmd.Value = New Date(2025, 5, 28)
-            main.dt_eYmd.Value = New Date(2025, 5, 31)
+            Ui.OpenReport(main, "J0J3000003", New Date(2025, 5, 28), New Date(2025, 5, 31))
             main.btn_mSearch.PerformClick()
             Assert.Contains("미수 집계데이터가 없습니다.!!", Ui.Messages)
 
@@ -225,11 +191,12 @@ Namespace App
 
         ' ---------------------------------------------------------------- helpers
 
-        Private Shared Sub SetPeriod(main As lanraLio.frmStatMain)
-            main.dt_sYmd.Value = New Date(2025, 5, 1)
-            main.dt_eYmd.Value = New Date(2025, 5, 31)
-            Application.DoEvents()
-        End Sub
+        ''' <summary>Starts the program, clicks the report's menu button and sets May 2025 as the period.</summary>
+        Private Shared Function Open(proCode As String) As lanraLio.frmStatMain
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, proCode, New Date(2025, 5, 1), New Date(2025, 5, 31))
+            Return main
+        End Function
 
         ''' <summary>Texts of one row's cells in the columns named (by Tag).</summary>
         Private Shared Function Cells(sh As FarPoint.Win.Spread.SheetView, row As Integer, ParamArray tags() As String) As String()
@@ -242,7 +209,7 @@ Namespace App
             End Using
         End Function
 
-        Private Shared Sub Cleanup()
+        Protected Overrides Sub Cleanup()
             Exec("DELETE FROM cs2002.sn2025 WHERE sn_chart BETWEEN '15000001' AND '15000099'")
             Exec("DELETE FROM cs2002.wj WHERE wj_chart BETWEEN '15000001' AND '15000099'")
             Exec("DELETE FROM cs2002.misu WHERE ms_chart BETWEEN '15000001' AND '15000099'")
@@ -259,7 +226,7 @@ Namespace App
         ''' paying off an unpaid amount), an inpatient of unit 02 still admitted and one discharged,
         ''' on six days of May 2025; one unpaid amount left from April.
         ''' </summary>
-        Private Shared Sub Seed()
+        Protected Overrides Sub Seed()
             Insert("cs2002.wj", "wj_chart, wj_suname", {"15000001", "가일오"}, {"15000002", "나일오"}, {"15000003", "다일오"}, {"15000004", "라일오"})
             Insert("cs2002.sn2025", Sn,
                    {1501, "01", "2", "15000001", "04", "01", "20250505", "가일오", "1", 50000, 35000, 15000, 0, 10000, 3000, 0},

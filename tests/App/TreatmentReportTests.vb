@@ -10,17 +10,7 @@ Namespace App
     ''' 13000001-13000099, codes T13…) that each test puts in and takes out again.
     ''' </summary>
     Public Class TreatmentReportTests
-        Implements IDisposable
-
-        Public Sub New()
-            lanraLio.AppStart.Connect()
-            Cleanup()
-            Seed()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Cleanup()
-        End Sub
+        Inherits CleanedUpAroundEachTest
 
         ' ---------------------------------------------------------------- 상병별통계
 
@@ -250,11 +240,7 @@ Namespace App
         ''' <summary>Starts the program, clicks the report's menu button and sets unit and 2025-03.</summary>
         Private Shared Function Open(proCode As String, saup As String) As lanraLio.frmStatMain
             Dim main = Ui.StartMain()
-            Ui.OpenReport(main, proCode)
-            main.com_saup.SelectedValue = saup
-            main.dt_sYmd.Value = New Date(2025, 3, 1)
-            main.dt_eYmd.Value = New Date(2025, 3, 31)
-            Application.DoEvents()
+            Ui.OpenReport(main, proCode, New Date(2025, 3, 1), New Date(2025, 3, 31), saup)
             Return main
         End Function
 
@@ -299,7 +285,7 @@ Namespace App
 
         ' ---------------------------------------------------------------- data
 
-        Private Shared Sub Cleanup()
+        Protected Overrides Sub Cleanup()
             For Each db In {"jinryo01", "hjinryo02"}
                 For Each t In {"jr", "jy", "ji", "js"}
                     Exec("DELETE FROM " & db & "." & t & "202503 WHERE " & t.Replace("ji", "jy") & "_chart BETWEEN '13000001' AND '13000099'")
@@ -326,7 +312,7 @@ Namespace App
         ''' 17th (T13A1), 13000002 (유형 06) on the 4th (T13A1), 13000003 in 입원 on the 10th (T13B2,
         ''' 정신과); unit 02 (한방): 13000011 on the 5th (T13H1). Their order lines as in SeedOrders.
         ''' </summary>
-        Private Shared Sub Seed()
+        Protected Overrides Sub Seed()
             Insert("cs2002.wj", "wj_chart, wj_suname, wj_sex, wj_birthday, wj_juso, wj_tel",
                    {"13000001", "김일삼", "M", "19800101", "서울 일삼로 1", "02-1300-0001"},
                    {"13000002", "이일삼", "F", "19900202", "서울 일삼로 2", "02-1300-0002"},

@@ -43,6 +43,15 @@ Namespace App
             Throw New ArgumentException("no menu button " & proCode)
         End Sub
 
+        ''' <summary>Clicks the menu button of the report, then sets the unit (when given) and the period, as a user does before 조회.</summary>
+        Friend Sub OpenReport(main As lanraLio.frmStatMain, proCode As String, first As Date, last As Date, Optional saup As String = Nothing)
+            OpenReport(main, proCode)
+            If saup IsNot Nothing Then main.com_saup.SelectedValue = saup
+            main.dt_sYmd.Value = first
+            main.dt_eYmd.Value = last
+            Application.DoEvents()
+        End Sub
+
         ''' <summary>Starts answering dialogs and forgets the messages seen so far.</summary>
         Friend Sub Watch()
             Messages.Clear()
@@ -207,4 +216,27 @@ Namespace App
             Next
         End Sub
     End Module
+
+    ''' <summary>
+    ''' A test class whose rows are taken out (Cleanup) before each test and after it, and put in
+    ''' (Seed, none unless given) before it, on the program's connection.
+    ''' </summary>
+    Public MustInherit Class CleanedUpAroundEachTest
+        Implements IDisposable
+
+        Protected Sub New()
+            lanraLio.AppStart.Connect()
+            Cleanup()
+            Seed()
+        End Sub
+
+        Protected MustOverride Sub Cleanup()
+
+        Protected Overridable Sub Seed()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Cleanup()
+        End Sub
+    End Class
 End Namespace

@@ -46,9 +46,7 @@ Namespace App
         Private Shared Function Open(Of T As Form)(proCode As String, ByRef frm As T) As lanraLio.frmStatMain
             Dim main = Ui.StartMain()
             InsertRows()
-            Ui.OpenReport(main, proCode)
-            main.dt_sYmd.Value = New Date(2025, 7, 1)
-            main.dt_eYmd.Value = New Date(2025, 7, 31)
+            Ui.OpenReport(main, proCode, New Date(2025, 7, 1), New Date(2025, 7, 31))
             frm = ReportForm(Of T)(main)
             Return main
         End Function
