@@ -121,17 +121,9 @@ Namespace App
             ' The group picked in its list fills the code list.
             f.optCode.Checked = True
             f.optPCode.Checked = True
-            Using t As New Timer With {.Interval = 100}
-                AddHandler t.Tick,
-                    Sub()
-                        Dim pick = Application.OpenForms.OfType(Of lanraLio.frmFavoritSeek)().FirstOrDefault(Function(x) x.Visible)
-                        If pick Is Nothing Then Exit Sub
-                        t.Stop()
-                        DoubleClick(pick.SprList, 0)
-                    End Sub
-                t.Start()
-                Click(f.txtInput.ButtonCustom2)
-            End Using
+            Answering(Function(w) TypeOf w Is lanraLio.frmFavoritSeek,
+                      Sub(pick) DoubleClick(DirectCast(pick, lanraLio.frmFavoritSeek).SprList, 0),
+                      Sub() Click(f.txtInput.ButtonCustom2))
             main.btn_mSearch.PerformClick()
 
             Assert.Equal({"T13H1|H13001|일삼탕|원내||2.00|700.00|1,400.00"}, Rows(f.sprList.Sheets(1), 9, 1).Take(1))
@@ -258,23 +250,16 @@ Namespace App
         ''' <summary>Runs act; in the code search it opens, finds text and picks that row.</summary>
         Private Shared Sub Seek(act As Action, find As String, row As Integer)
             Dim shown = False
-            Using t As New Timer With {.Interval = 100}
-                AddHandler t.Tick,
-                    Sub()
-                        Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Name = "frmSeek" AndAlso x.Visible)
-                        If f Is Nothing Then Exit Sub
-                        t.Stop()
-                        shown = True
-                        f.Controls("txtFind").Text = find
-                        DirectCast(f.Controls("btnFind"), Button).PerformClick()
-                        Dim list = DirectCast(f.Controls("lvList"), ListView)
-                        list.SelectedItems.Clear()
-                        list.Items(row).Selected = True
-                        DirectCast(f.Controls("btnOk"), Button).PerformClick()
-                    End Sub
-                t.Start()
-                act()
-            End Using
+            Answering(Function(w) w.Name = "frmSeek",
+                      Sub(dialog)
+                          shown = True
+                          dialog.Controls("txtFind").Text = find
+                          DirectCast(dialog.Controls("btnFind"), Button).PerformClick()
+                          Dim list = DirectCast(dialog.Controls("lvList"), ListView)
+                          list.SelectedItems.Clear()
+                          list.Items(row).Selected = True
+                          DirectCast(dialog.Controls("btnOk"), Button).PerformClick()
+                      End Sub, act)
             Assert.True(shown, "no search dialog")
         End Sub
 

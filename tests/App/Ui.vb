@@ -118,6 +118,24 @@ Namespace App
         End Function
 
         ''' <summary>
+        ''' Runs the action (a click that opens a modal window) while a timer looks every 100 ms for the
+        ''' first visible window that window picks, and hands it once to answer, as the user does.
+        ''' </summary>
+        Friend Sub Answering(window As Func(Of Form, Boolean), answer As Action(Of Form), action As Action)
+            Using t As New Timer With {.Interval = 100}
+                AddHandler t.Tick,
+                    Sub()
+                        Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso window(x))
+                        If f Is Nothing Then Return
+                        t.Stop()
+                        answer(f)
+                    End Sub
+                t.Start()
+                action()
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' Runs the action (the 출력 button) and waits up to 20 s for the CUPS-PDF printer to write;
         ''' a print preview that opens meanwhile is printed from its own print button and closed,
         ''' as a user does. Returns the PDFs written (none when nothing came).
@@ -126,20 +144,13 @@ Namespace App
             Dim dir = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
             Dim pdfs = Function() If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), New String() {})
             Dim before = pdfs().ToDictionary(Function(f) f, Function(f) File.GetLastWriteTimeUtc(f))
-            Using t As New Timer With {.Interval = 200}
-                AddHandler t.Tick,
-                    Sub()
-                        For Each dlg In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
-                            t.Stop()
-                            Dim bar = dlg.Controls.OfType(Of ToolBar)().First()
-                            Dim click = GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-                            click.Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
-                            dlg.Close()
-                        Next
-                    End Sub
-                t.Start()
-                action()
-            End Using
+            Answering(Function(f) TypeOf f Is PrintPreviewDialog,
+                      Sub(preview)
+                          Dim bar = preview.Controls.OfType(Of ToolBar)().First()
+                          Dim click = GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+                          click.Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+                          preview.Close()
+                      End Sub, action)
             Dim until = Date.Now.AddSeconds(20)
             Do
                 ' New, or written again since (a file name the printer used before).
@@ -159,27 +170,18 @@ Namespace App
                 Directory.CreateDirectory(Path.GetDirectoryName(fileName))
                 If File.Exists(fileName) Then File.Delete(fileName)
             End If
-            Using t As New Timer With {.Interval = 100}
-                AddHandler t.Tick,
-                    Sub()
-                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                            ' Mono's dialog window keeps its FileDialog in "owner".
-                            Dim dlg = TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), FileDialog)
-                            If dlg Is Nothing OrElse Not f.Visible Then Continue For
-                            t.Stop()
-                            Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
-                            If fileName Is Nothing Then
-                                CType(field("cancelButton"), Button).PerformClick()
-                            Else
-                                CType(field("fileNameComboBox"), ComboBox).Text = fileName
-                                CType(field("openSaveButton"), Button).PerformClick()
-                            End If
-                            Exit For
-                        Next
-                    End Sub
-                t.Start()
-                action()
-            End Using
+            ' Mono's dialog window keeps its FileDialog in "owner"; the dialog keeps its controls.
+            Dim fileDialog = Function(f As Form) TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), FileDialog)
+            Answering(Function(f) fileDialog(f) IsNot Nothing,
+                      Sub(f)
+                          Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(fileDialog(f))
+                          If fileName Is Nothing Then
+                              CType(field("cancelButton"), Button).PerformClick()
+                          Else
+                              CType(field("fileNameComboBox"), ComboBox).Text = fileName
+                              CType(field("openSaveButton"), Button).PerformClick()
+                          End If
+                      End Sub, action)
             Return fileName
         End Function
 
