@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Linq
 Imports MySql.Data.MySqlClient
-Imports NPOI.HSSF.UserModel
 Imports pelnodexModCommon.modCommon
 Imports Xunit
 
@@ -11,27 +10,15 @@ Namespace App
     ''' that each test puts in and takes out again.
     ''' </summary>
     Public Class SunapReportTests
-        Implements IDisposable
-
-        Public Sub New()
-            lanraLio.AppStart.Connect()
-            Cleanup()
-            Seed()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Cleanup()
-        End Sub
+        Inherits CleanedUpAroundEachTest
 
         ' ---------------------------------------------------------------- 수납현황
 
         <Fact>
         Public Sub SunapShowsEachDayAndUnitTotals()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000002")
-            SetPeriod(main)
+            Dim main = Open("J0J3000002")
             main.btn_mSearch.PerformClick()
-            Dim sh = Report(Of lanraLio.frmTongSunap)(main).sprList.Sheets(0)
+            Dim sh = ReportForm(Of lanraLio.frmTongSunap)(main).sprList.Sheets(0)
             Assert.Equal({"01 사업자 ", "2025-05-15", "1", "", "5,000"}, Cells(sh, 2, "사업자", "날짜", "건수", "요양비용총액", "현금수납"))
             Assert.Equal({"3", "70,000", "15,000", "15,000", "8,000"}, Cells(sh, 6, "건수", "요양비용총액", "현금수납", "카드수납", "미수발생금"))
             Assert.Equal({"3", "100,000", "20,000", "42,000"}, Cells(sh, 7, "건수", "요양비용총액", "현금수납", "미수발생금"))
@@ -41,13 +28,11 @@ Namespace App
 
         <Fact>
         Public Sub SunapPrintsAndSavesExcel()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000002")
-            SetPeriod(main)
+            Dim main = Open("J0J3000002")
             main.btn_mSearch.PerformClick()
-            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
-            Dim book = SavedExcel(main, "sunap.xls")
-            Assert.Contains("170,000", RowTexts(book, 9))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
+            Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_sunap.xls"), Sub() main.btn_mExcel.PerformClick())
+            Assert.Contains("170,000", ExcelTexts(xls, row:=9))
             main.Close()
         End Sub
 
@@ -59,11 +44,9 @@ Namespace App
                    {1510, "01", "2", "15000010", "04", "01", "20250526", "", "5", 9000, 0, 9000, 0, 2000, 1000, 0, ""},
                    {1511, "01", "2", "15000010", "04", "01", "20250526", "", "1", 7000, 0, 7000, 0, 4000, 0, 0, "1"},
                    {1512, "01", "2", "15000010", "04", "01", "20250526", "", "3", 6000, 0, 6000, 0, 0, 0, 0, ""})
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000002")
-            SetPeriod(main)
+            Dim main = Open("J0J3000002")
             main.com_saup.SelectedValue = "01"
-            Dim f = Report(Of lanraLio.frmTongSunap)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSunap)(main)
             main.btn_mSearch.PerformClick()
             Assert.Equal({"2025-05-26", "2", "", "2,000", "-1,000"}, Cells(f.sprList.Sheets(0), 3, "날짜", "건수", "요양비용총액", "현금수납", "카드수납"))
             f.chk_Mid.Checked = True
@@ -76,11 +59,9 @@ Namespace App
 
         <Fact>
         Public Sub MisuListsRaisedAndCollectedPerPatient()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000003")
-            SetPeriod(main)
+            Dim main = Open("J0J3000003")
             main.btn_mSearch.PerformClick()
-            Dim sh = Report(Of lanraLio.frmTongMSL)(main).sprList.Sheets(0)
+            Dim sh = ReportForm(Of lanraLio.frmTongMSL)(main).sprList.Sheets(0)
             Assert.Equal({"15000002", "일    반", "나일오", "8,000", "5,000"}, Cells(sh, 0, "차트번호", "유형", "수진자명", "미수발생금액", "미수수납금액"))
             Assert.Equal({"15000003", "30,000"}, Cells(sh, 1, "차트번호", "미수발생금액"))
             Assert.Equal({"15000004", "12,000"}, Cells(sh, 2, "차트번호", "미수발생금액"))
@@ -90,14 +71,12 @@ Namespace App
 
         <Fact>
         Public Sub MisuPrintsAndSavesExcel()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000003")
-            SetPeriod(main)
+            Dim main = Open("J0J3000003")
             main.btn_mSearch.PerformClick()
-            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.Contains("출력하시겠습니까?", Ui.Messages)
-            Dim book = SavedExcel(main, "misu.xls")
-            Assert.Contains("50,000", RowTexts(book, 6))
+            Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_misu.xls"), Sub() main.btn_mExcel.PerformClick())
+            Assert.Contains("50,000", ExcelTexts(xls, row:=6))
             main.Close()
         End Sub
 
@@ -105,11 +84,9 @@ Namespace App
         Public Sub MisuByTypeSplitsAdmittedDischargedAndOutpatients()
             ' Opening balance from misu, closing = opening + raised - collected - discount; an
             ' inpatient counts as admitted when his stay covers the end date.
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000003")
-            SetPeriod(main)
+            Dim main = Open("J0J3000003")
             main.btn_mSearch.PerformClick()
-            Dim f = Report(Of lanraLio.frmTongMSL)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongMSL)(main)
             f.CategoryCheckBox.Checked = True
             Dim sh = f.sprList.Sheets(1)
             Dim cols = {"이전잔액", "미수발생금액", "미수수납금액", "현재잔액", "증감액"}
@@ -125,11 +102,9 @@ Namespace App
 
         <Fact>
         Public Sub SunapSumListsReceiptsWithUnitTotals()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000004")
-            SetPeriod(main)
+            Dim main = Open("J0J3000004")
             main.btn_mSearch.PerformClick()
-            Dim sh = Report(Of lanraLio.frmTongSunapSum)(main).sprList.Sheets(0)
+            Dim sh = ReportForm(Of lanraLio.frmTongSunapSum)(main).sprList.Sheets(0)
             ' 1501: share 15,000 less 13,000 received leaves 2,000 unpaid.
             Assert.Equal({"15000001", "2025-05-05", "50,000", "15,000", "13,000", "2,000"}, Cells(sh, 0, "차트번호", "수납일자", "총진료비", "본인부담금", "수납액", "미납금"))
             Assert.Equal({"01사업자 =======> ", "70,000", "30,000", "25,000", "10,000"}, Cells(sh, 2, "구분", "총진료비", "급여본인", "수납액", "미납금"))
@@ -139,13 +114,11 @@ Namespace App
 
         <Fact>
         Public Sub SunapSumPrintsAndSavesExcel()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000004")
-            SetPeriod(main)
+            Dim main = Open("J0J3000004")
             main.btn_mSearch.PerformClick()
-            Assert.True(Printed(Sub() main.btn_mPrint.PerformClick()))
-            Dim book = SavedExcel(main, "sunapsum.xls")
-            Assert.Contains("170,000", RowTexts(book, 8))
+            Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
+            Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_sunapsum.xls"), Sub() main.btn_mExcel.PerformClick())
+            Assert.Contains("170,000", ExcelTexts(xls, row:=8))
             main.Close()
         End Sub
 
@@ -153,10 +126,8 @@ Namespace App
         Public Sub SunapSumByMonthRebuildsTheAggregate()
             Exec("INSERT INTO cs2002.snjip (snjip_saup, snjip_weibgu, snjip_ymd, snjip_number, snjip_chart, snjip_chongkumak) " &
                  "VALUES ('01', '2', '20250502', 1599, '15000099', 999)")
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000004")
-            SetPeriod(main)
-            Dim f = Report(Of lanraLio.frmTongSunapSum)(main)
+            Dim main = Open("J0J3000004")
+            Dim f = ReportForm(Of lanraLio.frmTongSunapSum)(main)
             f.Opt_Jip.Checked = True
             f.Opt_Month.Checked = True
             main.btn_mSearch.PerformClick()
@@ -167,11 +138,9 @@ Namespace App
 
         <Fact>
         Public Sub SunapSumSaveAndDeleteFollowTheUserRights()
-            Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000004")
-            SetPeriod(main)
+            Dim main = Open("J0J3000004")
             main.btn_mSearch.PerformClick()
-            Dim f = Report(Of lanraLio.frmTongSunapSum)(main)
+            Dim f = ReportForm(Of lanraLio.frmTongSunapSum)(main)
             Dim user = lanraLio.modTong.CurrentUserRecord
             Try
                 lanraLio.modTong.CurrentUserRecord.aInsert = "0"
@@ -205,15 +174,11 @@ Namespace App
         Public Sub MistakesGiveTheirMessages()
             ' 수납현황: start after end; 미수금현황: nothing in the range; 수납집계 prints nothing empty.
             Dim main = Ui.StartMain()
-            Ui.OpenReport(main, "J0J3000002")
-            main.dt_sYmd.Value = New Date(2025, 5, 31)
-            main.dt_eYmd.Value = New Date(2025, 5, 1)
+            Ui.OpenReport(main, "J0J3000002", New Date(2025, 5, 31), New Date(2025, 5, 1))
             main.btn_mSearch.PerformClick()
             Assert.Contains("시작일자가 종료일자보다 큽니다.!!", Ui.Messages)
 
-            Ui.OpenReport(main, "J0J3000003")
-            main.dt_sYmd.Value = New Date(2025, 5, 28)
-            main.dt_eYmd.Value = New Date(2025, 5, 31)
+            Ui.OpenReport(main, "J0J3000003", New Date(2025, 5, 28), New Date(2025, 5, 31))
             main.btn_mSearch.PerformClick()
             Assert.Contains("미수 집계데이터가 없습니다.!!", Ui.Messages)
 
@@ -226,68 +191,17 @@ Namespace App
 
         ' ---------------------------------------------------------------- helpers
 
-        ''' <summary>The report form inside the selected tab.</summary>
-        Private Shared Function Report(Of T As Form)(main As lanraLio.frmStatMain) As T
-            Return main.Tab_Main.SelectedPanel.Controls.OfType(Of T)().First()
+        ''' <summary>Starts the program, clicks the report's menu button and sets May 2025 as the period.</summary>
+        Private Shared Function Open(proCode As String) As lanraLio.frmStatMain
+            Dim main = Ui.StartMain()
+            Ui.OpenReport(main, proCode, New Date(2025, 5, 1), New Date(2025, 5, 31))
+            Return main
         End Function
-
-        Private Shared Sub SetPeriod(main As lanraLio.frmStatMain)
-            main.dt_sYmd.Value = New Date(2025, 5, 1)
-            main.dt_eYmd.Value = New Date(2025, 5, 31)
-            Application.DoEvents()
-        End Sub
 
         ''' <summary>Texts of one row's cells in the columns named (by Tag).</summary>
         Private Shared Function Cells(sh As FarPoint.Win.Spread.SheetView, row As Integer, ParamArray tags() As String) As String()
             Return tags.Select(Function(t) sh.Cells(row, sh.Columns(t).Index).Text).ToArray()
         End Function
-
-        ''' <summary>Runs act and tells whether a new PDF came out of the CUPS-PDF printer within 20 s.</summary>
-        Private Shared Function Printed(act As Action) As Boolean
-            Dim dir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-            Dim before = If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), {})
-            act()
-            Dim until = Date.Now.AddSeconds(20)
-            While Date.Now < until
-                If Directory.Exists(dir) AndAlso Directory.GetFiles(dir, "*.pdf").Except(before).Any() Then Return True
-                Threading.Thread.Sleep(200)
-            End While
-            Return False
-        End Function
-
-        ''' <summary>Clicks 엑셀, answers the save dialog with a scratch file of that name and reads it back.</summary>
-        Private Shared Function SavedExcel(main As lanraLio.frmStatMain, name As String) As HSSFWorkbook
-            Dim file = Path.Combine(Path.GetTempPath(), "h15a_" & name)
-            If IO.File.Exists(file) Then IO.File.Delete(file)
-            Using t As New Timer With {.Interval = 100}
-                AddHandler t.Tick,
-                    Sub()
-                        Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
-                        If dlg Is Nothing Then Return
-                        t.Stop()
-                        dlg.Controls.OfType(Of ComboBox).First(Function(c) Not c.Text.Contains("(*.")).Text = file
-                        dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
-                    End Sub
-                t.Start()
-                main.btn_mExcel.PerformClick()
-            End Using
-            Using s = IO.File.OpenRead(file)
-                Return New HSSFWorkbook(s)
-            End Using
-        End Function
-
-        Private Shared Function RowTexts(book As HSSFWorkbook, row As Integer) As String()
-            Return book.GetSheetAt(0).GetRow(row).Cells.Select(Function(c) c.ToString()).ToArray()
-        End Function
-
-        Private Shared Sub Exec(sql As String, ParamArray values() As Object)
-            Using cmd As New MySqlCommand(sql, myCon)
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Sub
 
         Private Shared Function Scalar(sql As String) As Object
             Using cmd As New MySqlCommand(sql, myCon)
@@ -295,16 +209,7 @@ Namespace App
             End Using
         End Function
 
-        ''' <summary>Inserts rows (one array of values each) into table's columns, as parameters.</summary>
-        Private Shared Sub Insert(table As String, columns As String, ParamArray rows()() As Object)
-            Dim n = columns.Split(","c).Length
-            For Each row In rows
-                Exec("INSERT INTO " & table & " (" & columns & ") VALUES (" &
-                     String.Join(",", Enumerable.Range(0, n).Select(Function(i) "@p" & i)) & ")", row)
-            Next
-        End Sub
-
-        Private Shared Sub Cleanup()
+        Protected Overrides Sub Cleanup()
             Exec("DELETE FROM cs2002.sn2025 WHERE sn_chart BETWEEN '15000001' AND '15000099'")
             Exec("DELETE FROM cs2002.wj WHERE wj_chart BETWEEN '15000001' AND '15000099'")
             Exec("DELETE FROM cs2002.misu WHERE ms_chart BETWEEN '15000001' AND '15000099'")
@@ -321,7 +226,7 @@ Namespace App
         ''' paying off an unpaid amount), an inpatient of unit 02 still admitted and one discharged,
         ''' on six days of May 2025; one unpaid amount left from April.
         ''' </summary>
-        Private Shared Sub Seed()
+        Protected Overrides Sub Seed()
             Insert("cs2002.wj", "wj_chart, wj_suname", {"15000001", "가일오"}, {"15000002", "나일오"}, {"15000003", "다일오"}, {"15000004", "라일오"})
             Insert("cs2002.sn2025", Sn,
                    {1501, "01", "2", "15000001", "04", "01", "20250505", "가일오", "1", 50000, 35000, 15000, 0, 10000, 3000, 0},
