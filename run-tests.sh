@@ -5,9 +5,12 @@ cd "$(dirname "$0")"
 bash .ci/services
 dotnet build App.sln -c Debug -nologo -v q
 export MONO_IOMAP=all
+# Mono's file dialog opens in the last folder it used (~/.mono/mwf_config); a folder since removed
+# makes its Save do nothing, so the tests start without that memory.
+rm -f ~/.mono/mwf_config tests/bin/results.xml
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 set +e
-xvfb-run -a mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
+timeout -k 10 1800 xvfb-run -a mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
 rc=$?
 set -e
 [ -f tests/bin/results.xml ] || exit 1

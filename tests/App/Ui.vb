@@ -119,15 +119,18 @@ Namespace App
 
         ''' <summary>
         ''' Runs the action (a click that opens a modal window) while a timer looks every 100 ms for the
-        ''' first visible window that window picks, and hands it once to answer, as the user does.
+        ''' first visible window that window picks, and hands it to answer as the user does (again each
+        ''' second while it stays open).
         ''' </summary>
         Friend Sub Answering(window As Func(Of Form, Boolean), answer As Action(Of Form), action As Action)
+            Dim answered As Form = Nothing, answeredAt As Date
             Using t As New Timer With {.Interval = 100}
                 AddHandler t.Tick,
                     Sub()
                         Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso window(x))
-                        If f Is Nothing Then Return
-                        t.Stop()
+                        ' A window still open a second after its answer did not take it (it was not ready yet): answer again.
+                        If f Is Nothing OrElse (f Is answered AndAlso Date.Now < answeredAt.AddSeconds(1)) Then Return
+                        answered = f : answeredAt = Date.Now
                         answer(f)
                     End Sub
                 t.Start()
