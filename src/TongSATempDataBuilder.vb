@@ -472,10 +472,10 @@ Namespace lanraLio
             Next
         End Sub
 
-        Private Function getTmpCount(sql As String) As Integer
+        Private Function getTmpCount(sql As String, Optional param As Object = Nothing) As Integer
             Dim count As Integer
 
-            count = DpQuerySingle(Of Integer)(myCon, sql)
+            count = DpQuerySingle(Of Integer)(myCon, sql, param)
 
             Return count
         End Function
@@ -559,12 +559,12 @@ Namespace lanraLio
             setTmpNameTable()
 
             sqlWhere = ""
-            sqlWhere &= vbLf & "WHERE jy_ymd >= '" & SqlStr(sDay) & "' "
-            sqlWhere &= vbLf & "  AND jy_ymd <= '" & SqlStr(eDay) & "' "
+            sqlWhere &= vbLf & "WHERE jy_ymd >= @sDay "
+            sqlWhere &= vbLf & "  AND jy_ymd <= @eDay "
 
             '병동 (00 전병동)
             If Trim(bsCode) <> "" And Trim(bsCode) <> "00" Then
-                sqlWhere &= vbLf & "  AND LEFT(jr_bscode, 3) = '" & SqlStr(Trim(bsCode)) & "' "
+                sqlWhere &= vbLf & "  AND LEFT(jr_bscode, 3) = @bsCode "
             End If
 
             '식이/자동산정코드도 같은 조건으로 거른다
@@ -587,7 +587,8 @@ Namespace lanraLio
                     sqlWhere &= vbLf & "  AND NOT(jy_dpgubun IN ( '04', '05', '06' )) "
             End Select
 
-            rCount = getTmpCount("SELECT COUNT(*) FROM " & TjyTable & " LEFT JOIN " & TjrTable & " ON jr_auto = jy_jrauto AND jr_ymd = jy_ymd " & sqlWhere)
+            Dim param = New With {sDay, eDay, .bsCode = Trim(bsCode)}
+            rCount = getTmpCount("SELECT COUNT(*) FROM " & TjyTable & " LEFT JOIN " & TjrTable & " ON jr_auto = jy_jrauto AND jr_ymd = jy_ymd " & sqlWhere, param)
 
             If rCount < 1 Then Exit Sub
 
@@ -601,7 +602,7 @@ Namespace lanraLio
             sql &= vbLf & "     LEFT JOIN " & ktTable & " m ON m.kt_code = CONCAT(jy_hcode, jy_mcode) "
             sql &= sqlWhere
 
-            jyList = My_SELECT(myCon, sql, "test")
+            jyList = My_SELECT(myCon, sql, "test", param)
 
             If WKSREC(saup).kSetup11 <> "Y" Then
                 saupDir = "jinryo"

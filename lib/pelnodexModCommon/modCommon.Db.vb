@@ -29,10 +29,11 @@ Namespace pelnodexModCommon
             Return cmd
         End Function
 
-        ''' <summary>Runs the SELECT in db and returns its rows (an empty table when there are none).</summary>
-        Public Function My_SELECT(con As MySqlConnection, sql As String, Optional db As String = "") As DataTable
+        ''' <summary>Runs the SELECT in db, with param's properties as @name values, and returns its rows
+        ''' (an empty table when there are none).</summary>
+        Public Function My_SELECT(con As MySqlConnection, sql As String, Optional db As String = "", Optional param As Object = Nothing) As DataTable
             Dim dt As New DataTable
-            Using cmd As MySqlCommand = NewCommand(con, sql, db), da As New MySqlDataAdapter(cmd)
+            Using cmd As MySqlCommand = NewCommand(con, sql, db, param), da As New MySqlDataAdapter(cmd)
                 da.Fill(dt)
             End Using
             Return dt
