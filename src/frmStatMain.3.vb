@@ -411,6 +411,8 @@ Partial Public Class frmStatMain
         txt_eChart.Enabled = True
         chk_All.Enabled = True
         com_Yuhyung.Enabled = True
+        pnlWeibgu.Enabled = True : opt_All.Visible = True
+        pnlWeibgu.Width = 156 : opt_Ib.Location = New Point(4, 2) : opt_We.Location = New Point(53, 2)
 
     End Sub
 

@@ -108,6 +108,12 @@ Namespace App
 
                 main.opt_Hanbang.Checked = True
                 Assert.True(main.HanBang)
+
+                ' 한방외래진료현황 locks 외래; the next report has 입원/외래 and 전체 (hidden by 연령별통계) again.
+                Ui.OpenReport(main, "J0J2000026")
+                Assert.False(main.pnlWeibgu.Enabled)
+                Ui.OpenReport(main, "J0J2000009")
+                Assert.True(main.pnlWeibgu.Enabled And main.opt_All.Visible)
             Finally
                 main.Close()
             End Try
