@@ -139,7 +139,7 @@ Partial Public Class frmStatMain
             Case programName.청구과목별통계, programName.청구과목별통계_한방
                 Select Case Gubun
                     Case "생성"
-                        frmTongKwamok = New frmTongKwamok
+                        frmTongKwamok = New frmTongKwamok With {.Public_Main = Me}
                         frm = frmTongKwamok
                         MCombox_Saup(com_saup, False, True, True)
                         HanBangIII.Invoke()

@@ -114,6 +114,11 @@ Namespace App
                 Assert.False(main.pnlWeibgu.Enabled)
                 Ui.OpenReport(main, "J0J2000009")
                 Assert.True(main.pnlWeibgu.Enabled And main.opt_All.Visible)
+
+                ' The 한방 twin opened from its plain twin's tab switches the option for the new form.
+                Ui.OpenReport(main, "J0J1000004")
+                Ui.OpenReport(main, "J0J1000010")
+                Assert.Equal("한방청구과목별통계", main.Tab_Main.SelectedTab.Text)
             Finally
                 main.Close()
             End Try
