@@ -14,6 +14,7 @@ Public Class ControlsSizeTests
         pnl.Controls.Add(inner)
         pnl.Controls.Add(unnamed)
         frm.Controls.Add(pnl)
+        frm.Controls.Add(New SplitContainer With {.Name = "split", .Bounds = New Rectangle(0, 200, 300, 100), .SplitterDistance = 120})
         Return frm
     End Function
 
@@ -27,11 +28,13 @@ Public Class ControlsSizeTests
             frm.Controls("pnl").Bounds = New Rectangle(0, 0, 50, 50)
             btn.Bounds = New Rectangle(40, 41, 42, 43)
             lbl.Bounds = New Rectangle(9, 9, 9, 9)
+            CType(frm.Controls("split"), SplitContainer).SplitterDistance = 60
             ControlsSize_Load(frm, saved)
 
             Assert.Equal(New Rectangle(10, 10, 200, 150), frm.Controls("pnl").Bounds)
             Assert.Equal(New Rectangle(5, 6, 70, 20), btn.Bounds)
             Assert.Equal(New Rectangle(1, 2, 30, 12), lbl.Bounds)
+            Assert.Equal(120, CType(frm.Controls("split"), SplitContainer).SplitterDistance)
         End Using
     End Sub
 
