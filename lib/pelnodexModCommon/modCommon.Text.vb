@@ -127,7 +127,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>Birth date (yyyymmdd) of a resident number; the 7th digit gives the century.</summary>
         Friend Function JuminBirthday(jumin As String) As String
-            Dim s As String = Replace(Trim(jumin & ""), "-", "")
+            Dim s As String = Replace(Trim(jumin & ""), "-", "") & ""
             If s.Length < 7 OrElse Not IsNumeric(s.Substring(0, 7)) Then Return ""
             Dim century As String
             Select Case s.Substring(6, 1)
@@ -145,7 +145,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>NaiGaesan, and sex ("M" odd, "F" even 7th digit) into sex.</summary>
         Public Function NaiGaesan2(toYmd As String, jumin As String, ByRef sex As String) As String
-            Dim s As String = Replace(Trim(jumin & ""), "-", "")
+            Dim s As String = Replace(Trim(jumin & ""), "-", "") & ""
             If s.Length >= 7 AndAlso IsNumeric(s.Substring(6, 1)) Then
                 sex = If(CInt(s.Substring(6, 1)) Mod 2 = 1, "M", "F")
             Else

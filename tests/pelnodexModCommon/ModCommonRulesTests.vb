@@ -15,6 +15,8 @@ Public Class ModCommonRulesTests
         Assert.Equal("007 00", NaiGaesan2("20180101", "1101014234567", sex))
         Assert.Equal("F", sex)
         Assert.Equal("000 00", NaiGaesan("20240101", "bad"))
+        Assert.Equal("000 00", NaiGaesan2("20240101", "", sex))
+        Assert.Equal("", sex)
         Assert.Equal("012 11", AgeCalculate("20240131", "20110228"))
     End Sub
 
