@@ -1040,6 +1040,7 @@ Skip_month:
 
                                 .Cells(nRow - flag, .Columns("할인금액").Index).Value = Format(sg_Dc, "#,###")
                                 .Cells(nRow - flag, .Columns("미수발생금").Index).Value = Format(sg_Misu, "#,###")
+                                .Cells(nRow - flag, .Columns("환불금액").Index).Value = Format(sg_Hb, "#,###")
 
                                 .Cells(nRow - flag, .Columns("공급가액").Index).Value = Format(sg_Gongkum, "#,###")
                                 .Cells(nRow - flag, .Columns("부가세").Index).Value = Format(sg_Vatkum, "#,###")

@@ -40,10 +40,10 @@ Namespace App
         Public Sub SunapPaymentKinds()
             ' A refund (5) turns cash and card negative; a row marked sn_etc6 '1' adds its payments
             ' only; a unit change (3) keeps its care costs only with 중간수납 checked.
-            Insert("cs2002.sn2025", Sn & ", sn_etc6",
-                   {1510, "01", "2", "15000010", "04", "01", "20250526", "", "5", 9000, 0, 9000, 0, 2000, 1000, 0, ""},
-                   {1511, "01", "2", "15000010", "04", "01", "20250526", "", "1", 7000, 0, 7000, 0, 4000, 0, 0, "1"},
-                   {1512, "01", "2", "15000010", "04", "01", "20250526", "", "3", 6000, 0, 6000, 0, 0, 0, 0, ""})
+            Insert("cs2002.sn2025", Sn & ", sn_etc6, sn_hbkumak",
+                   {1510, "01", "2", "15000010", "04", "01", "20250526", "", "5", 9000, 0, 9000, 0, 2000, 1000, 0, "", 3000},
+                   {1511, "01", "2", "15000010", "04", "01", "20250526", "", "1", 7000, 0, 7000, 0, 4000, 0, 0, "1", 0},
+                   {1512, "01", "2", "15000010", "04", "01", "20250526", "", "3", 6000, 0, 6000, 0, 0, 0, 0, "", 0})
             Dim main = Open("J0J3000002")
             main.com_saup.SelectedValue = "01"
             Dim f = ReportForm(Of lanraLio.frmTongSunap)(main)
@@ -52,6 +52,12 @@ Namespace App
             f.chk_Mid.Checked = True
             main.btn_mSearch.PerformClick()
             Assert.Equal({"2", "6,000"}, Cells(f.sprList.Sheets(0), 3, "건수", "요양비용총액"))
+            ' Split by type (보험 checked), each day's header row takes the day's subtotals, the
+            ' refund too, on a day that is not the last group (both units: unit 02's follows).
+            main.com_saup.SelectedValue = "00"
+            main.opt_Yuhyung1.Checked = True
+            main.btn_mSearch.PerformClick()
+            Assert.Equal({"2025-05-26", "3,000"}, Cells(f.sprList.Sheets(0), 2, "사업자", "환불금액"))
             main.Close()
         End Sub
 
