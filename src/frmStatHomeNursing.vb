@@ -1185,6 +1185,7 @@ NEXT_CALL:
         rhnR.chungKumak += hnR.chungKumak
         rhnR.bonKumak += hnR.bonKumak
         rhnR.bigupKumak += hnR.bigupKumak
+        rhnR.allKumak += hnR.allKumak
         rhnR.jangKumak += hnR.jangKumak
         rhnR.jiwonKumak += hnR.jiwonKumak
         rhnR.cashKumak += hnR.cashKumak
@@ -1199,6 +1200,7 @@ NEXT_CALL:
         rhnR.cchungKumak += hnR.cchungKumak
         rhnR.cbonKumak += hnR.cbonKumak
         rhnR.cbigupKumak += hnR.cbigupKumak
+        rhnR.callKumak += hnR.callKumak
         rhnR.cjangKumak += hnR.cjangKumak
         rhnR.cjiwonKumak += hnR.cjiwonKumak
 
@@ -1259,7 +1261,7 @@ NEXT_CALL:
             .RowCount = 0
         End With
         ' These column aliases must match the names read in hnReadFromDRStat.
-        Sql = " SELECT hn_ymd, SUM(hn_count) AS count, SUM(hn_chongkumak) AS chongkumak, SUM(hn_chungkumak) AS chungkumak, SUM(hn_bonkumak) AS bonkumak, SUM(hn_bigupkumak) AS bigupkumak, 
+        Sql = " SELECT hn_ymd, SUM(hn_count) AS count, SUM(hn_chongkumak) AS chongkumak, SUM(hn_chungkumak) AS chungkumak, SUM(hn_bonkumak) AS bonkumak, SUM(hn_bigupkumak) AS bigupkumak, SUM(hn_allkumak) AS allkumak, 
                        SUM(hn_jangkumak) AS jangkumak, SUM(hn_jiwonkumak) AS jiwonkumak, SUM(hn_cashkumak) AS cashkumak, SUM(hn_cashyongkumak) AS cashyongkumak, 
                        SUM(hn_cardkumak) AS cardkumak, SUM(hn_acctkumak) AS acctkumak, SUM(hn_dckumak) AS dckumak, SUM(hn_misukumak) AS misukumak, SUM(hn_misusunapkumak) AS misusunapkumak, SUM(hn_restkumak) AS restkumak
                 FROM " & tmpTable & " " & vbCrLf &
@@ -1307,6 +1309,7 @@ NEXT_CALL:
         hnR.chungKumak = dR!chungkumak
         hnR.bonKumak = dR!bonkumak
         hnR.bigupKumak = dR!bigupkumak
+        hnR.allKumak = dR!allkumak
         hnR.jangKumak = dR!jangkumak
         hnR.jiwonKumak = dR!jiwonkumak
 
