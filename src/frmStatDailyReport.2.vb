@@ -142,7 +142,7 @@ Partial Public Class frmStatDailyReport
                     WHERE jr_saup = '" & sSaup & "'
                     AND jr_weibgu = '2'
                     AND jr_ymd <= '" & sYmd & "' 
-                    AND jr_dc <> ''
+                    AND jr_dc <> '1'
                     GROUP BY jr_ymd, jr_chojae
                     ORDER BY jr_ymd, jr_chojae "
             ' sSaup must be numeric, since CType above runs outside the Try and throws on anything
