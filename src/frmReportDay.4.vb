@@ -208,10 +208,10 @@ Partial Public Class frmReportDay
                 Dim ibYmd = Trim(DR.Item("it_ibymd") & "")
                 Dim teymd = Trim(DR.Item("it_teymd") & "")
                 Dim startDay_de = Sub(ByRef dr_titr As ilTong)
-                                      dr_titr.TodayIb += 1
+                                      dr_titr.YesterJae += 1
                                   End Sub
                 Dim endDay_de = Sub(ByRef dr_titr As ilTong)
-                                    dr_titr.TodayTe += 1
+                                    dr_titr.TodayJae += 1
                                 End Sub
 
                 If tymd = Symd Then startDay_de(tITR(s))
