@@ -2303,6 +2303,7 @@ L_js_Err:
                         Sido = "기  타"
                 End Select
         End Select
+        gPost = Left(Post, 3)
 
         Gugun = ""
         Loca = 0

@@ -75,6 +75,12 @@ Namespace App
             ' Columns: region, 10대 <, 10대, 20대, 30대, 40대, 50대, 60대 >, 기타, 합계.
             Assert.Equal("서울특별시|0|0|0|0|1|0|0|0|1", RowText(lc.sprList.Sheets(2), 0, 9))
             Assert.Equal("부산광역시|0|0|1|0|0|0|0|0|1", RowText(lc.sprList.Sheets(2), 1, 9))
+
+            ' 시(군,구): a row per postcode head, shown under 우편번호.
+            lc.opt_Gubun2.Checked = True
+            main.btn_mSearch.PerformClick()
+            Assert.Equal("062|0|0|0|0|1|0|0|0|1", RowText(lc.sprList.Sheets(2), 0, 9))
+            Assert.Equal("480|0|0|1|0|0|0|0|0|1", RowText(lc.sprList.Sheets(2), 1, 9))
             main.Close()
         End Sub
 
