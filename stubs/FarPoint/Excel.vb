@@ -9,15 +9,26 @@ Imports NPOI.XSSF.UserModel
 
 Namespace FarPoint.Win.Spread
     Friend Module ExcelWriter
-        ''' <summary>Column header rows first (with ColumnHeaders/Both), a row header column first (with
-        ''' Both); "CustomOnly": only header text that was set. Hidden rows and columns are left out;
-        ''' spans become merged regions; numbers stay numbers.</summary>
-        Friend Sub Save(s As SheetView, fileName As String, flags As IncludeHeaders)
+        ''' <summary>Every sheet as a worksheet of its name.</summary>
+        Friend Sub Save(sheets As IEnumerable(Of SheetView), fileName As String, flags As IncludeHeaders)
             Dim book As IWorkbook = If(fileName.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase), CType(New XSSFWorkbook(), IWorkbook), New HSSFWorkbook())
-            Dim ws = book.CreateSheet(If(String.IsNullOrEmpty(s.SheetName), "Sheet1", s.SheetName))
+            For Each s In sheets
+                WriteSheet(book, s, flags)
+            Next
+            Using f As New FileStream(fileName, FileMode.Create, FileAccess.Write)
+                book.Write(f)
+            End Using
+        End Sub
+
+        ''' <summary>Column header rows first (with ColumnHeaders/Both), a row header column first (with
+        ''' Both); "CustomOnly": only header text that was set. Hidden rows are left out, hidden columns
+        ''' written hidden; rows end at the last one holding data; spans become merged regions; numbers
+        ''' stay numbers.</summary>
+        Private Sub WriteSheet(book As IWorkbook, s As SheetView, flags As IncludeHeaders)
+            Dim ws = book.CreateSheet(If(String.IsNullOrEmpty(s.SheetName), "Sheet" & (book.NumberOfSheets + 1), s.SheetName))
             Dim withCols = flags <> IncludeHeaders.None AndAlso s.ColumnHeader.Visible
             Dim withRows = flags = IncludeHeaders.BothCustomOnly AndAlso s.RowHeader.Visible
-            Dim rows = VisibleItems(s.RowList), cols = VisibleItems(s.ColList)
+            Dim rows = VisibleItems(s.RowList, s.GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1), cols = Enumerable.Range(0, s.ColList.Count).ToList()
             Dim hRows = If(withCols, VisibleItems(s.ColHead.Rows), New List(Of Integer))
             Dim hCols = If(withRows, VisibleItems(s.RowHead.Cols), New List(Of Integer))
             Dim x0 = hCols.Count, y0 = hRows.Count
@@ -27,15 +38,14 @@ Namespace FarPoint.Win.Spread
             WriteArea(ws, s.Data, rows, cols, y0, x0)
             For j = 0 To cols.Count - 1
                 ws.SetColumnWidth(x0 + j, CInt(Math.Min(255, s.ColList.Item(cols(j)).Size / 7.0F + 1) * 256))
+                ws.SetColumnHidden(x0 + j, Not s.ColList.Item(cols(j)).Visible)
             Next
-            Using f As New FileStream(fileName, FileMode.Create, FileAccess.Write)
-                book.Write(f)
-            End Using
         End Sub
 
-        Private Function VisibleItems(list As AxisList) As List(Of Integer)
+        ''' <summary>The visible items among the first count.</summary>
+        Private Function VisibleItems(list As AxisList, Optional count As Integer = Integer.MaxValue) As List(Of Integer)
             Dim res As New List(Of Integer)
-            For i = 0 To list.Count - 1
+            For i = 0 To Math.Min(count, list.Count) - 1
                 If list.Item(i).Visible Then res.Add(i)
             Next
             Return res

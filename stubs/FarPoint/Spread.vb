@@ -477,9 +477,9 @@ Namespace FarPoint.Win.Spread
 
         '--- export and print ----------------------------------------------------------------
 
-        ''' <summary>Writes the active sheet to an Excel file (.xlsx by extension, else .xls).</summary>
+        ''' <summary>Writes every sheet to an Excel file (.xlsx by extension, else .xls).</summary>
         Public Function SaveExcel(fileName As String, flags As IncludeHeaders) As Boolean
-            ExcelWriter.Save(ActiveSheet, fileName, flags)
+            ExcelWriter.Save(_sheets.List, fileName, flags)
             Return True
         End Function
 

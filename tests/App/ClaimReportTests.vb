@@ -151,7 +151,7 @@ Namespace App
                 Assert.Equal("18.00|4|329,600", String.Join("|", {4, 5, 6}.Select(Function(c) s.Cells(3, c).Text)))
 
                 PrintTo(main, s, Dir & "/csa.pdf")
-                Dim xls = ExcelText(SavesAs(Dir & "/csa.xls", Sub() main.btn_mExcel.PerformClick()))
+                Dim xls = ExcelText(SavesAs(Dir & "/csa.xls", Sub() main.btn_mExcel.PerformClick()), 1)
                 Assert.Contains("진찰|2.00|2|29,000", xls)
                 Assert.Contains("18.00|4|329,600", xls)
             Finally

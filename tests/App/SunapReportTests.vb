@@ -119,6 +119,11 @@ Namespace App
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Dim xls = SavesAs(Path.Combine(Path.GetTempPath(), "h15a_sunapsum.xls"), Sub() main.btn_mExcel.PerformClick())
             Assert.Contains("170,000", ExcelTexts(xls, row:=8))
+            ' The total's label sits in the hidden column 구분, spanned over the next three.
+            Assert.Contains("합계 =======> ", ExcelTexts(xls, row:=8))
+            Dim ws = ExcelSheet(xls)
+            Assert.True(ws.IsColumnHidden(0))
+            Assert.Contains("A9:D9", Enumerable.Range(0, ws.NumMergedRegions).Select(Function(i) ws.GetMergedRegion(i).FormatAsString()))
             main.Close()
         End Sub
 

@@ -134,6 +134,8 @@ Namespace App
             Dim texts = ExcelTexts(file)
             Assert.Contains("총금액", texts)
             Assert.Contains("17,000", texts)
+            Assert.Equal("01_김내과", ExcelSheet(file, 1).SheetName)    ' each doctor's sheet too
+            Assert.Contains("17,000", ExcelTexts(file, 1))
             main.Close()
         End Sub
 

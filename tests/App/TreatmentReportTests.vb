@@ -95,7 +95,12 @@ Namespace App
             Assert.Equal({"T13Y1|Y13001|일삼정|원내||9.00|100.00|900.00", "T13Y2|Y13002|일삼처치|원내||1.00|5,000.00|5,000.00",
                           "|| 【 합 계 】‥‥‥‥‥‥‥‥‥‥▶| | |10.00| |5,900.00"}, Rows(f.sprList.Sheets(1), 9, 1))
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
-            Assert.Contains("5,900.00", ExcelText(SavesAs(Scratch("sa.xls"), Sub() main.btn_mExcel.PerformClick())))
+            Assert.Contains("5,900.00", ExcelText(SavesAs(Scratch("sa.xls"), Sub() main.btn_mExcel.PerformClick()), 1))
+            ' A search that finds nothing keeps its 99,999 blank rows: the file is still written.
+            main.dt_sYmd.Value = #1/1/2025#
+            main.dt_eYmd.Value = #1/31/2025#
+            main.btn_mSearch.PerformClick()
+            Assert.True(File.Exists(SavesAs(Scratch("sa0.xls"), Sub() main.btn_mExcel.PerformClick())))
             main.Close()
         End Sub
 

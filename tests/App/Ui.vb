@@ -188,13 +188,18 @@ Namespace App
             Return fileName
         End Function
 
+        ''' <summary>A sheet of an Excel file.</summary>
+        Friend Function ExcelSheet(fileName As String, Optional sheetIndex As Integer = 0) As NPOI.SS.UserModel.ISheet
+            Using f = File.OpenRead(fileName)
+                Return New HSSFWorkbook(f).GetSheetAt(sheetIndex)
+            End Using
+        End Function
+
         ''' <summary>The cell texts of a sheet of an Excel file, row by row, or of its one row.</summary>
         Friend Function ExcelTexts(fileName As String, Optional sheetIndex As Integer = 0, Optional row As Integer = -1) As List(Of String)
-            Using f = File.OpenRead(fileName)
-                Dim sheet = New HSSFWorkbook(f).GetSheetAt(sheetIndex)
-                Dim rows As IEnumerable(Of NPOI.SS.UserModel.IRow) = If(row < 0, sheet.Cast(Of NPOI.SS.UserModel.IRow)(), {sheet.GetRow(row)})
-                Return rows.SelectMany(Function(r) r.Cells.Select(Function(c) c.ToString())).ToList()
-            End Using
+            Dim sheet = ExcelSheet(fileName, sheetIndex)
+            Dim rows As IEnumerable(Of NPOI.SS.UserModel.IRow) = If(row < 0, sheet.Cast(Of NPOI.SS.UserModel.IRow)(), {sheet.GetRow(row)})
+            Return rows.SelectMany(Function(r) r.Cells.Select(Function(c) c.ToString())).ToList()
         End Function
 
         ''' <summary>The cell texts of a sheet of an Excel file joined by "|" (neighbouring cells read as "a|b").</summary>

@@ -83,7 +83,7 @@ Namespace App
                 Assert.Equal({"2", "1", "3"}, {"접수시간", "수납시간", "진료시간"}.Select(Function(n) Cell(list, 4, Col(list, n))))
                 Dim xls = Path.Combine(Path.GetTempPath(), "h14b-wejin.xls")
                 SavesAs(xls, Sub() main.btn_mExcel.PerformClick())
-                Assert.Contains("라환자", ExcelTexts(xls))
+                Assert.Contains("라환자", ExcelTexts(xls, 1))
                 Assert.Contains("엑셀 파일로 저장 되었습니다.", Ui.Messages)
             Finally
                 DeleteRows()
