@@ -23,6 +23,8 @@ Namespace FarPoint.Win.Spread
         Sub Line(x1 As Single, y1 As Single, x2 As Single, y2 As Single, c As Color)
         Sub Outline(x As Single, y As Single, w As Single, h As Single, c As Color, width As Single)
         Sub Text(s As String, f As Font, c As Color, x As Single, y As Single, w As Single, h As Single, ha As StringAlignment, va As StringAlignment, wrap As Boolean)
+        ''' <summary>The width Text takes for s in one line.</summary>
+        Function Measure(s As String, f As Font) As Single
         Sub PushTransform(dx As Single, dy As Single, scale As Single)
         Sub PopTransform()
     End Interface
@@ -62,6 +64,10 @@ Namespace FarPoint.Win.Spread
                 _g.DrawString(s, f, b, New RectangleF(x + 2, y, Math.Max(0, w - 4), h), sf)
             End Using
         End Sub
+
+        Public Function Measure(s As String, f As Font) As Single Implements IPainter.Measure
+            Return _g.MeasureString(s, f).Width
+        End Function
 
         Private ReadOnly _states As New Stack(Of Drawing2D.GraphicsState)
 

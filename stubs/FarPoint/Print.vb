@@ -147,6 +147,7 @@ Namespace FarPoint.Win.Spread
                 Dim r0 = 0, lastCol = -1
                 Do
                     Dim g = GridLayout.Build(_s, r0, _s.RowCount, c0, _s.ColumnCount, _colHeader, _rowHeader, box.Width / _zoom, box.Height / _zoom, _widths)
+                    If g.LastCol < 0 AndAlso res.Count > 0 Then Exit Do   ' the columns left are hidden: they take no page
                     res.Add(g)
                     lastCol = g.LastCol
                     If g.LastRow < 0 Then Exit Do
@@ -298,8 +299,8 @@ Namespace FarPoint.Win.Spread
     ''' // (a slash), /fn"name" /fz"size" /fb1 /fi1 /fu1 /fk1 (font), /fsN (keep the font as N) and
     ''' /fN (take font N; one never kept is the default font).</summary>
     Friend Class HeaderLine
-        Friend ReadOnly Parts(2) As String
-        Friend ReadOnly Fonts(2) As Font
+        ''' <summary>Each part (left, centre, right) as runs of text in one font.</summary>
+        Friend ReadOnly Parts() As List(Of (Text As String, Font As Font)) = {New List(Of (Text As String, Font As Font)), New List(Of (Text As String, Font As Font)), New List(Of (Text As String, Font As Font))}
 
         Friend Shared Function Parse(text As String) As List(Of HeaderLine)
             Dim lines As New List(Of HeaderLine)
@@ -357,16 +358,16 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Private Sub Add(part As Integer, s As String, f As Font)
-            Parts(part) &= s
-            If Fonts(part) Is Nothing Then Fonts(part) = If(f, MakeFont("", 10, FontStyle.Regular))
+            Dim runs = Parts(part)
+            f = If(f, MakeFont("", 10, FontStyle.Regular))
+            If runs.Count > 0 AndAlso runs.Last().Font.Equals(f) Then runs(runs.Count - 1) = (runs.Last().Text & s, f) Else runs.Add((s, f))
         End Sub
 
         Private ReadOnly Property LineHeight As Single
             Get
                 Dim h As Single = 0
                 For k = 0 To 2
-                    Dim f = If(Fonts(k), MakeFont("", 10, FontStyle.Regular))
-                    h = Math.Max(h, f.SizeInPoints * 96 / 72 * 1.3F)
+                    h = Math.Max(h, If(Parts(k).Count = 0, 10, Parts(k).Max(Function(r) r.Font.SizeInPoints)) * 96 / 72 * 1.3F)
                 Next
                 Return h
             End Get
@@ -384,9 +385,15 @@ Namespace FarPoint.Win.Spread
             For Each l In lines
                 Dim h = l.LineHeight
                 For k = 0 To 2
-                    If String.IsNullOrEmpty(l.Parts(k)) Then Continue For
-                    Dim t = l.Parts(k).Replace(ChrW(1), page.ToString()).Replace(ChrW(2), pages.ToString())
-                    p.Text(t, l.Fonts(k), Color.Black, x, y, w, h, CType(k, StringAlignment), StringAlignment.Center, False)
+                    ' The part's runs side by side, placed as a whole at the left, centre or right.
+                    Dim runs = l.Parts(k)
+                    Dim texts = runs.Select(Function(r) r.Text.Replace(ChrW(1), page.ToString()).Replace(ChrW(2), pages.ToString())).ToList()
+                    Dim widths = texts.Select(Function(t, j) p.Measure(t, runs(j).Font)).ToList()
+                    Dim rx = x + (w - 4 - widths.Sum()) * k / 2
+                    For j = 0 To texts.Count - 1
+                        p.Text(texts(j), runs(j).Font, Color.Black, rx, y, widths(j) + 5, h, StringAlignment.Near, StringAlignment.Center, False)
+                        rx += widths(j)
+                    Next
                 Next
                 y += h
             Next
@@ -415,8 +422,7 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Public Sub Text(s As String, f As Font, c As Color, x As Single, y As Single, w As Single, h As Single, ha As StringAlignment, va As StringAlignment, wrap As Boolean) Implements IPainter.Text
-            Dim style = If(f.Bold, XFontStyleEx.Bold, XFontStyleEx.Regular) Or If(f.Italic, XFontStyleEx.Italic, XFontStyleEx.Regular)
-            Dim xf As New XFont(f.Name, f.SizeInPoints / 0.75, style, New XPdfFontOptions(PdfFontEncoding.Unicode))
+            Dim xf = PdfFont(f)
             Dim lines = s.Replace(vbCr, "").Split(ChrW(10))
             Dim lh = xf.GetHeight()
             Dim top = y + If(va = StringAlignment.Near, 0, If(va = StringAlignment.Far, h - lh * lines.Length, (h - lh * lines.Length) / 2))
@@ -427,6 +433,15 @@ Namespace FarPoint.Win.Spread
                 top += lh
             Next
         End Sub
+
+        Public Function Measure(s As String, f As Font) As Single Implements IPainter.Measure
+            Return CSng(_g.MeasureString(s, PdfFont(f)).Width)
+        End Function
+
+        Private Shared Function PdfFont(f As Font) As XFont
+            Dim style = If(f.Bold, XFontStyleEx.Bold, XFontStyleEx.Regular) Or If(f.Italic, XFontStyleEx.Italic, XFontStyleEx.Regular)
+            Return New XFont(f.Name, f.SizeInPoints / 0.75, style, New XPdfFontOptions(PdfFontEncoding.Unicode))
+        End Function
 
         Public Sub PushTransform(dx As Single, dy As Single, scale As Single) Implements IPainter.PushTransform
             _states.Push(_g.Save())

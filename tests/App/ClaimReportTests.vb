@@ -103,6 +103,9 @@ Namespace App
                 Assert.Equal("3|540,000|180,000|13|41,538", RowText(s, 2, 6, 2))
 
                 PrintTo(main, s, Dir & "/csk.pdf")
+                ' The header's 출력일자 line in its own font (/f2), not in the 16pt title font kept before it.
+                Dim page = PdfPages(Dir & "/csk.pdf")(0)
+                Assert.Equal(page("기간:"), page("출력일자"), 1)
                 Dim xls = ExcelText(SavesAs(Dir & "/csk.xls", Sub() main.btn_mExcel.PerformClick()))
                 Assert.Contains("급성비인두염|2|40,000|20,000|3|13,333", xls)
                 Assert.Contains("540,000|180,000|13|41,538", xls)
@@ -151,6 +154,7 @@ Namespace App
                 Assert.Equal("18.00|4|329,600", String.Join("|", {4, 5, 6}.Select(Function(c) s.Cells(3, c).Text)))
 
                 PrintTo(main, s, Dir & "/csa.pdf")
+                Assert.Equal(2, PdfPages(Dir & "/csa.pdf").Count)      ' the hidden last columns take no page
                 Dim xls = ExcelText(SavesAs(Dir & "/csa.xls", Sub() main.btn_mExcel.PerformClick()), 1)
                 Assert.Contains("진찰|2.00|2|29,000", xls)
                 Assert.Contains("18.00|4|329,600", xls)

@@ -207,6 +207,17 @@ Namespace App
             Return String.Join("|", ExcelTexts(fileName, sheetIndex))
         End Function
 
+        ''' <summary>The pages of a PDF file, each with its words and their heights (poppler's pdftotext -bbox).</summary>
+        Friend Function PdfPages(fileName As String) As List(Of Dictionary(Of String, Double))
+            Dim psi As New ProcessStartInfo("pdftotext", "-bbox """ & fileName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+            Dim number = Function(s As String) Double.Parse(s, Globalization.CultureInfo.InvariantCulture)
+            Using p = Process.Start(psi)
+                Return p.StandardOutput.ReadToEnd().Split({"<page "}, StringSplitOptions.None).Skip(1).Select(
+                    Function(page) Text.RegularExpressions.Regex.Matches(page, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">([^<]*)<").Cast(Of Text.RegularExpressions.Match)().
+                        GroupBy(Function(m) m.Groups(3).Value).ToDictionary(Function(g) g.Key, Function(g) number(g.First().Groups(2).Value) - number(g.First().Groups(1).Value))).ToList()
+            End Using
+        End Function
+
         ''' <summary>Runs one statement on the program's connection; @p0, @p1, … take the values.</summary>
         Friend Sub Exec(sql As String, ParamArray values() As Object)
             Using cmd As New MySqlCommand(sql, myCon)
