@@ -188,18 +188,34 @@ Namespace App
             Return fileName
         End Function
 
+        ''' <summary>A sheet of an Excel file.</summary>
+        Friend Function ExcelSheet(fileName As String, Optional sheetIndex As Integer = 0) As NPOI.SS.UserModel.ISheet
+            Using f = File.OpenRead(fileName)
+                Return New HSSFWorkbook(f).GetSheetAt(sheetIndex)
+            End Using
+        End Function
+
         ''' <summary>The cell texts of a sheet of an Excel file, row by row, or of its one row.</summary>
         Friend Function ExcelTexts(fileName As String, Optional sheetIndex As Integer = 0, Optional row As Integer = -1) As List(Of String)
-            Using f = File.OpenRead(fileName)
-                Dim sheet = New HSSFWorkbook(f).GetSheetAt(sheetIndex)
-                Dim rows As IEnumerable(Of NPOI.SS.UserModel.IRow) = If(row < 0, sheet.Cast(Of NPOI.SS.UserModel.IRow)(), {sheet.GetRow(row)})
-                Return rows.SelectMany(Function(r) r.Cells.Select(Function(c) c.ToString())).ToList()
-            End Using
+            Dim sheet = ExcelSheet(fileName, sheetIndex)
+            Dim rows As IEnumerable(Of NPOI.SS.UserModel.IRow) = If(row < 0, sheet.Cast(Of NPOI.SS.UserModel.IRow)(), {sheet.GetRow(row)})
+            Return rows.SelectMany(Function(r) r.Cells.Select(Function(c) c.ToString())).ToList()
         End Function
 
         ''' <summary>The cell texts of a sheet of an Excel file joined by "|" (neighbouring cells read as "a|b").</summary>
         Friend Function ExcelText(fileName As String, Optional sheetIndex As Integer = 0) As String
             Return String.Join("|", ExcelTexts(fileName, sheetIndex))
+        End Function
+
+        ''' <summary>The pages of a PDF file, each with its words and their heights (poppler's pdftotext -bbox).</summary>
+        Friend Function PdfPages(fileName As String) As List(Of Dictionary(Of String, Double))
+            Dim psi As New ProcessStartInfo("pdftotext", "-bbox """ & fileName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+            Dim number = Function(s As String) Double.Parse(s, Globalization.CultureInfo.InvariantCulture)
+            Using p = Process.Start(psi)
+                Return p.StandardOutput.ReadToEnd().Split({"<page "}, StringSplitOptions.None).Skip(1).Select(
+                    Function(page) Text.RegularExpressions.Regex.Matches(page, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">([^<]*)<").Cast(Of Text.RegularExpressions.Match)().
+                        GroupBy(Function(m) m.Groups(3).Value).ToDictionary(Function(g) g.Key, Function(g) number(g.First().Groups(2).Value) - number(g.First().Groups(1).Value))).ToList()
+            End Using
         End Function
 
         ''' <summary>Runs one statement on the program's connection; @p0, @p1, … take the values.</summary>
