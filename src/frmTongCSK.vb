@@ -740,10 +740,12 @@ nexNum:
         SqlQuery = SqlQuery & vbLf & "     , " & Decryptsql("csk_jumin", "csk_jumin") & ", csk_telephone, csk_enctype "
         SqlQuery = SqlQuery & vbLf & "FROM " & tcTable & ", " & clTable & " "
         SqlQuery = SqlQuery & vbLf & "WHERE tc_saup = csk_saup "
+        SqlQuery = SqlQuery & vbLf & "  AND tc_week = csk_week "
         SqlQuery = SqlQuery & vbLf & "  AND tc_weibgu = csk_weibgu "
         SqlQuery = SqlQuery & vbLf & "  AND tc_chart = csk_chart "
         SqlQuery = SqlQuery & vbLf & "  AND tc_yuhyung = csk_yuhyung "
         SqlQuery = SqlQuery & vbLf & "  AND tc_ackgubun = csk_ackgubun "
+        SqlQuery = SqlQuery & vbLf & "  AND tc_inymd = csk_inymd "
         SqlQuery = SqlQuery & vbLf & "  AND tc_gidup = csk_gidup "
         SqlQuery = SqlQuery & vbLf & "GROUP BY tc_skcode, tc_myung, csk_chart, csk_yuhyung, csk_suname, csk_jumin "
 

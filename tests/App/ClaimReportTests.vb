@@ -27,18 +27,18 @@ Namespace App
         End Sub
 
         Private Shared Sub Claim(db As String, saup As String, weibgu As String, chart As String, name As String, jumin As String, inymd As String, dup As Integer,
-                                 naewonil As String, ilsu As Integer, chong As Double, chung As Double, bon As Double)
+                                 naewonil As String, ilsu As Integer, chong As Double, chung As Double, bon As Double, Optional week As String = "")
             Exec("INSERT INTO " & db & ".gieb0202502 (gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_inymd, gi_dup, gi_suname, gi_jumin, gi_enctype, gi_naewonil, " &
-                "gi_ibymd, gi_chymd, gi_teymd, gi_ilsu, gi_chong, gi_chung, gi_bon, gi_etc18) VALUES (@p0, @p1, @p2, '04', @p3, @p4, @p5, " &
-                "HEX(AES_ENCRYPT(@p6, @p7)), 'Y', @p8, @p9, @p9, @p10, @p11, @p12, @p13, @p14, '01')",
-                saup, weibgu, chart, inymd, dup, name, jumin, EncKey, naewonil, If(weibgu = "1", inymd, ""), If(weibgu = "1", "20250210", ""), ilsu, chong, chung, bon)
-            Exec("INSERT INTO cs2002.wj (wj_chart, wj_suname, wj_jumin, wj_enctype, wj_juso, wj_tel) VALUES (@p0, @p1, HEX(AES_ENCRYPT(@p2, @p3)), 'Y', '서울', '02-000-0000')",
+                "gi_ibymd, gi_chymd, gi_teymd, gi_ilsu, gi_chong, gi_chung, gi_bon, gi_etc18, gi_week) VALUES (@p0, @p1, @p2, '04', @p3, @p4, @p5, " &
+                "HEX(AES_ENCRYPT(@p6, @p7)), 'Y', @p8, @p9, @p9, @p10, @p11, @p12, @p13, @p14, '01', @p15)",
+                saup, weibgu, chart, inymd, dup, name, jumin, EncKey, naewonil, If(weibgu = "1", inymd, ""), If(weibgu = "1", "20250210", ""), ilsu, chong, chung, bon, week)
+            Exec("INSERT IGNORE INTO cs2002.wj (wj_chart, wj_suname, wj_jumin, wj_enctype, wj_juso, wj_tel) VALUES (@p0, @p1, HEX(AES_ENCRYPT(@p2, @p3)), 'Y', '서울', '02-000-0000')",
                 chart, name, jumin, EncKey)
         End Sub
 
-        Private Shared Sub Diag(db As String, saup As String, weibgu As String, chart As String, inymd As String, gidup As Integer, dup As Integer, code As String, main As String, kwamok As String, name As String)
-            Exec("INSERT INTO " & db & ".gseb0202502 (gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_inymd, gs_gidup, gs_dup, gs_skcode, gs_skgubun, gs_ymd, gs_kwamok, gs_etc3) " &
-                "VALUES (@p0, @p1, @p2, '04', @p3, @p4, @p5, @p6, @p7, @p3, @p8, @p9)", saup, weibgu, chart, inymd, gidup, dup, code, main, kwamok, name)
+        Private Shared Sub Diag(db As String, saup As String, weibgu As String, chart As String, inymd As String, gidup As Integer, dup As Integer, code As String, main As String, kwamok As String, name As String, Optional week As String = "")
+            Exec("INSERT INTO " & db & ".gseb0202502 (gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_inymd, gs_gidup, gs_dup, gs_skcode, gs_skgubun, gs_ymd, gs_kwamok, gs_etc3, gs_week) " &
+                "VALUES (@p0, @p1, @p2, '04', @p3, @p4, @p5, @p6, @p7, @p3, @p8, @p9, @p10)", saup, weibgu, chart, inymd, gidup, dup, code, main, kwamok, name, week)
         End Sub
 
         Private Shared Sub Line(db As String, saup As String, weibgu As String, chart As String, inymd As String, gidup As Integer, code As String, name As String, hang As String,
@@ -122,6 +122,9 @@ Namespace App
                 main.btn_mSearch.PerformClick()
                 Assert.Contains("조회할 상병을 선택하세요.!!", Ui.Messages)
 
+                ' 가환자's second claim (week 2, same number, K21, 30,000 / 1 day) is counted once.
+                Claim("gchung01", "01", "2", "12000001", "가환자", "9001011234567", "20250219", 1, "0000100001", 1, 30000, 21000, 9000, "2")
+                Diag("gchung01", "01", "2", "12000001", "20250219", 1, 2, "K21", "2", "01", "위식도역류병", "2")
                 csk.sprCode.Sheets(0).Cells(0, 0).Text = "K21"
                 csk.opt_sSkcode.Checked = True
                 main.opt_We.Checked = True
@@ -129,7 +132,7 @@ Namespace App
                 main.btn_mSearch.PerformClick()
                 Dim s = csk.sprList.Sheets(0)
                 Assert.Equal(2, s.RowCount)
-                Assert.Equal("K21|위식도역류병|1|30,000|30,000|2|15,000|12000001|04|가환자|900101-1******|02-000-0000", RowText(s, 0, 11))
+                Assert.Equal("K21|위식도역류병|2|60,000|30,000|3|20,000|12000001|04|가환자|900101-1******|02-000-0000", RowText(s, 0, 11))
             Finally
                 main.Close()
                 Clean()
