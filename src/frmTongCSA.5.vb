@@ -47,7 +47,7 @@ Partial Public Class frmTongCSA
         ' The three options choose grouping by drug code, by fee category, or otherwise by fee
         ' subcategory.
         If optPCode.Checked = True Then
-            sprList.Sheets(1).Columns(4).Label = "단 가"
+            sprList.Sheets(1).Columns(5).Label = "단 가"
             sMsg = ""
             ' When the split box is checked, tc_yulaek is added to select, group and order, so
             ' each code yields one row per charge type. row("tc_yulaek") exists only then, so
@@ -69,7 +69,7 @@ Partial Public Class frmTongCSA
                 ' otherwise, both in DBDir. CInt throws if the selected company value is not
                 ' numeric.
                 If WKSREC(CInt(kselRtn1)).kSetup11 <> "Y" Then sTPre = WSREC.DBDir & ".kt" Else sTPre = WSREC.DBDir & ".hkt"
-                sprList.Sheets(1).Columns(4).Label = "인원수"
+                sprList.Sheets(1).Columns(5).Label = "인원수"
                 sMsg = ""
                 ' Joins only kt rows whose first two characters match the category and whose next
                 ' two are '00', which takes the name from the category's own header row.
@@ -88,7 +88,7 @@ Partial Public Class frmTongCSA
             Else
                 Dim kselRtn2 As String = Public_Main.com_saup.SelectedValue
                 If WKSREC(CInt(kselRtn2)).kSetup11 <> "Y" Then sTPre = WSREC.DBDir & ".kt" Else sTPre = WSREC.DBDir & ".hkt"
-                sprList.Sheets(1).Columns(4).Label = "인원수"
+                sprList.Sheets(1).Columns(5).Label = "인원수"
                 sMsg = ""
                 ' Here the middle two characters of kt_code must equal tc_mcode, so the name comes
                 ' from the subcategory row.
@@ -216,7 +216,7 @@ Partial Public Class frmTongCSA
         End With
 
         If optPCode.Checked = True Then
-            sprList.Sheets(1).Columns(4).Label = "인원수"
+            sprList.Sheets(1).Columns(5).Label = "단 가"
             sMsg = ""
             sMsg = sMsg & vbLf & _
                    "SELECT tc_yscode AS col1, tc_ycode AS col2, tc_myung AS col3, IFNULL(SUM(tc_toyeo), 0) AS col4, tc_danga AS col5, IFNULL(SUM(tc_kumak1 + tc_kumak2), 0) AS col6 " & If(chkJy.Checked = True, ", tc_yulaek ", "") & vbLf & _
@@ -224,7 +224,7 @@ Partial Public Class frmTongCSA
                    "GROUP BY tc_yscode" & If(chkJy.Checked = True, ", tc_yulaek", "") & ", tc_ycode, tc_myung, tc_danga "
         Else
             If optHCode.Checked = True Then
-                sprList.Sheets(1).Columns(4).Label = "인원수"
+                sprList.Sheets(1).Columns(5).Label = "인원수"
                 Dim kselRtn1 As String = Public_Main.com_saup.SelectedValue
                 If WKSREC(CInt(kselRtn1)).kSetup11 <> "Y" Then sTPre = WSREC.DBDir & ".kt" Else sTPre = WSREC.DBDir & ".hkt"
                 sMsg = ""
@@ -236,7 +236,7 @@ Partial Public Class frmTongCSA
                        "  AND MID(kt_code, 3, 2) = '00' " & vbLf & _
                        "GROUP BY tc_hcode" & If(chkJy.Checked = True, ", tc_yulaek", "") & ", kt_myung  "
             Else
-                sprList.Sheets(1).Columns(4).Label = "인원수"
+                sprList.Sheets(1).Columns(5).Label = "인원수"
                 Dim kselRtn2 As String = Public_Main.com_saup.SelectedValue
                 If WKSREC(CInt(kselRtn2)).kSetup11 <> "Y" Then sTPre = WSREC.DBDir & ".kt" Else sTPre = WSREC.DBDir & ".hkt"
                 sMsg = ""

@@ -157,6 +157,14 @@ Namespace App
                 Dim xls = ExcelText(SavesAs(Dir & "/csa.xls", Sub() main.btn_mExcel.PerformClick()))
                 Assert.Contains("진찰|2.00|2|29,000", xls)
                 Assert.Contains("18.00|4|329,600", xls)
+
+                ' 투여량 keeps its header; column 5 is headed 인원수 by fee category, 단 가 by drug code (table and list).
+                Dim heads = Function() s.Columns(4).Label & "|" & s.Columns(5).Label
+                Assert.Equal("투여량|인원수", heads())
+                csa.optPCode.Checked = True
+                Assert.Equal("투여량|단 가", heads())
+                csa.chkList.Checked = True
+                Assert.Equal("투여량|단 가", heads())
             Finally
                 main.Close()
                 Clean()
