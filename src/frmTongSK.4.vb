@@ -289,7 +289,7 @@ Partial Public Class frmTongSK
                     "			AND js_weibgu = '{0}' ", SqlText(WeibGu))
             End If
 
-            If YuhyungCnt > 0 And Trim(tYuChk) = "1" Then
+            If YuhyungCnt >= 0 And Trim(tYuChk) = "1" Then
                 lstSql += vbLf + "AND ( "
                 For i As Integer = 0 To YuhyungCnt Step 1
                     If i < YuhyungCnt Then

@@ -554,9 +554,9 @@ Public Class frmTongSYS
             End If
 
 
-            ' The type condition is added only when tYuhyung holds more than one element and
+            ' The type condition is added only when tYuhyung holds at least one element and
             ' tYuChk is "1".
-            If yuMax > 0 And Trim(tYuChk) = "1" Then
+            If yuMax >= 0 And Trim(tYuChk) = "1" Then
                 SqlStr = SqlStr & vbLf & "AND ( "
                 For i As Integer = 0 To yuMax
                     If i < yuMax Then

@@ -26,6 +26,11 @@ Namespace App
             Assert.Equal("5", f.sprList.Sheets(0).Cells(3, 3).Text)
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.Contains("일삼두통", ExcelText(SavesAs(Scratch("sk.xls"), Sub() main.btn_mExcel.PerformClick())))
+
+            ' One 유형 chosen (일반) filters too: 13000002's visit alone.
+            OneType(main)
+            Assert.Equal({"T13A1|일삼감기|01,  내과|1"}, Rows(f.sprList.Sheets(0), 4).Take(1))
+            Assert.Equal(2, f.sprList.Sheets(0).RowCount)
             main.Close()
         End Sub
 
@@ -182,6 +187,9 @@ Namespace App
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.True(New FileInfo(SavesAs(Scratch("sys.pdf"), Sub() main.btn_mPDF.PerformClick())).Length > 0)
             Assert.Contains("4,100.00", ExcelText(SavesAs(Scratch("sys.xls"), Sub() main.btn_mExcel.PerformClick())))
+
+            OneType(main)
+            Assert.Equal({"일삼제약|T13S1|Y13003|일삼특정약|원내|T|1|3.00|300|900.00", "||| 총 합 계 ============> |||1|3.00||900.00"}, Rows(f.sprList.Sheets(0), 10))
             main.Close()
         End Sub
 
@@ -241,6 +249,14 @@ Namespace App
             Return Enumerable.Range(0, sh.RowCount).Select(
                 Function(r) RowText(sh, r, columns - 1, first)).ToArray()
         End Function
+
+        ''' <summary>Chooses the one 유형 일반 (06) in the main window's drop-down, then 조회.</summary>
+        Private Shared Sub OneType(main As lanraLio.frmStatMain)
+            main.com_Yuhyung.Parent.Controls.OfType(Of Button)().First(Function(b) b.Text = "▼" AndAlso b.Right = main.com_Yuhyung.Right).PerformClick()
+            main.opt_Yuhyung0.Checked = False
+            main.opt_Yuhyung3.Checked = True
+            main.btn_mSearch.PerformClick()
+        End Sub
 
         ''' <summary>Clicks the button that an input box's button settings put beside it.</summary>
         Private Shared Sub Click(settings As Object)
