@@ -901,7 +901,7 @@ NextTable:
         qrystr = ""
         qrystr = qrystr & vbLf & "SELECT * "
         qrystr = qrystr & vbLf & "FROM " & SYSTABLE & " "
-        qrystr = qrystr & vbLf & "ORDER BY ts_gmcode ASC, ts_yscode ASC, ts_ycode ASC, ts_danga ASC, ts_inout ASC "
+        qrystr = qrystr & vbLf & "ORDER BY " & If(Trim(ysGubun) = "3", "ts_cgmcode", "ts_gmcode") & " ASC, ts_yscode ASC, ts_ycode ASC, ts_danga ASC, ts_inout ASC "
         jdt = My_SELECT(myCon, qrystr, "test")
         If jdt.Rows.Count > 0 Then
             Call TongVisibleEnable(True)

@@ -210,6 +210,17 @@ Namespace App
                 main.btn_mSearch.PerformClick()
                 Assert.Equal("||| 합 계 ============> |||3|11.00||4,100.00", Rows(f.sprList.Sheets(0), 10)(3))
             Next
+
+            ' By supplier the lines are grouped by supplier even where the drug companies lie between:
+            ' T13S2 goes to T13C2, and T13S3 of the same company comes to T13C1.
+            Exec("UPDATE cs2002.ys SET ys_cgmcode = 'T13C2' WHERE ys_code = 'T13S2'")
+            Insert("cs2002.ys", "ys_code, ys_hcode, ys_mcode, ys_yakgu, ys_gmcode, ys_cgmcode, ys_danwi", {"T13S3", "04", "01", "3", "T13G1", "T13C1", "A"})
+            Insert("cs2002.jk", "jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga", {"T13S3", "20000101", "Y13005", "일삼주사액", 500})
+            SeedOrders("jinryo01", "01", {"13000001", "20250317", "T13S3", "일삼주사액", "04", 500, 1, 1, 500, "W"})
+            f.chk_All.Checked = True
+            main.btn_mSearch.PerformClick()
+            Assert.Equal({"||| 합 계 ============> |||3|10.00||2,600.00", "||| 합 계 ============> |||1|2.00||2,000.00", "||| 총 합 계 ============> |||4|12.00||4,600.00"},
+                         Rows(f.sprList.Sheets(0), 10).Where(Function(r) r.Contains("합 계")))
             main.Close()
         End Sub
 
