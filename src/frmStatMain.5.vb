@@ -185,6 +185,7 @@ Partial Public Class frmStatMain
                 Select Case Gubun
                     Case "생성"
                         frmTongSA = New frmTongSA
+                        frmTongSA.sUsrR = CurrentUserRecord
                         frm = frmTongSA
                         MCombox_Saup(com_saup, False, True, True)
                         HanBangIII.Invoke()

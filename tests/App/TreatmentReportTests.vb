@@ -121,6 +121,7 @@ Namespace App
             fav.btnSave.PerformClick()
             Assert.Contains("저장되었습니다.", Ui.Messages)
             Assert.Equal({"T13F1|일삼묶음"}, Rows(fav.MainSheet, 2))
+            Assert.Equal(lanraLio.modTong.CurrentUserRecord.ID, My_SELECT(myCon, "SELECT DISTINCT fv_user FROM favorit WHERE fv_code = 'T13F1'", "cs2002").Rows(0)(0))
             fav.Close()
 
             ' The group picked in its list fills the code list.
