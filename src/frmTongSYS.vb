@@ -554,9 +554,9 @@ Public Class frmTongSYS
             End If
 
 
-            ' The type condition is added only when tYuhyung holds more than one element and
+            ' The type condition is added only when tYuhyung holds at least one element and
             ' tYuChk is "1".
-            If yuMax > 0 And Trim(tYuChk) = "1" Then
+            If yuMax >= 0 And Trim(tYuChk) = "1" Then
                 SqlStr = SqlStr & vbLf & "AND ( "
                 For i As Integer = 0 To yuMax
                     If i < yuMax Then
@@ -901,7 +901,7 @@ NextTable:
         qrystr = ""
         qrystr = qrystr & vbLf & "SELECT * "
         qrystr = qrystr & vbLf & "FROM " & SYSTABLE & " "
-        qrystr = qrystr & vbLf & "ORDER BY ts_gmcode ASC, ts_yscode ASC, ts_ycode ASC, ts_danga ASC, ts_inout ASC "
+        qrystr = qrystr & vbLf & "ORDER BY " & If(Trim(ysGubun) = "3", "ts_cgmcode", "ts_gmcode") & " ASC, ts_yscode ASC, ts_ycode ASC, ts_danga ASC, ts_inout ASC "
         jdt = My_SELECT(myCon, qrystr, "test")
         If jdt.Rows.Count > 0 Then
             Call TongVisibleEnable(True)

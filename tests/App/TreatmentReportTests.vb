@@ -26,6 +26,11 @@ Namespace App
             Assert.Equal("5", f.sprList.Sheets(0).Cells(3, 3).Text)
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.Contains("일삼두통", ExcelText(SavesAs(Scratch("sk.xls"), Sub() main.btn_mExcel.PerformClick())))
+
+            ' One 유형 chosen (일반) filters too: 13000002's visit alone.
+            OneType(main)
+            Assert.Equal({"T13A1|일삼감기|01,  내과|1"}, Rows(f.sprList.Sheets(0), 4).Take(1))
+            Assert.Equal(2, f.sprList.Sheets(0).RowCount)
             main.Close()
         End Sub
 
@@ -121,6 +126,7 @@ Namespace App
             fav.btnSave.PerformClick()
             Assert.Contains("저장되었습니다.", Ui.Messages)
             Assert.Equal({"T13F1|일삼묶음"}, Rows(fav.MainSheet, 2))
+            Assert.Equal(lanraLio.modTong.CurrentUserRecord.ID, My_SELECT(myCon, "SELECT DISTINCT fv_user FROM favorit WHERE fv_code = 'T13F1'", "cs2002").Rows(0)(0))
             fav.Close()
 
             ' The group picked in its list fills the code list.
@@ -187,6 +193,9 @@ Namespace App
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.True(New FileInfo(SavesAs(Scratch("sys.pdf"), Sub() main.btn_mPDF.PerformClick())).Length > 0)
             Assert.Contains("4,100.00", ExcelText(SavesAs(Scratch("sys.xls"), Sub() main.btn_mExcel.PerformClick())))
+
+            OneType(main)
+            Assert.Equal({"일삼제약|T13S1|Y13003|일삼특정약|원내|T|1|3.00|300|900.00", "||| 총 합 계 ============> |||1|3.00||900.00"}, Rows(f.sprList.Sheets(0), 10))
             main.Close()
         End Sub
 
@@ -207,6 +216,17 @@ Namespace App
                 main.btn_mSearch.PerformClick()
                 Assert.Equal("||| 합 계 ============> |||3|11.00||4,100.00", Rows(f.sprList.Sheets(0), 10)(3))
             Next
+
+            ' By supplier the lines are grouped by supplier even where the drug companies lie between:
+            ' T13S2 goes to T13C2, and T13S3 of the same company comes to T13C1.
+            Exec("UPDATE cs2002.ys SET ys_cgmcode = 'T13C2' WHERE ys_code = 'T13S2'")
+            Insert("cs2002.ys", "ys_code, ys_hcode, ys_mcode, ys_yakgu, ys_gmcode, ys_cgmcode, ys_danwi", {"T13S3", "04", "01", "3", "T13G1", "T13C1", "A"})
+            Insert("cs2002.jk", "jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga", {"T13S3", "20000101", "Y13005", "일삼주사액", 500})
+            SeedOrders("jinryo01", "01", {"13000001", "20250317", "T13S3", "일삼주사액", "04", 500, 1, 1, 500, "W"})
+            f.chk_All.Checked = True
+            main.btn_mSearch.PerformClick()
+            Assert.Equal({"||| 합 계 ============> |||3|10.00||2,600.00", "||| 합 계 ============> |||1|2.00||2,000.00", "||| 총 합 계 ============> |||4|12.00||4,600.00"},
+                         Rows(f.sprList.Sheets(0), 10).Where(Function(r) r.Contains("합 계")))
             main.Close()
         End Sub
 
@@ -246,6 +266,14 @@ Namespace App
             Return Enumerable.Range(0, sh.RowCount).Select(
                 Function(r) RowText(sh, r, columns - 1, first)).ToArray()
         End Function
+
+        ''' <summary>Chooses the one 유형 일반 (06) in the main window's drop-down, then 조회.</summary>
+        Private Shared Sub OneType(main As lanraLio.frmStatMain)
+            main.com_Yuhyung.Parent.Controls.OfType(Of Button)().First(Function(b) b.Text = "▼" AndAlso b.Right = main.com_Yuhyung.Right).PerformClick()
+            main.opt_Yuhyung0.Checked = False
+            main.opt_Yuhyung3.Checked = True
+            main.btn_mSearch.PerformClick()
+        End Sub
 
         ''' <summary>Clicks the button that an input box's button settings put beside it.</summary>
         Private Shared Sub Click(settings As Object)
