@@ -214,8 +214,8 @@ Partial Public Class frmReportDay
                                     dr_titr.TodayJae += 1
                                 End Sub
 
-                If tymd = Symd Then startDay_de(tITR(s))
-                If tymd = Eymd Then endDay_de(tITR(s))
+                If tymd = Symd AndAlso ibYmd < Symd Then startDay_de(tITR(s))
+                If tymd = Eymd AndAlso teymd <> Eymd Then endDay_de(tITR(s))
 
             Next
         End If

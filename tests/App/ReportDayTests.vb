@@ -31,11 +31,14 @@ Namespace App
                 Clean()
                 Rows()
                 Admission("15100005", "20250812", "01", "9150101")
+                Admission("15100007", "20250801", "01", "9150102")   ' present the day before, discharged on the report day
+                Exec("UPDATE cs2002.it SET it_teymd = '20250812', it_gubun = '2' WHERE it_chart = '15100007'")
+                Exec("UPDATE cs2002.ich SET ch_endymd = '20250812' WHERE ch_chart = '15100007'")
                 Dim f = Open(main, "00")
                 main.btn_mSearch.PerformClick()
 
                 Assert.Equal({"25,000", "7,000", "18,000"}, {Cell(f, 0, 0), Cell(f, 0, 1), Cell(f, 0, 2)})   ' 수납 총계
-                Assert.Equal({"1", "1     /     0", "1"}, {Cell(f, 16, 2), Cell(f, 17, 2), Cell(f, 18, 2)})   ' 전일 재원, 당일 입/퇴원, 당일 재원
+                Assert.Equal({"1", "1     /     1", "1"}, {Cell(f, 16, 2), Cell(f, 17, 2), Cell(f, 18, 2)})   ' 전일 재원, 당일 입/퇴원, 당일 재원
                 Assert.Equal({"13,000", "5,000", "18,000"}, {Cell(f, 1, 2), Cell(f, 3, 2), Cell(f, 5, 2)})   ' 현금, 카드, 외래 수납액
                 Assert.Equal({"3", "1", "1", "1", "1"}, {Cell(f, 11, 2), Cell(f, 12, 2), Cell(f, 13, 2), Cell(f, 14, 2), Cell(f, 11, 1)})
 
