@@ -457,12 +457,13 @@ Namespace lanraLio
             For Each jy As TreatmentItem In jys
                 row += 1
                 jy.Myung = SqlStr(jy.Myung)
-                If IsNumeric(jy.Myung) Then Continue For
-                nameAuto = nameInsert(jy.Yscode, jy.Myung)
-                item = $" UPDATE {TjyTable} SET jy_myung = {nameAuto} WHERE jy_yscode = '{jy.Yscode}' AND jy_myung = '{jy.Myung}'; "
-                datas.Add(item)
+                If Not IsNumeric(jy.Myung) Then
+                    nameAuto = nameInsert(jy.Yscode, jy.Myung)
+                    item = $" UPDATE {TjyTable} SET jy_myung = {nameAuto} WHERE jy_yscode = '{jy.Yscode}' AND jy_myung = '{jy.Myung}'; "
+                    datas.Add(item)
+                End If
 
-                If datas.Count = 1000 OrElse row = rowCount Then
+                If datas.Count > 0 AndAlso (datas.Count = 1000 OrElse row = rowCount) Then
                     item = Join(datas.ToArray, vbLf)
                     My_EXECUTE_TIMEOUT(myCon, item, "test", 7200)
                     datas.Clear()
@@ -1402,21 +1403,22 @@ Namespace lanraLio
                     '따로 입원날짜순으로 소트하여서 계산하여야 한다.
                     bigupIbwonCalculate(saup, ItChart, ChYuhyung, ItJinchal, ItIbymd, ItTeymd, hCodeJinchal, ItBscode, startYmd, endYmd, jinchal, ItGubun, IsHanbang, bigupIbwonAdding, safeAdding, infectAdding, ldrgQualityAdding, Ll)
 
-                    Dim vReadCompleted As Boolean
+                End If
 
-                    If Me.sqlList.Count < 3000 Then
-                        vReadCompleted = Record = ItList.Rows.Count
-                    Else
-                        vReadCompleted = True
+                Dim vReadCompleted As Boolean
+
+                If Me.sqlList.Count < 3000 Then
+                    vReadCompleted = Record = ItList.Rows.Count
+                Else
+                    vReadCompleted = True
+                End If
+
+                If vReadCompleted Then
+                    If Me.sqlList.Count > 0 Then
+                        jyTempInsert()
                     End If
 
-                    If vReadCompleted Then
-                        If Me.sqlList.Count > 0 Then
-                            jyTempInsert()
-                        End If
-
-                        Me.sqlList.Clear()
-                    End If
+                    Me.sqlList.Clear()
                 End If
 
                 Me.barMessageCallback?.Invoke(Record, rCount, "자동산정코드 이동중")
@@ -2046,6 +2048,10 @@ Namespace lanraLio
                                 ysCode2 = ""
                                 If sikdaeCheckJikyong(jrR, Fsf, ysCode2, oyCode, ohCode, omCode, tHanbang) Then eatCodeAdd(jrR, ysCode2, jyR, tHanbang)
                         End Select
+                    Else
+                        If foodGasanCheck(jyR, Fsf, bSelect) = True Then
+                            sqlListInsert(jyR)
+                        End If
                     End If
                     '영양사,조리사,직영코드에 대한 진료자료 추가
                 Else
@@ -2061,7 +2067,7 @@ Namespace lanraLio
         Private Sub sqlListInsert(jyR As clsCalculateStructure.jyRecord)
             Dim dataString = String.Format(" 
         ( {0}, {1}, '{2}', '{3}', '{4}', '{5}', '{6}', '{7}', {8}, 
-        '{9} ', '{10}', '{11}', '{12}', '{13}', '{14}', {15}, {16}, {17}, 
+        '{9}', '{10}', '{11}', '{12}', '{13}', '{14}', {15}, {16}, {17}, 
          {18}, {19}, {20}, '{21}', '{22}', {23}, '{24}', '{25}', '{26}', 
         '{27}', '{28}', '{29}', '{30}' , '', '', '', '' ) ", jyR.Auto, jyR.jrAuto, jyR.Saup, jyR.Weibgu, jyR.Chart,
                                   jyR.Yuhyung, jyR.Jinchal, jyR.Ymd, jyR.Dup, jyR.ysCode, jyR.Myung, jyR.Gu,
