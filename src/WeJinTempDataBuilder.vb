@@ -121,7 +121,7 @@ ENGINE=Aria, Row_Format=Page, Transactional=0 "
     End Function
 
     Public Function SelectYuhyungs(yuhyungs As IEnumerable(Of String)) As WeJinTempDataBuilder
-        listYu = yuhyungs
+        listYu = If(yuhyungs Is Nothing, Nothing, New List(Of String)(yuhyungs))
         Return Me
     End Function
 
@@ -593,7 +593,7 @@ WHERE we_saup = '{SqlText(saup)}' "
 AND we_jinchal = '{SqlText(sJinchal)}' "
         End If
 
-        If Trim(sChojae) <> "0" Then
+        If Not isHomeTherapy AndAlso Trim(sChojae) <> "0" Then
             sqlStr += $"
 AND we_chojae = '{SqlText(sChojae)}' "
         End If
