@@ -85,7 +85,6 @@ Partial Class frmFavorit
         Me.btnCancel.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
         Me.btnCancel.ItemAlignment = DevComponents.DotNetBar.eItemAlignment.Far
         Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.F3)
         Me.btnCancel.Symbol = ChrW(61470)
         Me.btnCancel.Text = "취소"
         '
