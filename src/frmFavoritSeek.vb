@@ -31,7 +31,7 @@ Public Class frmFavoritSeek
 
         Dim dt As DataTable = My_SELECT(myCon, Query, "")
         Dim cnt As Integer
-        ' With no rows the sheet is left as it is, not cleared.
+        ' With no rows the sheet is cleared to zero rows.
         If dt.Rows.Count > 0 Then
             With SprList.Sheets(0)
                 .RowCount = dt.Rows.Count
@@ -47,6 +47,8 @@ Public Class frmFavoritSeek
                     cnt += 1
                 Next
             End With
+        Else
+            SprList.Sheets(0).RowCount = 0
         End If
     End Sub
 
