@@ -55,6 +55,7 @@ Partial Public Class frmReportDay
                 i = i + 1
             Next
         Else
+            i = 2
             KwaSpread.Sheets(0).ColumnCount = 12
             YuhyungSpread.Sheets(0).ColumnCount = 12
         End If
@@ -106,9 +107,9 @@ Partial Public Class frmReportDay
                         KeyStr = ""
                     End If
                     If KeyName <> "PRIMARY" Then
-                        ColumnStr = ColumnStr & ", KEY " & KeyName & " ( " & ColumnName & ", "
+                        ColumnStr = ColumnStr & ", KEY " & KeyName & " ( " & ColumnName & ","
                     Else
-                        ColumnStr = ColumnStr & " (" & KeyName & KeyStr & " ( " & ColumnName & " "
+                        ColumnStr = ColumnStr & " (" & KeyName & KeyStr & " ( " & ColumnName & ","
                     End If
                 Else
                     ColumnStr = ColumnStr & ColumnName & ","
@@ -119,9 +120,11 @@ Partial Public Class frmReportDay
         dt = Nothing
 
         Ln = Len(ColumnStr)
-        ' Assumes at least one index row; the last character is cut off and both the key list and
+        ' When there is at least one index row, the last character is cut off and both the key list and
         ' the column list are closed.
-        ColumnStr = Mid(ColumnStr, 1, Ln - 1) & " ) ) "
+        If Ln > 0 Then
+            ColumnStr = Mid(ColumnStr, 1, Ln - 1) & " ) ) "
+        End If
 
         ' Hyphens are replaced because they are not allowed in unquoted MySQL table names; an
         ' existing copy is dropped so CREATE does not fail.
