@@ -266,7 +266,9 @@ Partial Public Class frmReportDay
     If Dt.Rows.Count > 0 Then
       If Not Dt.Rows(0).IsNull("su_image") Then
         Using MS As New System.IO.MemoryStream(CType(Dt.Rows(0).Item("su_image"), System.Byte()))
-          Logo = System.Drawing.Image.FromStream(MS)
+          Using Img As System.Drawing.Image = System.Drawing.Image.FromStream(MS)
+            Logo = New System.Drawing.Bitmap(Img)
+          End Using
         End Using
       End If
     End If
@@ -370,7 +372,7 @@ Partial Public Class frmReportDay
       If Trim(sanctionName(i)) <> "" Then
         msgCheck = True
       Else
-        If Msg(i & "번째 결재란이 비어있습니다.!!" & vbCrLf & "그래도, 계속하시겠습니까?", MessageBoxButtons.YesNo, 1, "") = DialogResult.No Then
+        If Msg((i + 1) & "번째 결재란이 비어있습니다.!!" & vbCrLf & "그래도, 계속하시겠습니까?", MessageBoxButtons.YesNo, 1, "") = DialogResult.No Then
           Exit Sub
         End If
       End If
