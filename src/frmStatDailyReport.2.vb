@@ -170,6 +170,7 @@ Partial Public Class frmStatDailyReport
             Next
         Catch ex As Exception
             ' Rows already added before the exception stay in osR.
+            modCommon.Msg("외래 진료 집계 중 오류가 발생하여 외래현황이 불완전합니다. (" & sSaup & ") " & ex.Message, MessageBoxButtons.OK, 1, "")
             Return False
         End Try
 
