@@ -90,7 +90,6 @@ BEGIN
     'sn_daebulkumak DOUBLE NOT NULL DEFAULT 0, sn_sanghankumak DOUBLE NOT NULL DEFAULT 0, ',
     'sn_etc1 VARCHAR(20) NOT NULL DEFAULT '''', sn_etc2 VARCHAR(20) NOT NULL DEFAULT '''', ',
     'sn_etc4 VARCHAR(20) NOT NULL DEFAULT '''', sn_etc5 VARCHAR(20) NOT NULL DEFAULT '''', ',
-    'it_saup CHAR(2) AS (sn_saup) VIRTUAL, ',   -- frmStatDailyReport.3.vb filters this table on it_saup
     'KEY (sn_ymd), KEY (sn_chart))');
   EXECUTE IMMEDIATE CONCAT('CREATE TABLE IF NOT EXISTS ', mdb, '.st', LEFT(ym, 4), ' (',
     'st_snauto BIGINT NOT NULL DEFAULT 0, st_gbelow DOUBLE NOT NULL DEFAULT 0, ',

@@ -134,7 +134,7 @@ Partial Public Class frmStatDailyReport
         Dim cnt As Integer = 1
         Do
             With sdrR.isR(cnt)
-                .bedWorkPer = RoundD(.custCount / .bedCount * 100, 2)
+                If .bedCount <> 0 Then .bedWorkPer = RoundD(.custCount / .bedCount * 100, 2)
             End With
 
             cnt += 1
@@ -147,7 +147,7 @@ Partial Public Class frmStatDailyReport
         For i As Integer = 1 To UBound(sdrR.wcR)
             With sdrR.wcR(i)
                 If Trim(.inCode) <> "" Then
-                    .bedWorkPer = RoundD(.inCount(7) / .bedCount * 100, 2) '가동율
+                    If .bedCount <> 0 Then .bedWorkPer = RoundD(.inCount(7) / .bedCount * 100, 2) '가동율
                 End If
             End With
         Next
@@ -212,7 +212,7 @@ Partial Public Class frmStatDailyReport
         Sql += " AND sn_sunapgu <> '5' "
 
         If Trim(sSaup) <> "00" Then
-            Sql += " AND it_saup = '" + sSaup + "' "
+            Sql += " AND sn_saup = '" + sSaup + "' "
         End If
 
 
@@ -253,6 +253,13 @@ Partial Public Class frmStatDailyReport
 
             kitaYn = If(Trim(od("sn_etc6") + "") <> "0", 0, 1)
 
+            If Trim(tWeibgu) = "2" Then '외래
+                sunapSummaryCalculate(sdrR.ssR(8), kitaYn, tCash, tCashYongkumak, tCard, tMisuSunapKumak, tDCKumak, tBigupKumak)
+            Else
+                sunapSummaryCalculate(sdrR.ssR(9), kitaYn, tCash, tCashYongkumak, tCard, tMisuSunapKumak, tDCKumak, tBigupKumak)
+            End If
+            sunapSummaryCalculate(sdrR.ssR(10), kitaYn, tCash, tCashYongkumak, tCard, tMisuSunapKumak, tDCKumak, tBigupKumak)
+
 
             If Trim(tSnymd) = Trim(Eymd) Then
                 Select Case Trim(tSaupgu)
@@ -279,13 +286,6 @@ Partial Public Class frmStatDailyReport
                 sunapSummaryCalculate(sdrR.ssR(7), kitaYn, tCash, tCashYongkumak, tCard, tMisuSunapKumak, tDCKumak, tBigupKumak)
 
             End If
-
-            If Trim(tWeibgu) = "2" Then '외래
-                sunapSummaryCalculate(sdrR.ssR(8), kitaYn, tCash, tCashYongkumak, tCard, tMisuSunapKumak, tDCKumak, tBigupKumak)
-            Else
-                sunapSummaryCalculate(sdrR.ssR(9), kitaYn, tCash, tCashYongkumak, tCard, tMisuSunapKumak, tDCKumak, tBigupKumak)
-            End If
-            sunapSummaryCalculate(sdrR.ssR(10), kitaYn, tCash, tCashYongkumak, tCard, tMisuSunapKumak, tDCKumak, tBigupKumak)
 
         Next
 
@@ -327,17 +327,17 @@ Partial Public Class frmStatDailyReport
             tDCKumak = Val(od("gb_etc1"))
 
             If Trim(tSnymd) = Trim(Eymd) Then '당일수납
-                sunapSummaryCalculate(sdrR.ssR(6), 1, tCash, tCashYongkumak, tCard, tDCKumak, 0, 0)
-                sunapSummaryCalculate(sdrR.ssR(7), 1, tCash, tCashYongkumak, tCard, tDCKumak, 0, 0)
+                sunapSummaryCalculate(sdrR.ssR(6), 1, tCash, tCashYongkumak, tCard, 0, tDCKumak, 0)
+                sunapSummaryCalculate(sdrR.ssR(7), 1, tCash, tCashYongkumak, tCard, 0, tDCKumak, 0)
             End If
 
             If Trim(tIOGbn) = "2" Then '외래
-                sunapSummaryCalculate(sdrR.ssR(8), 1, tCash, tCashYongkumak, tCard, tDCKumak, 0, 0)
+                sunapSummaryCalculate(sdrR.ssR(8), 1, tCash, tCashYongkumak, tCard, 0, tDCKumak, 0)
             Else
-                sunapSummaryCalculate(sdrR.ssR(9), 1, tCash, tCashYongkumak, tCard, tDCKumak, 0, 0)
+                sunapSummaryCalculate(sdrR.ssR(9), 1, tCash, tCashYongkumak, tCard, 0, tDCKumak, 0)
             End If
 
-            sunapSummaryCalculate(sdrR.ssR(10), 1, tCash, tCashYongkumak, tCard, tDCKumak, 0, 0) '전합계
+            sunapSummaryCalculate(sdrR.ssR(10), 1, tCash, tCashYongkumak, tCard, 0, tDCKumak, 0) '전합계
 
         Next
 

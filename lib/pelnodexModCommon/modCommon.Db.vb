@@ -237,7 +237,7 @@ Namespace pelnodexModCommon
                     s &= ", sn_" & k & N
                 Next
                 Return s & ", sn_etc1 VARCHAR(20)" & D & ", sn_etc2 VARCHAR(20)" & D & ", sn_etc4 VARCHAR(20)" & D &
-                    ", sn_etc5 VARCHAR(20)" & D & ", it_saup CHAR(2) AS (sn_saup) VIRTUAL, KEY (sn_ymd), KEY (sn_chart)"
+                    ", sn_etc5 VARCHAR(20)" & D & ", KEY (sn_ymd), KEY (sn_chart)"
             End If
             If t Like "st####" Then
                 Return "st_snauto BIGINT NOT NULL DEFAULT 0, st_gbelow" & N & ", st_gbelowchung" & N & ", KEY (st_snauto)"
