@@ -97,8 +97,8 @@ Partial Public Class frmStatMain
     Private Sub frmStatMain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' OpenForms is a non-generic collection, so it is cast before it can be queried.
         Dim openedForms = Application.OpenForms.Cast(Of Object).Select(Function(s) CType(s, Form))
-        Dim frmList = (From s As Form In openedForms Where s.Name = "frmStatMain" Select s).ToList
-        ' The notice is removed only when no form named frmStatMain is found open, so the last
+        Dim frmList = (From s As Form In openedForms Where s.Name = "frmStatMain" AndAlso s IsNot Me Select s).ToList
+        ' The notice is removed only when no other form named frmStatMain is found open, so the last
         ' window closed clears it. Removal matches by exact text, so this must build the same
         ' string that was added.
         If frmList.Count = 0 Then LogoutTimerMessageList.Remove(pName.ToString & " 작업 진행중...")
