@@ -251,9 +251,9 @@ Partial Public Class frmStatMain
     Private Sub txt_sChart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_sChart.KeyDown
 
         If e.KeyCode = Keys.Enter Then
-            ' Enter pads the chart number to 8 digits, for example "123" becomes "00000123". CInt
-            ' throws on empty or non-numeric text.
-            txt_sChart.Text = Format(CInt(txt_sChart.Text), "00000000")
+            ' Enter pads the chart number to 8 digits, for example "123" becomes "00000123". Empty
+            ' or non-numeric text is left as typed.
+            If IsNumeric(txt_sChart.Text) Then txt_sChart.Text = Format(CInt(txt_sChart.Text), "00000000")
             txt_eChart.Focus()
         End If
 
@@ -262,7 +262,7 @@ Partial Public Class frmStatMain
     Private Sub txt_eChart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_eChart.KeyDown
 
         If e.KeyCode = Keys.Enter Then
-            txt_eChart.Text = Format(CInt(txt_eChart.Text), "00000000")
+            If IsNumeric(txt_eChart.Text) Then txt_eChart.Text = Format(CInt(txt_eChart.Text), "00000000")
         End If
 
     End Sub
@@ -367,8 +367,21 @@ Partial Public Class frmStatMain
 
     Private Sub Tab_Main_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles Tab_Main.SelectedTabChanged
 
-        ' Each matched tab exits early, so the re-enable block at the end runs only for tabs not
-        ' matched here.
+        ' Every tab first gets the criteria back as they are by default; a matched tab then
+        ' changes what it needs and exits early.
+        Panel1.Enabled = True
+        dt_sYmd.Enabled = True
+        LabelX5.Visible = True
+        txt_sChart.Enabled = True
+        txt_eChart.Enabled = True
+        chk_All.Enabled = True
+        com_Yuhyung.Enabled = True
+        btn_mExcel.Visible = True
+        pnlWeibgu.Enabled = True : opt_All.Visible = True
+        pnlWeibgu.Width = 156 : opt_Ib.Location = New Point(4, 2) : opt_We.Location = New Point(53, 2)
+        ' The in/out choice that the daily report hides comes back when its tab is left.
+        If e.OldValue IsNot Nothing AndAlso e.OldValue.Text = "일일진료실적보고서" Then lblWeibgu.Visible = True : pnlWeibgu.Visible = True
+
         If Me.Tab_Main.SelectedTab.Text = "일일진료실적보고서" Then
             btn_mExcel.Visible = False
             Panel1.Enabled = False
@@ -404,15 +417,7 @@ Partial Public Class frmStatMain
             Exit Sub
         End If
 
-        Panel1.Enabled = True
-        dt_sYmd.Enabled = True
-        LabelX5.Visible = True : dt_eYmd.Visible = True : dt_eYmd.Enabled = True
-        txt_sChart.Enabled = True
-        txt_eChart.Enabled = True
-        chk_All.Enabled = True
-        com_Yuhyung.Enabled = True
-        pnlWeibgu.Enabled = True : opt_All.Visible = True
-        pnlWeibgu.Width = 156 : opt_Ib.Location = New Point(4, 2) : opt_We.Location = New Point(53, 2)
+        dt_eYmd.Visible = True : dt_eYmd.Enabled = True
 
     End Sub
 

@@ -185,6 +185,8 @@ Namespace DevComponents.DotNetBar
 
     Public Class SuperTabStripSelectedTabChangedEventArgs
         Inherits EventArgs
+        ''' <summary>The tab that was selected before, or Nothing.</summary>
+        Public Property OldValue As BaseItem
     End Class
 
     ''' <summary>The menu and close boxes of a tab control. The close box is hidden unless made visible.</summary>
@@ -229,6 +231,7 @@ Namespace DevComponents.DotNetBar
         Implements ISupportInitialize
 
         Private _initializing As Boolean
+        Private _lastTab As SuperTabItem
         Private ReadOnly _closeButton As New Button With {.Text = "×", .Size = New Size(20, 20), .Visible = False, .TabStop = False,
                                                           .Font = New Font(SystemFonts.DefaultFont.FontFamily, 7)}
 
@@ -323,7 +326,8 @@ Namespace DevComponents.DotNetBar
         ' Raised only when a tab is selected (not when the last tab has gone).
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            If SelectedTab IsNot Nothing Then RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs())
+            If SelectedTab IsNot Nothing Then RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs With {.OldValue = _lastTab})
+            _lastTab = SelectedTab
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
