@@ -54,6 +54,7 @@ Partial Public Class frmStatMain
         pnl_Top.Enabled = nEnabled
     End Sub
     Private Sub btn_mSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_mSearch.Click
+        If Tab_Main.SelectedTab Is Nothing Then Exit Sub
         LogoutTimerMessageList.Add(pName.ToString & " 작업 진행중...")
         Call controlEnabled(False)
         Dim A() As String

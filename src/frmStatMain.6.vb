@@ -17,7 +17,9 @@ Partial Public Class frmStatMain
         Dim reportForm As Object
         Dim sprList As Object
 
+        If Tab_Main.SelectedTab Is Nothing Then Exit Sub
         Call controlEnabled(False)
+        Try
 
         Dim btnTag_ As String = Trim(CType(Tab_Main.SelectedTab, DevComponents.DotNetBar.BaseItem).Tag)
         Dim cTmp() As String
@@ -41,20 +43,26 @@ Partial Public Class frmStatMain
                 fileName = SaveFileDialog1.FileName
                 sprList = reportForm.sprList
                 sprList.ActiveSheet.Protect = False
-                sprList.SaveExcel(fileName, IncludeHeaders.ColumnHeadersCustomOnly)
-
-                sprList.ActiveSheet.Protect = True
+                Try
+                    sprList.SaveExcel(fileName, IncludeHeaders.ColumnHeadersCustomOnly)
+                Finally
+                    sprList.ActiveSheet.Protect = True
+                End Try
                 sprList = Nothing
             End If
         End If
 
-        Call controlEnabled(True)
+        Finally
+            Call controlEnabled(True)
+        End Try
     End Sub
 
     Private Sub btn_mPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_mPrint.Click
         Dim reportForm
+        If Tab_Main.SelectedTab Is Nothing Then Exit Sub
         ' Controls are disabled only for the duration of the print call.
         Call controlEnabled(False)
+        Try
 
         Dim btnTag_ As String = Trim(CType(Tab_Main.SelectedTab, DevComponents.DotNetBar.BaseItem).Tag)
         Dim cTmp() As String
@@ -62,7 +70,9 @@ Partial Public Class frmStatMain
 
         reportForm = displayValue("출력", cTmp(0).ToString, "", "")
 
-        Call controlEnabled(True)
+        Finally
+            Call controlEnabled(True)
+        End Try
 
     End Sub
 
@@ -401,12 +411,11 @@ Partial Public Class frmStatMain
         Dim items = [Enum].GetValues(GetType(DevComponents.DotNetBar.eTabItemColor))
 
         If gubun = 1 Then
-            ' For a draw n from 0 to 22, the value is items.Length - n + 1. For example, n = 5
-            ' gives items.Length - 4. Both branches compute the same thing, so gubun does not
-            ' change the result.
-            Tab_Main.SelectedTab.PredefinedColor = CType(items.Length - (rnd.Next(0, 23)) + 1, DevComponents.DotNetBar.eTabItemColor)
+            ' The value is one of the enum's defined members, drawn at random. Both branches
+            ' compute the same thing, so gubun does not change the result.
+            Tab_Main.SelectedTab.PredefinedColor = CType(items.GetValue(rnd.Next(0, items.Length)), DevComponents.DotNetBar.eTabItemColor)
         Else
-            Tab_Main.SelectedTab.PredefinedColor = CType(items.Length - (rnd.Next(0, 23)) + 1, DevComponents.DotNetBar.eTabItemColor)
+            Tab_Main.SelectedTab.PredefinedColor = CType(items.GetValue(rnd.Next(0, items.Length)), DevComponents.DotNetBar.eTabItemColor)
         End If
 
     End Sub

@@ -304,6 +304,7 @@ Partial Public Class frmStatMain
     End Sub
 
     Private Sub btn_mPDF_Click(sender As Object, e As EventArgs) Handles btn_mPDF.Click
+        If Tab_Main.SelectedTab Is Nothing Then Exit Sub
         ' Controls stay disabled while the export runs and are enabled again after displayValue
         ' returns.
         controlEnabled(False)
