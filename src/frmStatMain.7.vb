@@ -260,8 +260,8 @@ Partial Public Class frmStatMain
     End Sub
 
     Private Sub dt_eYmd_KeyDown(sender As Object, e As KeyEventArgs) Handles dt_eYmd.KeyDown
-        ' Any key pressed in the end date moves focus to the search button.
-        btn_mSearch.Focus()
+        ' Pressing Enter in the end date moves focus to the search button.
+        If e.KeyCode = Keys.Enter Then btn_mSearch.Focus()
     End Sub
 
     Friend Function [GetYuhyung]() As List(Of String)
