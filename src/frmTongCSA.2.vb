@@ -94,6 +94,7 @@ Partial Public Class frmTongCSA
 
         Dim sJang As String = Public_Main.com_saup.SelectedValue
         If optHang.Checked = True Then
+            pnlCode2.Visible = False
 
             If WKSREC(sJang).kSetup11 <> "Y" Then
                 pnlCode1_Y.Visible = True
