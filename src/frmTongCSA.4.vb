@@ -105,6 +105,7 @@ Partial Public Class frmTongCSA
         ' same way as comparing dates.
         If Trim(sDate) > Trim(eDate) Then
             MsgBox("시작일자가 종료일자보다 큽니다.!!", vbInformation, "한 빛 정 보 (주)")
+            pnlBar.Visible = False
             Exit Sub
         End If
 
@@ -164,6 +165,7 @@ Partial Public Class frmTongCSA
 
                     If hang_Chk < 1 Then
                         Msg("조회할 항코드를 선택하세요.!!")
+                        pnlBar.Visible = False
                         Exit Sub
                     End If
                 End If
@@ -190,6 +192,7 @@ Partial Public Class frmTongCSA
 
                     If hang_Chk < 1 Then
                         Msg("조회할 항코드를 선택하세요.!!")
+                        pnlBar.Visible = False
                         Exit Sub
                     End If
                 End If
@@ -203,6 +206,7 @@ Partial Public Class frmTongCSA
 
                 If .GetLastNonEmptyRow(NonEmptyItemFlag.Data) < 0 Then
                     Msg("조회할 코드를 추가하세요.!!")
+                    pnlBar.Visible = False
                     Exit Sub
                 End If
 
