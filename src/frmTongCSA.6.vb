@@ -445,7 +445,7 @@ Partial Public Class frmTongCSA
         ElseIf optHMCode.Checked Then
             GetYpaName = optHMCode.Text
         ElseIf optPCode.Checked Then
-            GetYpaName = optHMCode.Text
+            GetYpaName = optPCode.Text
         End If
     End Function
 
