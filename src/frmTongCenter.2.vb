@@ -154,7 +154,7 @@ Partial Public Class frmTongCenter
         Else
             For i As Integer = 1 To Public_Main.com_saup.Items.Count - 1
                 sSisulKihoComboBaek = Mid(Public_Main.com_saup.items.item(i).ToString().Split(New Char() {Nothing, ","c})(0).ToString(), 2, 2)
-                bSayes = dataToTemp(sSisulKihoComboBaek, WsSymd, WsEymd, WsWeibgu, sSisulKiho)
+                If dataToTemp(sSisulKihoComboBaek, WsSymd, WsEymd, WsWeibgu, sSisulKiho) = True Then bSayes = True
             Next i
         End If
 
@@ -330,6 +330,7 @@ Partial Public Class frmTongCenter
                     wSql += vbLf + " WHERE sl_chart = '" + SqlText(VChart) + "' "
                     wSql += vbLf + " AND sl_yuhyung = '" + SqlText(VYuhyung) + "' "
                     wSql += vbLf + " AND sl_ibymd = '" + SqlText(VIbymd) + "' "
+                    wSql += vbLf + " AND sl_sisulkiho = '" + SqlText(vChkYm) + "' "
 
                     Call My_EXECUTE(myCon, wSql, "test")
                 End If

@@ -215,6 +215,7 @@ Partial Public Class frmTongCenter
                             DataAddSql = DataAddSql & vbLf & " WHERE sl_chart = '" & EscapeSql(ijaID) & "' "
                             DataAddSql = DataAddSql & vbLf & " AND sl_yuhyung = '" & EscapeSql(ijaSugaExec) & "' "
                             DataAddSql = DataAddSql & vbLf & " AND sl_ibymd = '" & EscapeSql(ibymdPt) & "' "
+                            DataAddSql = DataAddSql & vbLf & " AND sl_sisulkiho = '" & EscapeSql(ijaOkymdPt) & "' "
 
                             My_EXECUTE(myCon, DataAddSql, "test")
 
