@@ -277,6 +277,8 @@ Partial Public Class frmTongInwon
             bshYmd = Trim(dr.Item("bsh_ymd") & "")
 
             isR = oisR
+            isR.inCount = 0
+            isR.teCount = 0
 
             isR.Jinchal = Trim(dr.Item("bsh_jinchal") & "")
 
@@ -309,6 +311,7 @@ Partial Public Class frmTongInwon
             isR.Days = DateDiff("d", Format(Val(isR.Symd), "0000-00-00"), Format(Val(isR.Eymd), "0000-00-00"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
             isR.Key = isR.Chart & isR.Ibymd
 
+            isR.inDays = isR.Days
             ' Admission and discharge are evaluated only once, on the newest segment.
             If isFirst Then '이 루틴은 함수 통틀어서 한번만 실행한다.!!
                 If Trim(isR.Ibymd) >= Trim(Symd) And Trim(isR.Ibymd) <= Trim(Eymd) Then
