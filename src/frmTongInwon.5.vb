@@ -387,7 +387,9 @@ Partial Public Class frmTongInwon
     End Sub
 
     Private Sub TongGraph1_KeyDownValue(sender As Object) Handles TongGraph1.KeyDownValue
-        GraphValue()
+        If s1Name IsNot Nothing Then
+            GraphValue()
+        End If
     End Sub
 #End Region
 

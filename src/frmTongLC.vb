@@ -1502,6 +1502,7 @@ Public Class frmTongLC
     End Sub
 
     Private Sub TongGraph1_KeyDownValue(sender As Object) Handles TongGraph1.KeyDownValue
+        If s1Name Is Nothing Then Return
         GraphValue()
     End Sub
 

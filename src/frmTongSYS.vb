@@ -1170,6 +1170,7 @@ NextTable:
     End Sub
 
     Private Sub TongGraph1_KeyDownValue(sender As Object) Handles TongGraph1.KeyDownValue
+        If s1Name Is Nothing Then Exit Sub
         GraphValue()
     End Sub
 
