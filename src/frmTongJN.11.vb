@@ -285,7 +285,7 @@ Partial Public Class frmTongJN
         ' left, centre and right part: business and type on the first, room, period and print date
         ' on the second.
         header = "/c" & tFont & "/f1" & tTitle & "/n /n "
-        leftTitle = "/f2/l" & "사업자 : " & saupMsg & "/c" & "외래/입원 : " & weibMsg & "/r" & "유형 : " & yuhyungMsg & "/n /n"
+        leftTitle = hFont & "/f2/l" & "사업자 : " & saupMsg & "/c" & "외래/입원 : " & weibMsg & "/r" & "유형 : " & yuhyungMsg & "/n /n"
         leftTitle = leftTitle & "/f2/l" & "진료실 : " & sheetTitle & "/c" & "출력기간 : " & pGigan & "/r" & "출력일자 : " & pDate & "/n /n"
 
         ' The sheet is cloned onto a throwaway FpSpread, so the PrintInfo and header set below
@@ -473,6 +473,7 @@ Partial Public Class frmTongJN
                     ' A numeric entry is padded to 8 digits, so 123 becomes 00000123. Values
                     ' longer than 8 digits are not cut. Non-numeric text is kept unchanged.
                     chartNo = Format(myVal(chartNo), "00000000")
+                    Me.txtChart.Text = chartNo
                 End If
             Case Else
         End Select
