@@ -96,7 +96,10 @@ Partial Public Class frmTongJN
         jnClear()
 
         ' If no record is selected, the screen stays cleared and nothing is shown.
-        If selectRecordSetting(SelectedRecord) = False Then Exit Sub
+        If selectRecordSetting(SelectedRecord) = False Then
+            checkBoxcheked = False
+            Exit Sub
+        End If
 
         dataDisplay()
         ' The flag is cleared only after the display finishes. The nested call raised during the
