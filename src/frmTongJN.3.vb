@@ -387,7 +387,7 @@ Partial Public Class frmTongJN
                 .tKwamok = adR.tKwamok
                 .drgCode = adR.drgCode
                 .drgAddKumak = adR.drgAddKumak
-                .ldrgCode = adR.drgCode
+                .ldrgCode = adR.ldrgCode
                 .adrgCode = adR.adrgCode
                 .suJungji = adR.suJungji
                 .Jumymd = adR.Jumymd
@@ -478,16 +478,15 @@ Partial Public Class frmTongJN
         Dim wkKey As String = ""
 
         wkJinchal = adR.jrR.Jinchal
-        ' The key is built before the emergency override, so emergency and non-emergency visits
-        ' with the same Jinchal and Kwamok share one entry. "99" is stored only when the entry is
-        ' first created from an emergency visit.
-        wkKey = adR.jrR.Jinchal & adR.jrR.Kwamok
+        ' The key is built after the emergency override, so emergency visits are kept apart from
+        ' non-emergency visits with the same Jinchal and Kwamok.
         ' The emergency check runs only for outpatient visits when the emergency option is on.
         If Trim(adR.jrR.Weibgu) = "2" And Trim(SelectedRecord.erCheck) = "1" Then
             If erCheck(adR.jrR.Saup, adR.jrR.Chart, adR.jrR.Yuhyung, adR.jrR.Jinchal, adR.jrR.Ymd) = True Then
                 wkJinchal = "99"
             End If
         End If
+        wkKey = wkJinchal & adR.jrR.Kwamok
 
 
         sx = 0
