@@ -37,9 +37,13 @@ Partial Public Class frmTongJN
 
 
         dTable = My_SELECT(myCon, SelectQuery, "test")
-        ' With no rows, no sheets are copied or filled and the spread keeps its current content.
+        ' With no rows only the empty grand total is displayed, so the sheet does not keep the
+        ' previous figures.
         If dTable.Rows.Count < 1 Then
             dTable = Nothing
+            ReDim sdR(0)
+            sdR(0).Initialize()
+            sunapSpreadDisplay(sdR)
 
         Else
             ' Slot 0 is the grand total across all departments and departments start at slot 1, so

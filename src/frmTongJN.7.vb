@@ -65,12 +65,16 @@ Partial Public Class frmTongJN
 
 
         wTable = My_SELECT(myCon, wSql, "test")
-        ' With no rows the display step is skipped, and the grid keeps whatever it showed before.
-        If wTable.Rows.Count < 1 Then Exit Sub
-
         ' Index 0 holds the totals across all departments, so department records start at index 1.
         ReDim wRec(0)
         wRec(0).Initialize()
+
+        ' With no rows only the empty overall record is displayed, so the grid does not keep the
+        ' previous figures.
+        If wTable.Rows.Count < 1 Then
+            Call jinryoSpreadDisplay(wRec, sprObj, tHanbang)
+            Exit Sub
+        End If
 
         j = 0
 
