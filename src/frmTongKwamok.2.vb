@@ -192,7 +192,7 @@ Partial Public Class frmTongKwamok
 
         ' An upper bound of 0 means only the empty slot 0 exists, so no batch was ticked; the exit
         ' comes before the table is dropped.
-        If UBound(selR.dgR) < 1 Then Call Msg("차수를 선택하세요.!!", MessageBoxButtons.OK, 1, "") : Exit Sub
+        If UBound(selR.dgR) < 1 Then pnlBar.Visible = False : Call Msg("차수를 선택하세요.!!", MessageBoxButtons.OK, 1, "") : Exit Sub
 
         ' The table must be rebuilt before DataAdd fills it, and DataDisplay reads only what
         ' DataAdd wrote.
