@@ -189,7 +189,7 @@ Partial Public Class frmTongKwamok
                 kTeymd = Trim(MyRow("gi_teymd") & "")
 
                 Select Case Trim(MyRow("gi_yuhyung") & "")
-                    Case "01", "04"
+                    Case "01", "02", "03", "04"
                         kJyContent = "보    험"
                     Case "05"
                         kJyContent = "의료급여"
@@ -228,6 +228,7 @@ Partial Public Class frmTongKwamok
 
                 kJuksu = ""
                 kSangbyung = ""
+                kFirstNaewon = ""
                 If isHanbang90prcnt = True Then
                     kSangbyung1 = ""
                     iJinchal = bshJinchalSeek(myCon, kChart, kIbymd, kChymd, kSangbyung1)
