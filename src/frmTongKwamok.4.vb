@@ -108,9 +108,9 @@ Partial Public Class frmTongKwamok
                 Kwa.pbchungKumak = Row("pbchungkumak") ''100/100미만보훈청구액
                 With sprList.Sheets(0)
                     ' Group change: the pending subtotal goes into the current blank row, then
-                    ' writing moves down one row. If the first row's name is empty, it equals the
-                    ' initial oldKwamok "", so no break fires and KwaCnt stays -1.
-                    If Trim(oldKwamok) <> Trim(Row("Kwamyung") & "") Then
+                    ' writing moves down one row. The first row always opens a group, even when
+                    ' its name is empty.
+                    If KwaCnt < 0 OrElse Trim(oldKwamok) <> Trim(Row("Kwamyung") & "") Then
                         ' No subtotal comes before the first group.
                         If sRowCnt <> 0 Then
                             SogaeDisplay(sKwa, sRowCnt, "【소 계】", 1)
@@ -120,13 +120,13 @@ Partial Public Class frmTongKwamok
                         End If
                         ' An empty name is shown as "기   타". The code itself is kept in Tag on the
                         ' next line.
-                        CellX(sprList.Sheets(0), sRowCnt, "구분").Value = IIf(Row("Kwamyung") = "", "기   타", Trim((Row("Kwamyung") & "")))
+                        CellX(sprList.Sheets(0), sRowCnt, "구분").Value = IIf((Row("Kwamyung") & "") = "", "기   타", Trim((Row("Kwamyung") & "")))
                         CellX(sprList.Sheets(0), sRowCnt, "구분").Tag = Trim(Row("kwamok") & "")
                         KwaCnt = KwaCnt + 1
                         ' Holds one entry per group, in grid order. It feeds CmbKwamokItem after
                         ' the loop.
                         ReDim Preserve KwaItem(KwaCnt)
-                        KwaItem(KwaCnt) = IIf(Row("Kwamyung") = "", "기   타", Trim((Row("Kwamyung") & "")))
+                        KwaItem(KwaCnt) = IIf((Row("Kwamyung") & "") = "", "기   타", Trim((Row("Kwamyung") & "")))
                     End If
                     ' 유형 is written only when the group or type changes, so repeated types inside
                     ' a group leave the cell blank.
