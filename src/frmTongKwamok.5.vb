@@ -123,7 +123,7 @@ Partial Public Class frmTongKwamok
             Dim Val As Single = 0
             For i As Integer = 0 To CmkItem.Length - 1
                 Val = GetValueAdd(K, CmkItem(i))
-                Graph.YSeriesAdd(K.Yoohyung, Val, CmkItem(i))
+                Graph.YSeriesAdd(K.Kwamok, Val, CmkItem(i))
             Next
             ' The limit is checked after the row's series are added, so the row at ShowLimit is
             ' still drawn. Rows arrive sorted by claim amount, highest first, so this charts the
