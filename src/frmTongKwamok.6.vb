@@ -310,7 +310,7 @@ Partial Public Class frmTongKwamok
             rsRec = Nothing
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
 
     End Sub
