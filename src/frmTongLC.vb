@@ -713,7 +713,7 @@ Public Class frmTongLC
             Else
                 strPost = "0"
                 strGPost = "0"
-                strNai = 0
+                strNai = 7
             End If
         End If
 
@@ -1582,7 +1582,7 @@ Public Class frmTongLC
                 ' keeps one point per address and series.
                 For Each ca In addressCollection.Group
                     If GetAgeCheck(addressCollection.Group, s1Name(nCell)) Then
-                        If ca.Age = GetAge(s1Name(nCell)) Then
+                        If ca.Age = GetAge(s1Name(nCell)) AndAlso (s1Name(nCell) <> "합계" OrElse ca.AgeCnt = 0) Then
                             Select Case s1Name(nCell)
                                 Case "합계"
                                     Graph.YSeriesAdd(ca.Address, ca.Hap, s1Name(nCell))
