@@ -810,7 +810,7 @@ NextYear:
             Msg("미수 집계데이터가 없습니다.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
-        With sprList.Sheets(0)
+        With sprList.Sheets(1)
             .ClearRange(0, 2, .RowCount, .ColumnCount - 1, True)
         End With
         sql = " SELECT tm_sindex, tm_weibgu, tm_yuhyung, SUM(tm_misuout) AS misuout, SUM(tm_misuin) AS misuin, SUM(tm_dc) AS misudc"
