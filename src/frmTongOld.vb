@@ -831,7 +831,7 @@ Public Class frmTongOld
                 End If
             Else
                 TmpMale = "기타"
-                TmpFemale = "0"
+                TmpFemale = ""
                 TmpNai = 12
                 NaiStr = "기타"
             End If
@@ -1081,6 +1081,7 @@ Public Class frmTongOld
                 ' The chart is offered only when the query returned rows.
                 Call chkGraphEnable(True)
                 If SumTmpN(4) > 0 Then
+                    .RowCount = .RowCount + 1
                     .Cells(.RowCount - 1, 0).Value = "총합계"
                     For ir = 1 To 4
                         .Cells(.RowCount - 1, ir).Value = SumTmpN(ir)
@@ -1637,6 +1638,7 @@ Public Class frmTongOld
         Graph.SetSheetHeaderVisible(True)
     End Sub
     Private Sub TongGraph1_KeyDownValue(sender As Object) Handles TongGraph1.KeyDownValue
+        If s1Name Is Nothing Then Return
         GraphValue()
     End Sub
     Private Sub cmkGraphItemAdd()

@@ -24,7 +24,7 @@ Namespace App
             ' Columns: band, 남성, 여성, 기타, 합계; the last row holds the totals.
             Assert.Equal("2 0   대|0|1|0|1", RowText(sheet, 4, 4))
             Assert.Equal("4 0   대|2|0|0|2", RowText(sheet, 6, 4))
-            Assert.Equal("총합계|2|1|0|3", RowText(sheet, 12, 4))
+            Assert.Equal("총합계|2|1|0|3", RowText(sheet, 13, 4))
 
             Ui.OpenReport(main, "J0J2000024")
             Assert.Equal("02", main.com_saup.SelectedValue)
@@ -32,7 +32,7 @@ Namespace App
             main.btn_mSearch.PerformClick()
             sheet = ReportForm(Of lanraLio.frmTongOld)(main).sprList.Sheets(0)
             Assert.Equal("1 0   대|1|0|0|1", RowText(sheet, 3, 4))
-            Assert.Equal("총합계|1|0|0|1", RowText(sheet, 12, 4))
+            Assert.Equal("총합계|1|0|0|1", RowText(sheet, 13, 4))
             main.Close()
         End Sub
 
