@@ -239,13 +239,13 @@ Partial Public Class frmTongSA
 
         ' The psychotropic title needs both optCode and HCheckBox checked.
         If optCode.CheckState = CheckState.Checked And HCheckBox.CheckState = CheckState.Checked Then
-            prt(0) = prtTitle & "/f1/c향정신성 의약품통계(" & sWe & " - " & sIO & " )/n /n"
+            prt(0) = "향정신성 의약품통계(" & sWe & " - " & sIO & " )"
         Else
             Dim sSaup As String = Public_Main.com_saup.SelectedValue
             If WKSREC(sSaup).kSetup11 <> "Y" Then
-                prt(0) = prtTitle & "/f1/c약수가별 통계(" & sWe & " - " & sIO & " )/n /n"
+                prt(0) = "약수가별 통계(" & sWe & " - " & sIO & " )"
             Else
-                prt(0) = prtTitle & "/f1/c한방약수가별 통계(" & sWe & " - " & sIO & " )/n /n"
+                prt(0) = "한방약수가별 통계(" & sWe & " - " & sIO & " )"
             End If
         End If
 
