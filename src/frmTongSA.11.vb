@@ -107,6 +107,8 @@ Partial Public Class frmTongSA
                     Case erHeader
                         dGraphValue = s.Inwon
                         sGraphValue = erHeader
+                    Case Else
+                        Continue For
                 End Select
                 Graph.YSeriesAdd(seriesName, dGraphValue, sGraphValue)
             Next
