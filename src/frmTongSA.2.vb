@@ -126,7 +126,7 @@ Partial Public Class frmTongSA
         optHang.Checked = True
         ' Here the code panel follows the site's kSetup11 flag, not PUBLIC_MAIN.HanBang as on
         ' load.
-        If WKSREC(tSaup).kSetup11 <> "Y" Then
+        If Val(tSaup) < 1 OrElse WKSREC(tSaup).kSetup11 <> "Y" Then
             Me.pnlCode1_Y.Visible = True : Me.pnlCode1_H.Visible = False : Me.pnlCode1_Y.Location = New Point(397, 30)
         Else
             Me.pnlCode1_H.Visible = True : Me.pnlCode1_Y.Visible = False : Me.pnlCode1_H.Location = New Point(397, 30)
