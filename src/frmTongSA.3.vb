@@ -167,6 +167,7 @@ Partial Public Class frmTongSA
     End Sub
     Private Sub mnuDel_Click(sender As Object, e As EventArgs) Handles mnuDel.Click
         Dim ShSt = sprCode.Sheets(0)
+        If ShSt.RowCount = 0 Then Exit Sub
         ' Blank rows have no code, so they are never removed.
         If Trim(ShSt.Cells(ShSt.ActiveRowIndex, 0).Text) = "" Then Exit Sub
         ShSt.RemoveRows(ShSt.ActiveRowIndex, 1)
@@ -210,6 +211,7 @@ Partial Public Class frmTongSA
                 pnlCode1_H.Visible = True
                 pnlCode1_Y.Visible = False
                 pnlCode1_H.Location = New System.Drawing.Point(397, 30)
+                chkHang0_H.Checked = True
             End If
             pnlCode2.Visible = False
             ' Both branches reset to the 0 box. For the _Y set this disables and clears the single
@@ -345,7 +347,7 @@ Partial Public Class frmTongSA
         ofrmFavorit.Location = New System.Drawing.Point(System.Windows.Forms.Cursor.Position)
         ofrmFavorit.ShowDialog()
         ' A blank RECODE, as when nothing was chosen, ends here.
-        If Trim(ofrmFavorit.RECODE) = "" Then Exit Sub
+        If Trim(ofrmFavorit.RECODE) = "" Then ofrmFavorit.Dispose() : Exit Sub
 
         If Not (ofrmFavorit.RECODE.Trim Is Nothing) AndAlso ofrmFavorit.RECODE.Trim <> "" Then
 
@@ -374,6 +376,7 @@ Partial Public Class frmTongSA
             End If
 
         End If
+        ofrmFavorit.Dispose()
     End Sub
     Private Sub com_Jinchal_DropDown(sender As Object, e As EventArgs) Handles com_Jinchal.DropDown
         ' Both period ends are passed as eight-digit year-month-day text.
