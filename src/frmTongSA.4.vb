@@ -130,6 +130,7 @@ Partial Public Class frmTongSA
                     Next
                     ' This returns before the result sheets are cleared or the builder runs.
                     If i < 1 Then
+                        BarVisible(False, Nothing)
                         Msg("조회할 항코드를 선택하세요.!!", MessageBoxButtons.OK, 1, "")
                         Exit Sub
                     End If
@@ -157,6 +158,7 @@ Partial Public Class frmTongSA
                         End If
                     Next
                     If i < 1 Then
+                        BarVisible(False, Nothing)
                         Msg("조회할 항코드를 선택하세요.!!", MessageBoxButtons.OK, 1, "")
                         Exit Sub
                     End If
@@ -179,6 +181,7 @@ Partial Public Class frmTongSA
             With sprCode.Sheets(0)
                 ' GetLastNonEmptyRow returns -1 for a sheet with no data.
                 If .GetLastNonEmptyRow(NonEmptyItemFlag.Data) < 0 Then
+                    BarVisible(False, Nothing)
                     Msg("조회할 코드를 추가하세요.!!", MessageBoxButtons.OK, 1, "")
                     Exit Sub
                 End If
