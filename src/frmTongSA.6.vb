@@ -110,8 +110,8 @@ Partial Public Class frmTongSA
             strSql = strSql & vbLf & "     , sa_suname, " & modCommon.Decryptsql("sa_jumin", "sa_jumin") & ", sa_sex, sa_skcode, sa_juso, sa_enctype, sa_jinchal, sa_jinchalname, sa_bscode, sa_skmyung, ts_ycode, sa_tel, sa_hptel, ts_ldrg "
             strSql = strSql & vbLf & "FROM " & TSLTABLE & " LEFT JOIN " & TSATABLE & " ON sa_saup = ts_saup AND sa_weibgu = ts_weibgu AND sa_chart = ts_chart AND sa_yuhyung = ts_yuhyung AND sa_jinchal = ts_jinchal AND sa_ymd = ts_ymd "
             strSql = strSql & vbLf & "WHERE ts_ymd IS NOT NULL "
-            strSql = strSql & vbLf & "GROUP BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_ymd, ts_hcode, ts_mcodename , ts_chart, ts_yuhyung " & If(chkWard.Checked, ", sa_bscode", "")
-            strSql = strSql & vbLf & "ORDER BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_ymd, ts_hcode, ts_mcodename , ts_chart, ts_yuhyung " & If(chkWard.Checked, ", sa_bscode", "")
+            strSql = strSql & vbLf & "GROUP BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_ymd, ts_hcode, ts_mcode, ts_mcodename , ts_chart, ts_yuhyung " & If(chkWard.Checked, ", sa_bscode", "")
+            strSql = strSql & vbLf & "ORDER BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_ymd, ts_hcode, ts_mcode, ts_mcodename , ts_chart, ts_yuhyung " & If(chkWard.Checked, ", sa_bscode", "")
 
         ElseIf optPCode.CheckState = CheckState.Checked Then
             sprList.Sheets(1).Columns("단가").Label = "단 가"
@@ -137,9 +137,10 @@ Partial Public Class frmTongSA
 
         AdoRs = My_SELECT(myCon, strSql, "test")
 
-        ' On an empty result no rows are written and the row count set above is left as it is.
+        ' On an empty result no rows are written and the row count set above is cleared.
         If AdoRs.Rows.Count = 0 Then
             AdoRs = Nothing
+            sprList.Sheets(1).RowCount = 0
 
         Else
             ToCount = 0
