@@ -99,8 +99,8 @@ Partial Public Class frmTongSA
             sqlText &= vbLf & "     , sa_suname, " & Decryptsql("sa_jumin", "sa_jumin") & ", sa_sex, sa_skcode, sa_juso, sa_enctype, sa_jinchal, sa_jinchalname, sa_bscode, sa_skmyung, ts_ycode, sa_tel, sa_hptel, ts_ldrg "
             sqlText &= vbLf & "FROM " & TSLTABLE & " LEFT JOIN " & TSATABLE & " ON sa_saup = ts_saup AND sa_weibgu = ts_weibgu AND sa_chart = ts_chart AND sa_yuhyung = ts_yuhyung AND sa_jinchal = ts_jinchal AND sa_ymd = ts_ymd "
             sqlText &= vbLf & "WHERE ts_ymd IS NOT NULL "
-            sqlText &= vbLf & "GROUP BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_hcode, ts_mcodename, ts_chart, ts_yuhyung " & If(chkWard.Checked, ", sa_bscode", "")
-            sqlText &= vbLf & "ORDER BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_hcode, ts_mcodename, ts_chart, ts_yuhyung " & If(chkWard.Checked, ", sa_bscode", "")
+            sqlText &= vbLf & "GROUP BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_hcode, ts_mcode, ts_mcodename, ts_chart, ts_yuhyung " & If(chkWard.Checked, ", sa_bscode", "")
+            sqlText &= vbLf & "ORDER BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_hcode, ts_mcode, ts_mcodename, ts_chart, ts_yuhyung " & If(chkWard.Checked, ", sa_bscode", "")
 
         ElseIf optPCode.CheckState = CheckState.Checked Then
             sprList.Sheets(1).Columns("단가").Label = "단 가"
@@ -128,6 +128,7 @@ Partial Public Class frmTongSA
         ' On an empty result the method returns before any subtotal or total is written.
         If sREad.Rows.Count = 0 Then
             sREad = Nothing
+            sprList.Sheets(1).RowCount = 0
             Exit Sub
         End If
 
