@@ -56,6 +56,7 @@ Partial Public Class frmTongSA
             Else
                 LoadSql = LoadSql & vbLf & "GROUP BY  ts_chart, ts_yuhyung, ts_yscode, ts_myung, ts_inout, ts_gu, ts_danga"
             End If
+            LoadSql = LoadSql & vbLf & "ORDER BY col1, col7, col8 "
 
         ElseIf optHCode.CheckState = CheckState.Checked Then
             sprList.Sheets(1).Columns("단가").Label = "인원수"
@@ -69,8 +70,9 @@ Partial Public Class frmTongSA
             LoadSql = LoadSql & vbLf & "WHERE LEFT(kt_code, 2) = ts_hcode "
             LoadSql = LoadSql & vbLf & "AND MID(kt_code, 3, 2) = '00' "
             LoadSql = LoadSql & vbLf & "GROUP BY ts_chart, ts_yuhyung  , ts_hcode, kt_myung"
+            LoadSql = LoadSql & vbLf & "ORDER BY col1, col7, col8 "
         ElseIf optMCode.CheckState = CheckState.Checked Then
-            sprList.Sheets(1).Columns("투여량").Label = "인원수"
+            sprList.Sheets(1).Columns("단가").Label = "인원수"
 
             LoadSql = ""
             LoadSql = LoadSql & vbLf & "SELECT CONCAT(ts_hcode, ts_mcode) AS col1, kt_myung AS col2, SUM(ts_toyeo) AS col4"
@@ -79,6 +81,7 @@ Partial Public Class frmTongSA
             LoadSql = LoadSql & vbLf & "WHERE LEFT(kt_code, 2) = ts_hcode "
             LoadSql = LoadSql & vbLf & "AND MID(kt_code, 3, 2) = ts_mcode "
             LoadSql = LoadSql & vbLf & "GROUP BY ts_chart, ts_yuhyung  , ts_hcode, kt_myung "
+            LoadSql = LoadSql & vbLf & "ORDER BY col1, col7, col8 "
         End If
 
         Load_DataSet = modCommon.My_SELECT(modCommon.myCon, LoadSql, "test")
@@ -135,6 +138,8 @@ Partial Public Class frmTongSA
             sSkCode = ""
             sJumin = ""
             sJuso = ""
+            sJinchalMyung = ""
+            sBSCode = ""
 
             ' These columns must not be NULL, because CDbl does not accept DBNull.
             dToyeo = CDbl(Dr("Col4"))
@@ -285,8 +290,8 @@ Partial Public Class frmTongSA
             LoadSql = LoadSql & vbLf & "WHERE LEFT(kt_code, 2) = ts_hcode "
             LoadSql = LoadSql & vbLf & "AND MID(kt_code, 3, 2) = ts_mcode "
 
-            LoadSql = LoadSql & vbLf & "GROUP BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_hcode, kt_myung "
-            LoadSql = LoadSql & vbLf & "ORDER BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_hcode, kt_myung "
+            LoadSql = LoadSql & vbLf & "GROUP BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_hcode, ts_mcode, kt_myung "
+            LoadSql = LoadSql & vbLf & "ORDER BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_hcode, ts_mcode, kt_myung "
         ElseIf optJinchal.CheckState = CheckState.Checked Then
             sprList.Sheets(1).Columns("단가").Label = "단 가"
             LoadSql = ""
@@ -296,12 +301,13 @@ Partial Public Class frmTongSA
             LoadSql = LoadSql & vbLf & "GROUP BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_jinchal, ts_yscode, ts_myung, ts_inout, ts_gu, ts_danga "
             ' The subtotal break below needs rows with the same ts_jinchal to arrive together, so
             ' ts_jinchal leads the ORDER BY.
-            LoadSql = LoadSql & vbLf & "ORDER BY " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_jinchal, ts_yscode, ts_myung, ts_inout, ts_gu, ts_danga "
+            LoadSql = LoadSql & vbLf & "ORDER BY ts_jinchal, " & If(chkLDrg.Checked, "ts_ldrg, ", "") & " ts_yscode, ts_myung, ts_inout, ts_gu, ts_danga "
         End If
 
         Load_DataSet = modCommon.My_SELECT(modCommon.myCon, LoadSql, "test")
         If Load_DataSet.Rows.Count = 0 Then
             Load_DataSet = Nothing
+            sprList.Sheets(1).RowCount = 0
             Exit Sub
         End If
 

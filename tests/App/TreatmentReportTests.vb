@@ -101,7 +101,7 @@ Namespace App
                           "|| 【 합 계 】‥‥‥‥‥‥‥‥‥‥▶| | |10.00| |5,900.00"}, Rows(f.sprList.Sheets(1), 9, 1))
             Assert.NotEmpty(PrintedPdfs(Sub() main.btn_mPrint.PerformClick()))
             Assert.Contains("5,900.00", ExcelText(SavesAs(Scratch("sa.xls"), Sub() main.btn_mExcel.PerformClick()), 1))
-            ' A search that finds nothing keeps its 99,999 blank rows: the file is still written.
+            ' A search that finds nothing leaves no rows: the file is still written.
             main.dt_sYmd.Value = #1/1/2025#
             main.dt_eYmd.Value = #1/31/2025#
             main.btn_mSearch.PerformClick()
