@@ -68,8 +68,8 @@ Partial Public Class frmTongSA
             strSelect += vbLf + "FROM " + TSATABLE + ", " + KtTable + " "
             strSelect += vbLf + "WHERE LEFT(kt_code, 2) = ts_hcode "
             strSelect += vbLf + "  AND MID(kt_code, 3, 2) = ts_mcode "
-            strSelect += vbLf + "GROUP BY " + If(chkLDrg.Checked, "ts_ldrg, ", "") + " ts_ymd, ts_hcode, kt_myung "
-            strSelect += vbLf + "ORDER BY " + If(chkLDrg.Checked, "ts_ldrg, ", "") + " ts_ymd, ts_hcode, kt_myung "
+            strSelect += vbLf + "GROUP BY " + If(chkLDrg.Checked, "ts_ldrg, ", "") + " ts_ymd, ts_hcode, ts_mcode, kt_myung "
+            strSelect += vbLf + "ORDER BY " + If(chkLDrg.Checked, "ts_ldrg, ", "") + " ts_ymd, ts_hcode, ts_mcode, kt_myung "
         ElseIf optPCode.CheckState = CheckState.Checked Then
             strSelect = ""
             strSelect += vbLf + "SELECT ts_ymd, ts_yscode AS col1, ts_myung AS col2, ts_inout AS col3"
@@ -250,10 +250,12 @@ Partial Public Class frmTongSA
         ' ts_danga and ts_chart/ts_yuhyung are group keys, so one item splits into a row per
         ' patient and per unit price.
         strSelect += vbLf + "GROUP BY " + If(chkLDrg.Checked, "ts_ldrg, ", "") + " ts_ymd, ts_yscode, ts_myung, ts_inout, ts_gu, ts_danga, ts_chart, ts_yuhyung "
+        strSelect += vbLf + "ORDER BY " + If(chkLDrg.Checked, "ts_ldrg, ", "") + " ts_ymd, ts_yscode, ts_myung, ts_inout, ts_gu, ts_danga, ts_chart, ts_yuhyung "
 
         Table = My_SELECT(myCon, strSelect, "test")
         If Table.Rows.Count = 0 Then
             Table = Nothing
+            sprList.Sheets(1).RowCount = 0
             Exit Sub
         End If
 
@@ -322,6 +324,8 @@ Partial Public Class frmTongSA
             strOldS = ""
             strOldT = ""
             strOldU = ""
+            strOldE = ""
+            strOldV = ""
             strTel = ""
             strHPTel = ""
 
@@ -377,7 +381,7 @@ Partial Public Class frmTongSA
                     If bDispOK = False Then
                         SpreadDisplay(nCurrentCount, strOldL, strOldH, strOldN, strOuIn, strGuText,
                                 Format(Val(fToyeo), "#,##0.00##"), Format(Val(fDanga), "##,###,##0.00"), Format(Val(fKumak), "#,##0.00##"),
-                                strOldO, strOldP, strOldQ, strOldR, strOldS, Trim(DtRow2!ss_skcode & ""), Trim(DtRow2!ss_skmyung & ""), " ", "", "", "", "", strTel, strHPTel, strLDrg)
+                                strOldO, strOldP, strOldQ, strOldR, strOldS, Trim(DtRow2!ss_skcode & ""), Trim(DtRow2!ss_skmyung & ""), " ", strOldE, strOldV, "", "", strTel, strHPTel, strLDrg)
                         bDispOK = True
                         nCurrentCount += 1
                     Else
