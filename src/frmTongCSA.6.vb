@@ -76,8 +76,6 @@ Partial Public Class frmTongCSA
 
         stTil2 = StDate + " ~ " + EnDate
 
-        prt_Title1 = stHeader1 + "/f1/c" + prt_Title1 + "/n /n "
-
         prt_Title2 = "/f2/l[" & Public_Main.com_saup.text & "] /n " _
                   & " /f2/l출력일자 : " & PrintDate _
                   & "/c 기간 : " & StDate & " ~ " & EnDate _

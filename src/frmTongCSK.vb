@@ -966,7 +966,7 @@ nexNum:
             STitle1 = strF1_Font + "/f1/c" & "한방 청구 상병별 통계" + "(" + strYoung + " )" + "/n /n"
         End If
 
-        PrintTitle = strF1_Font + "/f1/c" & STitle1 & "/n "
+        PrintTitle = STitle1
         PrintHeader = "/f2/l출력일자 : " & StrPrintDate & "/c 기간: " & STitle2 & "              진료실 : " & strJinchal & "/rPage: /p///pc /n"
 
         With sprList.Sheets(0).PrintInfo

@@ -309,8 +309,6 @@ Partial Public Class frmTongKwamok
             Header = FnsBO & "/f1/c한방 청구 과목별 통계(" & Gubun & " )/n /n"
         End If
         dd = Format(Public_Main.dt_sYmd.Value, "yyyy-MM-dd") & " ~ " & Format(Public_Main.dt_eYmd.Value, "yyyy-MM-dd")
-        ' Wraps the title again with the bold font and /c centring.
-        Header = FnsBO & "/f1/c" & Header & "/n /n"
         ' Print date goes left, the period in the centre, and "Page: n/total" right (/p is the
         ' page number, /pc the page count).
         Footer = "/f2/l출력일자 : " & dd1 & "/c 기간: " & dd & "/r" & "Page: " & "/p/" & "/" & "/pc /n"

@@ -43,9 +43,9 @@ Partial Public Class frmTongSK
 
         ' Business units with kSetup11 = "Y" get the alternate title text.
         If WKSREC(xSaup).kSetup11 <> "Y" Then
-            xSaupName = fString_1 & "/f1/c상병별 통계(" & pString_3 & ")/n /n"
+            xSaupName = "상병별 통계(" & pString_3 & ")"
         Else
-            xSaupName = fString_1 & "/f1/c한방 상병별 통계(" & pString_3 & ")/n /n"
+            xSaupName = "한방 상병별 통계(" & pString_3 & ")"
         End If
 
         Dim pString_4 As String
