@@ -313,10 +313,12 @@ Partial Public Class frmTongSK
 
         ' The list is only built when both staging tables exist.
         If TableExists("test", SKTABLE) = False Then
+            pnlBar.Visible = False
             Exit Sub
         End If
 
         If TableExists("test", SLTABLE) = False Then
+            pnlBar.Visible = False
             Exit Sub
         End If
 

@@ -45,6 +45,7 @@ Partial Public Class frmTongSK
         ' Without the working table there is nothing to list. The grid and Glist are already
         ' cleared at this point.
         If TableExists("test", SKTABLE) = False Then       '상병집계 Tmp Table
+            pnlBar.Visible = False
             Exit Sub
         End If
 
@@ -52,6 +53,7 @@ Partial Public Class frmTongSK
         lstCode += vbLf + "SELECT tc_skcode, tc_myung, tc_kwamok, COUNT(*) AS skcnt, tc_kwamokMyung "
         lstCode += vbLf + "FROM " & SKTABLE
         lstCode += vbLf + "GROUP BY tc_skcode, tc_myung, tc_kwamok "
+        lstCode += vbLf + "ORDER BY tc_skcode, tc_myung, tc_kwamok "
 
         Dim dt As DataTable
         dt = My_SELECT(myCon, lstCode, "test")
