@@ -217,11 +217,13 @@ Public Class frmTongSunap
         ' Both dates are yyyyMMdd strings. Val and the 0000-00-00 format turn them into yyyy-MM-dd
         ' text for IsDate.
         If Not IsDate(Format(Val(iSYmd), "0000-00-00")) Then
+            pnlBar.Visible = False
             MsgBox("시작일자 입력이 잘 못되었습니다.!!", MsgBoxStyle.Information, "예시상사 (주)")
             Public_Main.dt_sYmd.Focus()
             Exit Sub
         End If
         If Not IsDate(Format(Val(iEYmd), "0000-00-00")) Then
+            pnlBar.Visible = False
             MsgBox("종료일자 입력이 잘 못되었습니다.!!", MsgBoxStyle.Information, "예시상사 (주)")
             Public_Main.dt_eYmd.Focus()
             Exit Sub
@@ -229,6 +231,7 @@ Public Class frmTongSunap
 
         ' A string comparison is enough because both sides are fixed-width yyyyMMdd.
         If Trim(iSYmd) > Trim(iEYmd) Then
+            pnlBar.Visible = False
             MsgBox("시작일자가 종료일자보다 큽니다.!!", MsgBoxStyle.Information, "예시상사 (주)")
             Public_Main.dt_sYmd.Focus()
             Exit Sub
@@ -1156,7 +1159,7 @@ Skip_month:
 
                     ' SList feeds the chart only. It holds one entry per detail row, never a
                     ' subtotal or total row, and is rebuilt on every display.
-                    SList.Add(New Sunap(SaupCode, Yoilname, s_Cnt, s_Chong, s_Chung, s_Bon, s_Bigub, s_Cash, s_CashYong, s_Card, s_Dc, s_Misu, s_Hb, s_Gongkum, s_Vatkum, s_Jangkumak, s_Jiwon, s_Pregkumak, s_Daebul, s_Sanghan, s_Bchong, s_p100chong, s_p100Bon, s_p100chung))
+                    SList.Add(New Sunap(SaupCode, Yoilname, s_Cnt, s_Chong, s_Chung, s_Bon, s_Bigub, s_Cash, s_CashYong, s_Card, s_Dc, s_Misu, s_Hb, s_Gongkum, s_Vatkum, s_Jangkumak, s_Jiwon, s_Pregkumak, s_Daebul, s_Sanghan, s_chong100, s_p100chong, s_p100Bon, s_p100chung))
 
                     ' flag counts the rows since the group header. See the nRow - flag arithmetic
                     ' above.
