@@ -138,11 +138,11 @@ Partial Public Class frmTongWeJin
         Saup = Public_Main.com_saup.SelectedValue
 
         If ptAllChk = False Then
-            ' CChar(Space(2)) is a single space, so the text is split on NUL or space. It must
-            ' hold at least two parts, because sTmp(1) is read next.
+            ' CChar(Space(2)) is a single space, so the text is split on NUL or space. When it
+            ' holds fewer than two parts, Dr is left empty.
             Dim sTmp As String() = com_Jinchal.Text.Split(New Char() {Nothing, CChar(Space(2))})
             Jinchal = sTmp(0).ToString
-            Dr = sTmp(1).ToString
+            Dr = If(sTmp.Length > 1, sTmp(1).ToString, "")
         Else '전체의사
             ' In the all-doctors case, characters 2-3 of the combo text are used as the code.
             ' ptAllChk is reset so the next search uses the split path unless it is set again.
