@@ -318,10 +318,9 @@ Partial Public Class frmTongWeJin
 nextItem:
             Next
 
-            ' The spans go on the last allocated row. When rows were skipped this is not the row
-            ' where irecCount writes the totals.
-            .AddSpanCell(.RowCount - 1, 0, 1, 8)
-            .AddSpanCell(.RowCount - 1, 12, 1, 4)
+            ' The spans go on the row where irecCount writes the totals.
+            .AddSpanCell(irecCount, 0, 1, 8)
+            .AddSpanCell(irecCount, 12, 1, 4)
             Dim Fn As Font = New Font("굴림", 9, FontStyle.Bold)
             For j As Integer = .Columns("초재진").Index To .Columns("진료시간").Index
                 .Cells(irecCount, j).Font = Fn
