@@ -93,7 +93,7 @@ Partial Public Class frmTongWeJin
             .ShowColor = False
             .PrintType = PrintType.All
             .Centering = Centering.Horizontal
-            If PBchk = 1 Then
+            If preview Then
                 .Preview = True
             Else
                 .Preview = False
