@@ -694,6 +694,7 @@ Module modTong
                 spread.ActiveSheet.Protect = True
 
             Catch e As Exception
+                spread.ActiveSheet.Protect = True
                 Msg(e.Message, MessageBoxButtons.OK, 1)
                 Exit Sub
             End Try
@@ -888,7 +889,7 @@ Module modTong
             .RowCount = Row + 1
             .Cells(Row, 0).Text = skCode
             .Cells(Row, 1).Text = Trim(dt.Rows(0).Item("sk_kormyung") & "")
-            rtnVal = False
+            rtnVal = True
             dt = Nothing
         End With
         Return rtnVal
@@ -1141,7 +1142,7 @@ Module modTong
     End Sub
 
     Public Sub InjukSeek(Chart As String,
-                         Suname As String)
+                         ByRef Suname As String)
 
         Dim dt As New DataTable
         Dim mySql As String
@@ -1259,7 +1260,7 @@ Module modTong
     ''' blR.Ymd lies between its start and end. Automobile-insurance admissions (ch_jabo of '1' or
     ''' more) are excluded.
     ''' </summary>
-    Function ibwonSeek(blR As blRecord, sJinchal As String, sYuhyung As String) As Boolean
+    Function ibwonSeek(ByRef blR As blRecord, sJinchal As String, sYuhyung As String) As Boolean
 
         Dim dt As New DataTable
         Dim mySql As String
@@ -1461,6 +1462,7 @@ Module modTong
             dt = Nothing
 
 L_js_Err:
+            On Error GoTo -1
 
             ' When the month goes past 12, it wraps to 1 of the next year. The next table name is
             ' built from the zero-padded year and month, so month 12 is followed by month 01 of
