@@ -95,7 +95,7 @@ Namespace App
                 Ui.Watch()
                 Ui.Answer = DialogResult.No
                 f.BtnOk.PerformClick()
-                Assert.Equal({"4번째 결재란이 비어있습니다.!!" & vbCrLf & "그래도, 계속하시겠습니까?"}, Ui.Messages)
+                Assert.Equal({"5번째 결재란이 비어있습니다.!!" & vbCrLf & "그래도, 계속하시겠습니까?"}, Ui.Messages)
                 Assert.Null(saved())
 
                 Ui.Answer = DialogResult.Yes
