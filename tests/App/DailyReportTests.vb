@@ -135,7 +135,8 @@ Namespace App
                 Payment("01", "2", "15100001", "20250812", "6", 4000, 0)   ' 외래건진
                 Payment("01", "1", "15100001", "20250812", "6", 5000, 0)   ' 입원건진
                 Payment("01", "2", "15100001", "20250812", "5", 9999, 0)   ' refund: left out
-                Exec("INSERT INTO cs2002.gb (gb_ymd, gb_inkumak, gb_etc2) VALUES ('20250812', 7000, '2')")   ' 기타수납
+                Payment("01", "2", "15100001", "20250812", "7", 800, 0)    ' no kind of the day: only in the month
+                Exec("INSERT INTO cs2002.gb (gb_ymd, gb_inkumak, gb_etc1, gb_etc2) VALUES ('20250812', 7000, '500', '2')")   ' 기타수납, 500 discount
 
                 Ui.OpenReport(main, "J0J3000005")
                 Dim f = ReportForm(Of lanraLio.frmStatDailyReport)(main)
@@ -151,6 +152,7 @@ Namespace App
                     Assert.Equal({"2", "1,000", "6,000", "7,000"}, {c(0, "건수"), c(0, "현금수납"), c(0, "통장수납"), c(0, "수납합계")})
                     Assert.Equal({"3,000", "2,000", "4,000", "5,000", "7,000"}, {c(1, "카드수납"), c(2, "현금수납"), c(3, "현금수납"), c(4, "현금수납"), c(5, "현금수납")})
                     Assert.Equal({"7", "28,000"}, {c(6, "건수"), c(6, "수납합계")})
+                    Assert.Equal({"500", "", "28,800"}, {c(5, "할인금액"), c(5, "통장수납"), c(9, "수납합계")})
                 End With
             Finally
                 Exec("DELETE FROM cs2002.baselist WHERE bl_gubun = '통계' AND bl_code = '일계표'")
