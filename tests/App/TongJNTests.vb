@@ -150,5 +150,19 @@ Namespace App
             Assert.Equal("", ReportForm(Of lanraLio.frmTongJN)(main).JinryoSheet.Sheets(0).Cells(0, 1).Text)
             main.Close()
         End Sub
+
+        <Fact>
+        Public Sub APeriodWithoutVisitsKeepsNoCountOfTheSearchBefore()
+            AddOutpatient("01///10000@01")
+            Dim main = Open("J0J2000007")
+            main.btn_mSearch.PerformClick()
+            Dim sheet = ReportForm(Of lanraLio.frmTongJN)(main).JinryoSheet.Sheets(0)
+            Assert.Equal("1", sheet.Cells(22, sheet.Columns("명칭").Index).Text)
+            main.dt_sYmd.Value = #5/1/2025#
+            main.dt_eYmd.Value = #5/31/2025#
+            main.btn_mSearch.PerformClick()
+            Assert.Equal("", sheet.Cells(22, sheet.Columns("명칭").Index).Text)
+            main.Close()
+        End Sub
     End Class
 End Namespace
