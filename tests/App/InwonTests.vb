@@ -60,6 +60,13 @@ Namespace App
                     Assert.Equal({"1", "12"}, {c("902", "실인원(입원)"), c("902", "연인원(입원)")})   ' 20th-31st
                 End With
 
+                ' By doctor and type the moves do not count the stay again: one admission, 22 days.
+                f.opt_JinryoYuhyung.Checked = True
+                main.btn_mSearch.PerformClick()
+                With f.sprList.Sheets(1)
+                    Assert.Equal({"1", "22"}, {.Cells(0, .Columns("08_입원").Index).Text, .Cells(0, .Columns("08_재원").Index).Text})
+                End With
+
                 main.dt_sYmd.Value = #9/1/2025#
                 Ui.Watch()
                 main.btn_mSearch.PerformClick()
