@@ -37,6 +37,17 @@ Namespace App
         End Sub
 
         <Fact>
+        Public Sub APatientWithoutAValidResidentNumberIsCountedUnderOther()
+            AddPatient("14000024", "850101", "06234")
+            AddVisit("jinryo01", "01", "2", "14000024", "01", "03")
+            Dim main = Open("J0J2000006", seed:=False)
+            main.btn_mSearch.PerformClick()
+            Dim sheet = ReportForm(Of lanraLio.frmTongOld)(main).sprList.Sheets(0)
+            Assert.Equal("기    타|0|0|1|1", RowText(sheet, 12, 4))
+            main.Close()
+        End Sub
+
+        <Fact>
         Public Sub PrintSendsTheSheetToThePrinter()
             Dim main = Open("J0J2000006")
             main.btn_mSearch.PerformClick()
