@@ -33,6 +33,18 @@ Namespace App
         End Sub
 
         <Fact>
+        Public Sub APatientWithoutAValidResidentNumberFallsInTheOtherAgeBand()
+            AddPatient("14000001", "850101", "06234")
+            AddVisit("jinryo01", "01", "2", "14000001", "01", "03")
+            Dim main = Open("J0J2000005", seed:=False)
+            main.btn_mSearch.PerformClick()
+            Dim lc = ReportForm(Of lanraLio.frmTongLC)(main)
+            lc.chk_Old.Checked = True
+            Assert.Equal("서울특별시|0|0|0|0|0|0|0|1|1", RowText(lc.sprList.Sheets(2), 0, 9))
+            main.Close()
+        End Sub
+
+        <Fact>
         Public Sub PrintSendsTheRegionSheetToThePrinter()
             Dim main = Open("J0J2000005")
             main.btn_mSearch.PerformClick()
