@@ -176,6 +176,21 @@ Namespace App
             main.Close()
         End Sub
 
+        <Fact>
+        Public Sub Yaksuga_ListByItem_KeepsTheItemsOfOneGroupApart()
+            ' T13Y1 is item 0301 and T13S1 item 0302; no item names are kept, so the codes alone tell them apart.
+            Exec("UPDATE jinryo01.jy202503 SET jy_mcode = '02' WHERE jy_yscode = 'T13S1' AND jy_chart BETWEEN '13000001' AND '13000099'")
+            Dim main = Open("J0J2000003", "01")
+            Dim f = ReportForm(Of lanraLio.frmTongSA)(main)
+            f.optMCode.Checked = True
+            f.chkList.Checked = True
+            main.btn_mSearch.PerformClick()
+
+            Assert.Equal({"0101|Y13002||||1.00|1.00|5,000.00", "0301|Y13001||||6.00|1.00|600.00", "|||||3.00|1.00|300.00",
+                          "0302|Y13003||||6.00|1.00|1,200.00", "|||||3.00|1.00|600.00"}, Rows(f.sprList.Sheets(1), 9, 1).Take(5))
+            main.Close()
+        End Sub
+
         ' ---------------------------------------------------------------- 특정약품소모대장
 
         <Fact>
