@@ -191,6 +191,20 @@ Namespace App
             main.Close()
         End Sub
 
+        <Fact>
+        Public Sub Yaksuga_NamesKeptWhenTheLastItemIsNamedByANumber()
+            ' T13Z1, last in code order, is named "100": the names before it are still filled in.
+            Insert("cs2002.ys", "ys_code, ys_hcode, ys_mcode, ys_yakgu, ys_gmcode, ys_cgmcode, ys_danwi", {"T13Z1", "01", "01", "", "", "", ""})
+            SeedOrders("jinryo01", "01", {"13000002", "20250304", "T13Z1", "100", "01", 100, 1, 1, 100, ""})
+            Dim main = Open("J0J2000003", "01")
+            Dim f = ReportForm(Of lanraLio.frmTongSA)(main)
+            f.optPCode.Checked = True
+            main.btn_mSearch.PerformClick()
+
+            Assert.Equal({"일삼특정약", "일삼주사", "일삼정", "일삼처치"}, Rows(f.sprList.Sheets(1), 4, 3).Take(4))
+            main.Close()
+        End Sub
+
         ' ---------------------------------------------------------------- 특정약품소모대장
 
         <Fact>
