@@ -114,6 +114,11 @@ Namespace App
                 Assert.False(main.pnlWeibgu.Enabled)
                 Ui.OpenReport(main, "J0J2000009")
                 Assert.True(main.pnlWeibgu.Enabled And main.opt_All.Visible)
+                ' 일일진료실적보고서 hides Excel and 입원/외래, 연령별통계 hides 전체: 수납현황 after them has them again.
+                Ui.OpenReport(main, "J0J3000005")
+                Ui.OpenReport(main, "J0J2000006")
+                Ui.OpenReport(main, "J0J3000002")
+                Assert.True(main.btn_mExcel.Visible And main.lblWeibgu.Visible And main.pnlWeibgu.Visible And main.opt_All.Visible)
 
                 ' The 한방 twin opened from its plain twin's tab switches the option for the new form.
                 Ui.OpenReport(main, "J0J1000004")
