@@ -207,7 +207,7 @@ CREATE TABLE IF NOT EXISTS snbatchlist (
   snbl_section CHAR(1) NOT NULL DEFAULT '', snbl_snymd CHAR(8) NOT NULL DEFAULT '',
   snbl_cashkumak DOUBLE NOT NULL DEFAULT 0, snbl_cashyongkumak DOUBLE NOT NULL DEFAULT 0,
   snbl_cardkumak DOUBLE NOT NULL DEFAULT 0,
-  snb_saup CHAR(2) NOT NULL DEFAULT '');   -- the unit; frmStatDailyReport.3.vb filters on snb_saup
+  snb_saup CHAR(2) NOT NULL DEFAULT '');   -- the unit; frmStatDailyReport.Payments.vb filters on snb_saup
 CREATE TABLE IF NOT EXISTS gb (
   gb_ymd CHAR(8) NOT NULL DEFAULT '', gb_inkumak DOUBLE NOT NULL DEFAULT 0, gb_inkumakcard DOUBLE NOT NULL DEFAULT 0,
   gb_etc1 VARCHAR(20) NOT NULL DEFAULT '', gb_etc2 CHAR(1) NOT NULL DEFAULT '');
