@@ -6,7 +6,7 @@ Namespace App
     ''' Rows of the 2025-08 range (charts 1510000x) that the daily report, 기간별인원건수 and 가정간호
     ''' tests put in.
     ''' </summary>
-    Friend Module Data15b
+    Friend Module AugustReportData
         ''' <summary>Removes every row of the range (charts 15100001-15100099, dates in 2025-08).</summary>
         Friend Sub Clean()
             For Each db In {"jinryo01", "hjinryo02"}

@@ -6,7 +6,7 @@ Namespace App
     ''' For the tests of 지역별통계, 연령별통계 and 진료비현황: the rows of 2025-04 (charts 14000001-14000099)
     ''' they put in the database, and the report opened on that month.
     ''' </summary>
-    Friend Module Data14a
+    Friend Module AprilVisitData
         ''' <summary>Removes the rows of charts 14000001-14000099 from the tables these tests fill.</summary>
         Friend Sub ClearRows()
             If myCon Is Nothing OrElse myCon.State <> ConnectionState.Open Then lanraLio.AppStart.Connect()
