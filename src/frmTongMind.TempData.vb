@@ -13,13 +13,13 @@ Partial Public Class frmTongMind
         Dim S_JINCHAL As String                     '진료과목 
         Dim S_WEMODE As String                      '외래입원구분
 
-        Dim S_DRCODE As String
-        Dim S_APPRO As String                       '진료과목
+        Dim S_suname As String
+        Dim S_itJinchal As String                   '진찰의
 
         Dim S_CHART As String                       '챠트번호
-        Dim S_OLDchart As String                    '입원일자
-        Dim s_ibymd As String                       '종료일자
-        Dim S_OLDsaup As String                     '시작일자
+        Dim S_ibymd As String                       '입원일자
+        Dim S_endymd As String                      '종료일자
+        Dim S_startymd As String                    '시작일자
 
         Dim s_knaejuk As String
         Dim S_fymd As String                        '최초입원일자
@@ -33,7 +33,7 @@ Partial Public Class frmTongMind
         Dim S_chEtc2 As String
         Dim s_ilsu As Integer
 
-        Dim S_gaeje As String
+        Dim S_itSaup As String
         Dim S_skcode As String
 
         Dim S_OLD_buwi As String
@@ -70,10 +70,10 @@ Partial Public Class frmTongMind
         End If
         ' Ordering by chart, then admission date, keeps each patient's stays together.
         mS_Sql = mS_Sql & vbCrLf & " ORDER BY it_chart ASC, it_ibymd ASC "
-        Dim Wframe001 As DataTable = My_SELECT(myCon, mS_Sql, WSREC.DBDir)
-        If Wframe001.Rows.Count = 0 Then
+        Dim itRows As DataTable = My_SELECT(myCon, mS_Sql, WSREC.DBDir)
+        If itRows.Rows.Count = 0 Then
             MsgBox(" 해당하는 기간에 입원중인 환자가 없습니다.!!", MsgBoxStyle.Information, "예시 시스템 (주)")
-            Wframe001 = Nothing
+            itRows = Nothing
             Exit Sub
         End If
 
@@ -85,15 +85,15 @@ Partial Public Class frmTongMind
             S_jsDir = WSREC.MisDir & S_saup
         End If
 
-        Dim Wframe002 As DataTable
+        Dim ichRows As DataTable
 
         Wcount = 0                      '전체 카운트 
 
-        Sy_Count = Wframe001.Rows.Count
+        Sy_Count = itRows.Rows.Count
         pnlBar.Visible = True
         Me.cBar.Value = 0
 
-        For i1 As Int32 = 0 To Wframe001.Rows.Count - 1
+        For i1 As Int32 = 0 To itRows.Rows.Count - 1
             Me.lblInfo.Text = "정신의료기관현황조사표 통계 집계중..."
             Wcount = Wcount + 1
 
@@ -101,81 +101,81 @@ Partial Public Class frmTongMind
             ' input while it runs.
             System.Windows.Forms.Application.DoEvents()
 
-            S_gaeje = Wframe001.Rows(i1).Item("it_saup")
-            If S_gaeje = "" Then
-                S_gaeje = "01"
+            S_itSaup = itRows.Rows(i1).Item("it_saup")
+            If S_itSaup = "" Then
+                S_itSaup = "01"
             End If
 
 
             ' Reset per row so a value from the previous patient is never carried into this one.
             S_CHART = ""
-            S_OLDchart = ""
+            S_ibymd = ""
             S_fymd = ""
             S_bensaOrcode = ""
-            S_DRCODE = ""
-            S_APPRO = ""
+            S_suname = ""
+            S_itJinchal = ""
             S_jumin = ""
             S_naiValue = ""
             S_ilsucheck = ""
             s_knaejuk = ""
-            S_OLDsaup = ""
-            s_ibymd = ""
+            S_startymd = ""
+            S_endymd = ""
             S_ipw = ""
             s_ilsu = 0
             S_WEMODE = ""
             S_chEtc2 = ""
 
-            S_CHART = Trim(Wframe001.Rows(i1).Item("it_chart"))
-            S_OLDchart = Trim(Wframe001.Rows(i1).Item("it_ibymd"))
-            S_fymd = Trim(Wframe001.Rows(i1).Item("it_fymd"))
-            S_bensaOrcode = Trim(Wframe001.Rows(i1).Item("it_etc3"))
-            S_DRCODE = Trim(Wframe001.Rows(i1).Item("it_suname"))
-            S_jumin = DecryptValue(Trim(Wframe001.Rows(i1).Item("itjumin")), Trim(Wframe001.Rows(i1).Item("it_enctype")))
+            S_CHART = Trim(itRows.Rows(i1).Item("it_chart"))
+            S_ibymd = Trim(itRows.Rows(i1).Item("it_ibymd"))
+            S_fymd = Trim(itRows.Rows(i1).Item("it_fymd"))
+            S_bensaOrcode = Trim(itRows.Rows(i1).Item("it_etc3"))
+            S_suname = Trim(itRows.Rows(i1).Item("it_suname"))
+            S_jumin = DecryptValue(Trim(itRows.Rows(i1).Item("itjumin")), Trim(itRows.Rows(i1).Item("it_enctype")))
 
-            S_APPRO = Trim(Wframe001.Rows(i1).Item("it_jinchal"))
-            s_knaejuk = doctorKwamokSeek(S_APPRO, S_fromYMD)
+            S_itJinchal = Trim(itRows.Rows(i1).Item("it_jinchal"))
+            s_knaejuk = doctorKwamokSeek(S_itJinchal, S_fromYMD)
 
             ' Val of the first three characters gives 0 when they are not numeric. The value goes
             ' into the insert unquoted.
             S_ilsucheck = Val(Strings.Left(NaiGaesan2(S_toYMD, S_jumin, S_naiValue), 3))
 
-            S_ibwonil = Trim(S_OLDchart)
+            S_ibwonil = Trim(S_ibymd)
             S_OLD_buwi = ""
 
             '재원일수 계산 변동처리  
             mS_Sql = " SELECT * FROM ich "
             mS_Sql = mS_Sql & vbCrLf & " WHERE ch_chart = '" & SqlText(S_CHART) & "' "
-            mS_Sql = mS_Sql & vbCrLf & " AND ch_ibymd = '" & SqlText(S_OLDchart) & "' "
+            mS_Sql = mS_Sql & vbCrLf & " AND ch_ibymd = '" & SqlText(S_ibymd) & "' "
             mS_Sql = mS_Sql & vbCrLf & " AND ch_startymd  <= '" & S_toYMD & "'  "
-            If Trim(S_gaeje) <> "00" Then
-                mS_Sql = mS_Sql & vbCrLf & " AND ch_saup = '" & SqlText(S_gaeje) & "' "
+            If Trim(S_itSaup) <> "00" Then
+                mS_Sql = mS_Sql & vbCrLf & " AND ch_saup = '" & SqlText(S_itSaup) & "' "
             End If
             mS_Sql = mS_Sql & vbCrLf & " AND ch_jabo < '1' "
             ' Newest segment first, so an Exit For below skips only the older segments.
             mS_Sql = mS_Sql & vbCrLf & " ORDER BY ch_startymd DESC "
-            Wframe002 = My_SELECT(myCon, mS_Sql, WSREC.DBDir)
-            If Wframe002.Rows.Count <> 0 Then
+            ichRows = My_SELECT(myCon, mS_Sql, WSREC.DBDir)
+            If ichRows.Rows.Count <> 0 Then
 
-                For k As Int32 = 0 To Wframe002.Rows.Count - 1
-                    S_WEMODE = Trim(Wframe002.Rows(k).Item("ch_yuhyung"))                  '외래입원구분 
-                    S_OLDsaup = Trim(Wframe002.Rows(k).Item("ch_startymd"))
-                    s_ibymd = Trim(Wframe002.Rows(k).Item("ch_endymd"))
-                    S_saup = Trim(Wframe002.Rows(k).Item("ch_saup"))
-                    S_chEtc2 = Trim(Wframe002.Rows(k).Item("ch_etc2"))
-                    S_ipw = Trim(Wframe002.Rows(k).Item("ch_gubun"))                       '비회원 
+                For k As Int32 = 0 To ichRows.Rows.Count - 1
+                    S_WEMODE = Trim(ichRows.Rows(k).Item("ch_yuhyung"))                  '외래입원구분 
+                    S_startymd = Trim(ichRows.Rows(k).Item("ch_startymd"))
+                    S_endymd = Trim(ichRows.Rows(k).Item("ch_endymd"))
+                    S_saup = Trim(ichRows.Rows(k).Item("ch_saup"))
+                    S_chEtc2 = Trim(ichRows.Rows(k).Item("ch_etc2"))
+                    S_ipw = Trim(ichRows.Rows(k).Item("ch_gubun"))                       '비회원 
 
-                    S_ibwonil = ReIbwonIl(S_CHART, S_OLDchart, S_OLDsaup)        '재원일수 
-                    s_ilsu = IlsuAdd(S_CHART, S_OLDchart, S_OLDsaup, S_saup, s_ibymd, S_toYMD, S_ibwonil)       '일수계산 
+                    S_ibwonil = ReIbwonIl(S_CHART, S_ibymd, S_startymd)        '재원일수 
+                    s_ilsu = IlsuAdd(S_CHART, S_ibymd, S_startymd, S_saup, S_endymd, S_toYMD, S_ibwonil)       '일수계산 
 
                     ' A gubun "2" segment must overlap the period, or this patient's remaining
                     ' segments are dropped. Other segments get a blank end date.
                     If Trim(S_ipw) = "2" Then
-                        If Not (Trim(s_ibymd) >= Trim(S_fromYMD) And Trim(S_OLDsaup) <= Trim(S_toYMD)) Then
-                            Wframe002 = Nothing
+                        If Not (Trim(S_endymd) >= Trim(S_fromYMD) And Trim(S_startymd) <= Trim(S_toYMD)) Then
+                            ichRows = Nothing
                             Exit For
                         End If
                     Else
-                        s_ibymd = ""
+                        S_endymd = ""
                     End If
 
                     ' Only the previous written stay start is remembered, so only consecutive
@@ -193,24 +193,24 @@ Partial Public Class frmTongMind
                         mS_Sql = mS_Sql & vbCrLf & " AND js_chart = '" & SqlText(S_CHART) & "' "
                         mS_Sql = mS_Sql & vbCrLf & " AND js_weibgu = '1' "
                         mS_Sql = mS_Sql & vbCrLf & " ORDER BY js_dd ASC, js_dup ASC "
-                        Dim Wframe003 As DataTable = My_SELECT(myCon, mS_Sql, S_jsDir)
+                        Dim jsRows As DataTable = My_SELECT(myCon, mS_Sql, S_jsDir)
                         ' This takes the earliest day and dup on or after that day, within that
                         ' one table only. It stays blank if nothing is found.
-                        If Wframe003.Rows.Count <> 0 Then S_skcode = Wframe003.Rows(0).Item("js_skcode")
-                        Wframe003 = Nothing
+                        If jsRows.Rows.Count <> 0 Then S_skcode = jsRows.Rows(0).Item("js_skcode")
+                        jsRows = Nothing
 
                         ' VALUES are positional, so their order must match the table's columns.
                         ' REPLACE overwrites any row with the same key.
                         mS_Sql = " REPLACE INTO jss" & COMNAME & " VALUES "
                         mS_Sql = mS_Sql & vbCrLf & " ( '" & SqlText(S_CHART) & "' , '" & SqlText(S_ibwonil) & "' , '" & SqlText(S_fymd) & "' , "
-                        mS_Sql = mS_Sql & vbCrLf & " '" & SqlText(S_WEMODE) & "' , '" & SqlText(S_chEtc2) & "' , '" & SqlText(S_ipw) & "' ,  '" & SqlText(S_APPRO) & "' ,'" & SqlText(s_knaejuk) & "' ,  '" & SqlText(S_bensaOrcode) & "' ,  "
+                        mS_Sql = mS_Sql & vbCrLf & " '" & SqlText(S_WEMODE) & "' , '" & SqlText(S_chEtc2) & "' , '" & SqlText(S_ipw) & "' ,  '" & SqlText(S_itJinchal) & "' ,'" & SqlText(s_knaejuk) & "' ,  '" & SqlText(S_bensaOrcode) & "' ,  "
                         mS_Sql = mS_Sql & vbCrLf & " '" & SqlText(S_naiValue) & "' , " & S_ilsucheck & " ,  '" & SqlText(S_skcode) & "'  , " & s_ilsu & ", '' , '' , '' ) "
                         Call My_EXECUTE(myCon, mS_Sql, "test")
                         S_OLD_buwi = Trim(S_ibwonil)
                     End If
                 Next
             End If
-            Wframe002 = Nothing
+            ichRows = Nothing
 
             ' Sy_Count is never zero here, because an empty result exits earlier. For example, 3
             ' of 8 rows gives 37.5, which CType rounds to 38.
@@ -218,7 +218,7 @@ Partial Public Class frmTongMind
             Me.cBar.ProgressText = CType((Wcount / Sy_Count) * 100, Long) & "%"
 
         Next
-        Wframe001 = Nothing
+        itRows = Nothing
 
         ' This runs only after every row has been written.
         Call JssQuery()
