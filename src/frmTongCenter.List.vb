@@ -121,7 +121,7 @@ Partial Public Class frmTongCenter
 
             ' A month with no table still jumps to the month increment below, so the loop keeps
             ' advancing.
-            If TableExist(myCon, SgSaupgu, SgSaupgu1, tbName, False) = False Then GoTo NewRormang
+            If TableExist(myCon, SgSaupgu, SgSaupgu1, tbName, False) = False Then GoTo NextMonth
 
             dRow = 0
 
@@ -238,7 +238,7 @@ Partial Public Class frmTongCenter
 
             End With
 
-NewRormang:
+NextMonth:
 
             ' This rolls the year over, so 202312 is followed by 202401.
             mm = mm + 1

@@ -333,27 +333,27 @@ Partial Public Class frmTongJN
     End Sub
     Private Function kwamokRecordAdd(okwaR As statKwamokRecord, Yuhyung As String, allChongKumak As Double) As statKwamokRecord
 
-        Dim yukqsIndex As Integer
+        Dim bohumIndex As Integer
 
         Select Case Trim(Yuhyung)
             Case "04"
-                yukqsIndex = BOHUMYU.건강보험
+                bohumIndex = BOHUMYU.건강보험
             Case "05"
-                yukqsIndex = BOHUMYU.의료급여
+                bohumIndex = BOHUMYU.의료급여
             Case "07"
-                yukqsIndex = BOHUMYU.자동차보험
+                bohumIndex = BOHUMYU.자동차보험
             Case "08"
-                yukqsIndex = BOHUMYU.산재보험
+                bohumIndex = BOHUMYU.산재보험
             Case "06"
-                yukqsIndex = BOHUMYU.일반
+                bohumIndex = BOHUMYU.일반
             ' Any type other than the five listed codes, including empty, is counted as 기타.
             Case Else
-                yukqsIndex = BOHUMYU.기타
+                bohumIndex = BOHUMYU.기타
         End Select
 
         ' okwaR is a parameter, so callers must store the returned record. Both callers assign it
         ' back.
-        okwaR.yuKumak(yukqsIndex) += allChongKumak
+        okwaR.yuKumak(bohumIndex) += allChongKumak
 
         '합계 금액 추가
         okwaR.yuKumak(BOHUMYU.합계) += allChongKumak

@@ -729,7 +729,7 @@ Public Class frmTongOld
         Dim TmpPost As String = ""
         Dim TmpMale As String = ""
         Dim TmpFemale As String = ""
-        Dim TmpKfomsBirth As String = ""
+        Dim TmpNaiText As String = ""
 
         Dim TmpNai As Integer = 0
         Dim NaiStr As String = ""
@@ -777,9 +777,9 @@ Public Class frmTongOld
 
                 ' NaiGaesan is expected to return years in the first three characters and months
                 ' from the fifth on. A result shaped like "007 05" reads as 7 years and 5 months.
-                TmpKfomsBirth = NaiGaesan(Ymd, TmpJumin)
-                NaiYear = Strings.Left(TmpKfomsBirth, 3)
-                NaiMonth = Trim(Mid(TmpKfomsBirth, 5))
+                TmpNaiText = NaiGaesan(Ymd, TmpJumin)
+                NaiYear = Strings.Left(TmpNaiText, 3)
+                NaiMonth = Trim(Mid(TmpNaiText, 5))
                 If Not IsNumeric(TmpNai) Then
                     NaiYear = 0
                 End If
