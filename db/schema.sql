@@ -209,7 +209,7 @@ CREATE TABLE IF NOT EXISTS snbatchlist (
   snbl_cardkumak DOUBLE NOT NULL DEFAULT 0,
   snb_saup CHAR(2) NOT NULL DEFAULT '');   -- the unit; frmStatDailyReport.Payments.vb filters on snb_saup
 CREATE TABLE IF NOT EXISTS gb (
-  gb_ymd CHAR(8) NOT NULL DEFAULT '', gb_inkumak DOUBLE NOT NULL DEFAULT 0, gb_inkumakcard DOUBLE NOT NULL DEFAULT 0,
+  gb_saup CHAR(2) NOT NULL DEFAULT '', gb_ymd CHAR(8) NOT NULL DEFAULT '', gb_inkumak DOUBLE NOT NULL DEFAULT 0, gb_inkumakcard DOUBLE NOT NULL DEFAULT 0,
   gb_etc1 VARCHAR(20) NOT NULL DEFAULT '', gb_etc2 CHAR(1) NOT NULL DEFAULT '');
 
 -- ---------------------------------------------------------------- claims (gi/gn/gs tables: month.sql)

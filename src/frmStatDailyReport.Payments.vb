@@ -303,7 +303,11 @@ Partial Public Class frmStatDailyReport
         Sql += " WHERE gb_ymd >= '" + sYmd + "' "
         Sql += " AND gb_ymd <= '" + Eymd + "'"
 
-        Dim ds As DataTable = My_SELECT(myCon, Sql, WSREC.DBDir)
+        If Trim(sSaup) <> "00" Then
+            Sql += " AND gb_saup = @saup "
+        End If
+
+        Dim ds As DataTable = My_SELECT(myCon, Sql, WSREC.DBDir, New With {.saup = sSaup})
 
         If ds.Rows.Count < 1 Then
             ds.Dispose()

@@ -2230,6 +2230,7 @@ L_js_Err:
                     sPost = "013"
                     Sido = "울산광역시"
                 ElseIf postHead >= "63" Then
+                    sPost = "016"
                     Sido = "제주도"
                 ElseIf postHead >= "41" And postHead < "44" Then
                     sPost = "014"
@@ -2290,6 +2291,7 @@ L_js_Err:
                             sPost = "013"
                             Sido = "울산광역시"
                         Else
+                            sPost = "016"
                             Sido = "제주도"
                         End If
                     Case "7"

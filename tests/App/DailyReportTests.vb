@@ -73,6 +73,7 @@ Namespace App
                 Payment("01", "2", "15100002", "20250812", "1", 3000, 0)
                 Payment("01", "1", "15100004", "20250805", "1", 0, 20000)
                 Payment("02", "2", "15100003", "20250812", "1", 7000, 0)
+                Exec("INSERT INTO cs2002.gb (gb_saup, gb_ymd, gb_inkumak, gb_etc2) VALUES ('02', '20250812', 7000, '2')")   ' unit 02's 기타수납: left out
                 Admission("15100005", "20250810", "01", "9150101", "05")
                 Exec("INSERT INTO cs2002.bsbase (bsb_index, bsb_station, bsb_stationname) VALUES ('0', '915', '십오병동')")
                 Exec("INSERT INTO cs2002.bs (bs_dong, bs_sil, bs_symd, bs_eymd, bs_bed) VALUES ('915', '0101', '20250801', '20250831', 4)")

@@ -45,6 +45,21 @@ Namespace App
         End Sub
 
         <Fact>
+        Public Sub FiveAndSixDigitJejuPostcodesShareTheirProvinceCode()
+            AddPatient("14000001", "8501011234567", "06234")
+            AddPatient("14000002", "8501011234567", "63122")
+            AddPatient("14000003", "8501011234567", "690012")
+            For Each chart In {"14000001", "14000002", "14000003"}
+                AddVisit("jinryo01", "01", "2", chart, "01", "03")
+            Next
+            Dim main = Open("J0J2000005", seed:=False)
+            main.btn_mSearch.PerformClick()
+            Dim sheet = ReportForm(Of lanraLio.frmTongLC)(main).sprList.Sheets(0)
+            Assert.Equal("016|제주도|2|0|0|2", RowText(sheet, 1, 5))
+            main.Close()
+        End Sub
+
+        <Fact>
         Public Sub PrintSendsTheRegionSheetToThePrinter()
             Dim main = Open("J0J2000005")
             main.btn_mSearch.PerformClick()
